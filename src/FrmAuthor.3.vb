@@ -1,0 +1,4 @@
+Partial Public Class FrmAuthor
+    Inherits System.Windows.Forms.Form
+
+End Class

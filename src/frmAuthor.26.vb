@@ -1,0 +1,668 @@
+#Region " Imports "
+
+Imports System.IO
+Imports System.Drawing
+Imports System.Drawing.Printing
+Imports System.Windows.Forms.TreeNode
+Imports System.Resources
+Imports SHDocVw
+Imports TD.SandBar
+Imports AxSHDocVw
+Imports System.Drawing.Drawing2D
+Imports XPBlueTheme
+#If target_nsi Then
+Imports NsisXpTheme
+#End If
+
+#End Region
+
+Partial Public Class FrmAuthor
+	Inherits System.Windows.Forms.Form
+
+	''' <summary>
+	''' Holds the picture box last right-clicked among the logo and the two book icons. It stays
+	''' Nothing until such a click happens.
+	''' </summary>
+	Private Pic_Focus As System.Windows.Forms.PictureBox
+	Friend WithEvents Btn_LayoutWahl As TD.SandBar.DropDownMenuItem
+	Friend WithEvents Btn_Bearbeiten As TD.SandBar.ButtonItem
+	Friend WithEvents Btn_Delete As TD.SandBar.ButtonItem
+	Friend WithEvents Btn_Create As TD.SandBar.ButtonItem
+	Friend WithEvents TrvProject As System.Windows.Forms.TreeView
+	Friend WithEvents TrvInhalt As System.Windows.Forms.TreeView
+	Public WithEvents StBarP1 As System.Windows.Forms.StatusBarPanel
+	Friend WithEvents Btn_eBook As TD.SandBar.ButtonItem
+	Friend WithEvents Btn_eBook_Web As TD.SandBar.ButtonItem
+	Friend WithEvents Btn_CrWeb_Create As System.Windows.Forms.Button
+	Friend WithEvents Pic_CrWeb_Logo As System.Windows.Forms.PictureBox
+	Friend WithEvents Pic_CrWeb_IconOpen As System.Windows.Forms.PictureBox
+	Friend WithEvents Cb_CrWeb_Skins As System.Windows.Forms.ComboBox
+	Friend WithEvents Pic_CrWeb_IconClose As System.Windows.Forms.PictureBox
+	Friend WithEvents Pic_CrWeb_Icon As System.Windows.Forms.PictureBox
+	Friend WithEvents Tx_CrWeb_Titel As System.Windows.Forms.TextBox
+	Friend WithEvents Tx_CrWeb_Logo_Link As System.Windows.Forms.TextBox
+	Friend WithEvents Cb_CrWeb_Start_Page As System.Windows.Forms.ComboBox
+
+#Region " Belnetor Web-Designer - generated code "
+
+#Region " Status Text "
+
+	''' <summary>
+	''' Focus and mouse hover show the same hint, so keyboard and mouse users see the same status
+	''' text. All three preview pictures share resource 9787.
+	''' </summary>
+	Private Sub Pic_CrWeb_IconClose_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pic_CrWeb_IconClose.GotFocus
+		StBarP1.Text = Funktionen.ResString("9787", Select_Language)
+	End Sub
+
+	Private Sub Pic_CrWeb_IconClose_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pic_CrWeb_IconClose.MouseHover
+		StBarP1.Text = Funktionen.ResString("9787", Select_Language)
+	End Sub
+
+	''' <summary>
+	''' Only a right click records this picture in Pic_Focus. Left and middle clicks leave Pic_Focus
+	''' as it was. The test compares the name of the MouseButtons value, so it has to read exactly
+	''' "Right".
+	''' </summary>
+	Private Sub Pic_CrWeb_IconClose_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_CrWeb_IconClose.MouseDown
+		Select Case e.Button.ToString()
+			Case "Right"
+				Pic_Focus = Pic_CrWeb_IconClose
+		End Select
+	End Sub
+
+	Private Sub Pic_CrWeb_IconOpen_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pic_CrWeb_IconOpen.GotFocus
+		StBarP1.Text = Funktionen.ResString("9787", Select_Language)
+	End Sub
+
+	Private Sub Pic_CrWeb_IconOpen_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pic_CrWeb_IconOpen.MouseHover
+		StBarP1.Text = Funktionen.ResString("9787", Select_Language)
+	End Sub
+
+	Private Sub Pic_CrWeb_IconOpen_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_CrWeb_IconOpen.MouseDown
+		Select Case e.Button.ToString()
+			Case "Right"
+				Pic_Focus = Pic_CrWeb_IconOpen
+		End Select
+	End Sub
+
+	Private Sub Pic_CrWeb_Logo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pic_CrWeb_Logo.GotFocus
+		StBarP1.Text = Funktionen.ResString("9787", Select_Language)
+	End Sub
+
+	Private Sub Pic_CrWeb_Logo_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pic_CrWeb_Logo.MouseHover
+		StBarP1.Text = Funktionen.ResString("9787", Select_Language)
+	End Sub
+
+	Private Sub Pic_CrWeb_Logo_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_CrWeb_Logo.MouseDown
+		Select Case e.Button.ToString()
+			Case "Right"
+				Pic_Focus = Pic_CrWeb_Logo
+		End Select
+	End Sub
+
+	''' <summary>
+	''' Focus and hover of the abort button both show resource 9797.
+	''' </summary>
+	Private Sub Btn_CrWeb_Abort_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_CrWeb_Abort.MouseHover
+		StBarP1.Text = Funktionen.ResString("9797", Select_Language)
+	End Sub
+
+	Private Sub Btn_CrWeb_Abort_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_CrWeb_Abort.GotFocus
+		StBarP1.Text = Funktionen.ResString("9797", Select_Language)
+	End Sub
+
+	''' <summary>
+	''' Hint 9798 belongs to the create button; the view button uses 9799.
+	''' </summary>
+	Private Sub Btn_CrWeb_Create_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_CrWeb_Create.GotFocus
+		StBarP1.Text = Funktionen.ResString("9798", Select_Language)
+	End Sub
+
+	Private Sub Btn_CrWeb_Create_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_CrWeb_Create.MouseHover
+		StBarP1.Text = Funktionen.ResString("9798", Select_Language)
+	End Sub
+
+	Private Sub Btn_CrWeb_View_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_CrWeb_View.GotFocus
+		StBarP1.Text = Funktionen.ResString("9799", Select_Language)
+	End Sub
+
+	Private Sub Btn_CrWeb_View_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_CrWeb_View.MouseHover
+		StBarP1.Text = Funktionen.ResString("9799", Select_Language)
+	End Sub
+
+	''' <summary>
+	''' Each label shows the same hint as its input field: 9803 for the logo link and 9805 for the
+	''' start page. The author gets the hint whether hovering over the label or the box.
+	''' </summary>
+	Private Sub Lbl_CrWeb_Logo_Link_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lbl_CrWeb_Logo_Link.MouseHover
+		StBarP1.Text = Funktionen.ResString("9803", Select_Language)
+	End Sub
+
+	Private Sub Lbl_CrWeb_Start_Page_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lbl_CrWeb_Start_Page.MouseHover
+		StBarP1.Text = Funktionen.ResString("9805", Select_Language)
+	End Sub
+
+	Private Sub Tx_CrWeb_Logo_Link_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tx_CrWeb_Logo_Link.GotFocus
+		StBarP1.Text = Funktionen.ResString("9803", Select_Language)
+	End Sub
+
+	Private Sub Tx_CrWeb_Logo_Link_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tx_CrWeb_Logo_Link.MouseHover
+		StBarP1.Text = Funktionen.ResString("9803", Select_Language)
+	End Sub
+
+	Private Sub Cb_CrWeb_Start_Page_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cb_CrWeb_Start_Page.GotFocus
+		StBarP1.Text = Funktionen.ResString("9805", Select_Language)
+	End Sub
+
+	Private Sub Cb_CrWeb_Start_Page_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cb_CrWeb_Start_Page.MouseHover
+		StBarP1.Text = Funktionen.ResString("9805", Select_Language)
+	End Sub
+
+#End Region
+
+#Region " Changes "
+
+	''' <summary>
+	''' Any change to the start page, the title or the skin enables Btn_CrWeb_Create. Nothing in
+	''' these handlers disables it again, even if the field is emptied.
+	''' </summary>
+	Private Sub Cb_CrWeb_Start_Page_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cb_CrWeb_Start_Page.TextChanged
+		Btn_CrWeb_Create.Enabled = True
+	End Sub
+
+	Private Sub Tx_CrWeb_Titel_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tx_CrWeb_Titel.TextChanged
+		Btn_CrWeb_Create.Enabled = True
+	End Sub
+
+	''' <summary>
+	''' Besides enabling the create button, a skin change reloads the four preview pictures for the
+	''' skin now named in the box.
+	''' </summary>
+	Private Sub Cb_CrWeb_Skins_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cb_CrWeb_Skins.TextChanged
+		Btn_CrWeb_Create.Enabled = True
+		CreateWebHelp_DataShow()
+	End Sub
+
+#End Region
+
+#Region " Create new Webhelp "
+
+	''' <summary>
+	''' Builds the web help dialog. The order matters: the project and language are set first, the
+	''' main window is locked, and only then are the fields filled. Each field assignment below can
+	''' fire its TextChanged handler and enable Btn_CrWeb_Create.
+	''' </summary>
+	Private Sub CreateWebHelp_Dialog()
+
+		SelectAktivPanel()
+		' Projekt erzeugen und den dazu passenden Ordner
+		Help_Create_Open()
+		' Projekt Sprache etc. eintragen
+		Help_Create_Language()
+		' Alles deaktivieren
+		CreateWeb_ButtonClose()
+		' Visual Style eintragen
+		CreateHelp_AddCombo()
+		' The preview is loaded here again, so the pictures are filled even if setting the skin
+		' text above raised no TextChanged because the text was unchanged.
+		CreateWebHelp_DataShow()
+		' When CopySideToCombo reports False, the start page box shows "No Pages" in place of a
+		' page name. That assignment also fires Cb_CrWeb_Start_Page_TextChanged.
+		If CopySideToCombo() = False Then
+			Cb_CrWeb_Start_Page.Text = "No Pages"
+		End If
+
+		' Prefilled start of a web address for the author to complete.
+		Tx_CrWeb_Logo_Link.Text = "http://www."
+		' The title defaults to the project name. If this changes the text, Btn_CrWeb_Create is
+		' enabled.
+		Tx_CrWeb_Titel.Text = Project_Name
+		Tx_CrWeb_Titel.Focus()
+
+	End Sub
+
+	Private Sub CreateWebHelp_DataShow()
+		' Any error in this method, such as a gif that exists but cannot be read, jumps straight
+		' to L0 and is swallowed. The pictures not reached yet keep the images they already had,
+		' so the preview can show a mix of two skins.
+		On Error GoTo L0
+
+		Dim skin_Path As String
+
+		' The match is on the combo's text, which must equal an item added in CreateHelp_AddCombo.
+		' Text that matches no case changes no picture, so the previous skin stays on show.
+		Select Case Cb_CrWeb_Skins.Text
+
+			' Skin n is read from folder skin_n under ProjectWebDesignVorlagenPfad, numbered in
+			' the order of the combo list ("XP Blue" is skin_1, "Tree Titan" is skin_13). Each
+			' case loads the same four files: Help.gif, bookclosed.gif, bookopen.gif and
+			' quickhelp.gif.
+			Case Is = "XP Blue"
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_1\Help.gif"
+				' If a skin folder lacks one of the files, only that picture is skipped and it
+				' keeps its old image. The other three still change.
+				If System.IO.File.Exists(skin_Path) Then
+					' Image.FromFile keeps the gif file open for as long as the image is in use,
+					' so the skin file stays held while it is shown here.
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_1\bookclosed.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_1\bookopen.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_1\quickhelp.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+			Case Is = "Green"
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_2\Help.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_2\bookclosed.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_2\bookopen.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_2\quickhelp.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+			Case Is = "Gray Blue"
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_3\Help.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_3\bookclosed.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_3\bookopen.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_3\quickhelp.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+			Case Is = "Silver"
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_4\Help.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_4\bookclosed.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_4\bookopen.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_4\quickhelp.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+			Case Is = "Black Gray"
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_5\Help.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_5\bookclosed.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_5\bookopen.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_5\quickhelp.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+			Case Is = "Tree White Blue"
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_6\Help.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_6\bookclosed.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_6\bookopen.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_6\quickhelp.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+			Case Is = "Tree Yellow Blue"
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_7\Help.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_7\bookclosed.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_7\bookopen.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_7\quickhelp.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+			Case Is = "Tree Green"
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_8\Help.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_8\bookclosed.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_8\bookopen.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_8\quickhelp.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+			Case Is = "Tree Black Gray"
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_9\Help.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_9\bookclosed.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_9\bookopen.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_9\quickhelp.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+			Case Is = "Tree Gray Blue"
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_10\Help.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_10\bookclosed.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_10\bookopen.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_10\quickhelp.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+			Case Is = "Tree Silver"
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_11\Help.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_11\bookclosed.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_11\bookopen.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_11\quickhelp.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+			Case Is = "Tree Steel Blue"
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_12\Help.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_12\bookclosed.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_12\bookopen.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_12\quickhelp.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+			Case Is = "Tree Titan"
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_13\Help.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_13\bookclosed.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_13\bookopen.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+				skin_Path = ProjectWebDesignVorlagenPfad & "skin_13\quickhelp.gif"
+				If System.IO.File.Exists(skin_Path) Then
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
+				End If
+
+		End Select
+
+
+' Target of On Error GoTo; both a normal run and an error end here with nothing more done.
+L0:
+	End Sub
+
+	''' <summary>
+	''' Items are appended, not replaced, so each call adds another thirteen entries. The order here
+	''' sets the skin_n numbering used in CreateWebHelp_DataShow.
+	''' </summary>
+	Private Sub CreateHelp_AddCombo()
+		' Function Add to ComboBox
+		Cb_CrWeb_Skins.Items.Add("XP Blue")
+		Cb_CrWeb_Skins.Items.Add("Green")
+		Cb_CrWeb_Skins.Items.Add("Gray Blue")
+		Cb_CrWeb_Skins.Items.Add("Silver")
+		Cb_CrWeb_Skins.Items.Add("Black Gray")
+		Cb_CrWeb_Skins.Items.Add("Tree White Blue")
+		Cb_CrWeb_Skins.Items.Add("Tree Yellow Blue")
+		Cb_CrWeb_Skins.Items.Add("Tree Green")
+		Cb_CrWeb_Skins.Items.Add("Tree Black Gray")
+		Cb_CrWeb_Skins.Items.Add("Tree Gray Blue")
+		Cb_CrWeb_Skins.Items.Add("Tree Silver")
+		Cb_CrWeb_Skins.Items.Add("Tree Steel Blue")
+		Cb_CrWeb_Skins.Items.Add("Tree Titan")
+		' If the text differs from before, setting it raises Cb_CrWeb_Skins_TextChanged, which
+		' enables Btn_CrWeb_Create and loads the "XP Blue" preview right away.
+		Cb_CrWeb_Skins.Text = "XP Blue"
+
+	End Sub
+
+	''' <summary>
+	''' Locks the main window while the dialog is open: the toolbar buttons and both trees are
+	''' disabled.
+	''' </summary>
+	Private Sub CreateWeb_ButtonClose()
+
+		Btn_LayoutWahl.Enabled = False
+		Btn_Bearbeiten.Enabled = False
+		Btn_Delete.Enabled = False
+		Btn_Create.Enabled = False
+		Btn_eBook.Enabled = False
+		Btn_eBook_Web.Enabled = False
+		TrvProject.Enabled = False
+		TrvInhalt.Enabled = False
+
+	End Sub
+
+	''' <summary>
+	''' This is not the mirror of CreateWeb_ButtonClose. Only Btn_LayoutWahl and the two trees are
+	''' enabled again. Btn_Bearbeiten, Btn_Delete, Btn_Create, Btn_eBook and Btn_eBook_Web stay
+	''' disabled.
+	''' </summary>
+	Private Sub CreateWeb_ButtonOpen()
+		Btn_LayoutWahl.Enabled = True
+		Btn_Bearbeiten.Enabled = False
+		Btn_Delete.Enabled = False
+		Btn_Create.Enabled = False
+		Btn_eBook.Enabled = False
+		Btn_eBook_Web.Enabled = False
+		TrvProject.Enabled = True
+		TrvInhalt.Enabled = True
+
+	End Sub
+
+#End Region
+
+#Region " Close "
+
+	' Fenster schliesen
+	Private Sub Btn_CrWeb_Abort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_CrWeb_Abort.Click
+		' Order: the dialog is closed first, then the main window is unlocked. TrvInhalt must be
+		' enabled by CreateWeb_ButtonOpen before it is focused, since a disabled control cannot
+		' take the focus.
+		Help_Create_Close()
+		CreateWeb_ButtonOpen()
+		TrvInhalt.Focus()
+
+	End Sub
+
+#End Region
+
+#End Region
+
+End Class
