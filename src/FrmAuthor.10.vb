@@ -321,6 +321,8 @@ Partial Public Class FrmAuthor
         ' ein Funktionsverweis benötigt, der mit dem Schlüsselwort AddHandler bekannt
         ' gegeben wird.
         AddHandler aTimer.Elapsed, AddressOf Me.OnTimer
+        ' Elapsed then runs on this window's thread, which alone may write the status bar.
+        aTimer.SynchronizingObject = Me
 
         ' Festlegung des Intervalls
         aTimer.Interval = 100
@@ -361,6 +363,13 @@ Partial Public Class FrmAuthor
     '-----------------------------------------------------------------------------------
     '   Ausloese Beenden Programmende 
     '-----------------------------------------------------------------------------------
+    ''' <summary>
+    ''' The current month: the New-Year offer shows in December (12) and January (1).
+    ''' </summary>
+    Private Function CMenuItemGreenColor() As Integer
+        Return Now.Month
+    End Function
+
     Private Sub Mnu_Exit_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Mnu_Exit.Activate
         Dim Exit_Anwort As Integer
 
@@ -431,6 +440,8 @@ Partial Public Class FrmAuthor
             Exit Sub
         End If
 
+        ' The Application.Exit that follows a confirmed exit closes this form again: no second question.
+        If AntMyBox = 1 Then Exit Sub
         Dim Exit_Anwort As Integer = PrgExit()
         ' A PrgExit result other than 1 or 2 leaves e.Cancel as it came in, so the form closes.
         Select Case Exit_Anwort

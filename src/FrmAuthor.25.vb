@@ -377,4 +377,34 @@ CreateTblFile_err:
         sbRet = False
         Return sbRet
     End Function
+
+    ''' <summary>
+    ''' Reads a page's .tbl file, as CreateTblFile writes it, back into Trv_Help_2: row lines
+    ''' (R. and I.) go under the table line before them, and tables (T. and A.) join the table list.
+    ''' </summary>
+    Private Sub Help_2_TblLoad(ByVal sSideNo As String)
+        Dim sTblFile As String = ProjectLayoutIni & sSideNo & ".tbl"
+        Dim sLine, sText As String
+        Dim oNode As TreeNode
+        Dim oTable As TreeNode = Nothing
+
+        Trv_Help_2.Nodes.Clear()
+        Cb_Help_2_Table_Select.Items.Clear()
+        If Not IO.File.Exists(sTblFile) Then Exit Sub
+        For Each sLine In IO.File.ReadAllLines(sTblFile, System.Text.Encoding.Default)
+            If Len(sLine) < 7 Then Continue For
+            sLine = Replace(sLine, ";", vbCrLf)
+            sText = Replace(Mid(sLine, 9), Chr(149), " | ")
+            oNode = New TreeNode(Mid(sLine, 1, 7) & " " & sText)
+            oNode.Tag = sLine
+            If (Mid(sLine, 1, 1) = "R" Or Mid(sLine, 1, 1) = "I") And Not oTable Is Nothing Then
+                oTable.Nodes.Add(oNode)
+            Else
+                Trv_Help_2.Nodes.Add(oNode)
+                oTable = oNode
+                If Mid(sLine, 1, 1) = "T" Or Mid(sLine, 1, 1) = "A" Then Cb_Help_2_Table_Select.Items.Add(Mid(sLine, 1, 7))
+            End If
+        Next
+        Trv_Help_2.ExpandAll()
+    End Sub
 End Class

@@ -45,9 +45,9 @@ Public Class FrmExit
 #Region " Button "
     Private Sub Btn_Yes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Yes.Click
         AntMyBox = 1
-        ' This ends the whole application, not just this dialog; AntMyBox is already 1 when it
-        ' runs.
-        Application.Exit()
+        ' The caller ends the application once this dialog is closed: an exit started inside the
+        ' dialog would end only the dialog's own message loop.
+        Me.Close()
     End Sub
 
     Private Sub Btn_No_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_No.Click

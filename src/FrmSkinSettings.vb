@@ -40,7 +40,7 @@ Public Class FrmSkinSettings
             End If
         Else
             Me.RD_Skin_Select_2.Checked = True
-            cWinPanelTopPos = cWinOpenPrint
+            cWinTopPos = cWinOpenPrint
             ' This comes after the Checked assignment, because the CheckedChanged handlers also
             ' write cSkinWahl. After load, cSkinWahl is 3 while RD_Skin_Select_2 is the checked
             ' option, until the user picks another option.

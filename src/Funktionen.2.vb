@@ -174,7 +174,7 @@ Label1:
         Dim cFound As Integer
         If (Trim(cVari) = "") = False Then
             cFound = 1
-            ePos = InStr(cVari, pZahl, 1)
+            ePos = InStr(cVari, pZahl, CompareMethod.Text)
             If ePos > 0 Then
                 ' Example: for Tag "x.gif" + separator + "dir", ePos = 6, the name is characters 1
                 ' to 5, and the directory is everything from position 7 to the end.
@@ -687,7 +687,7 @@ Label1:
                 Dim fRot As Integer
                 Dim fRotCode As String
                 Dim fRotNew As String
-                fRot = InStr(eString, "R=", 1)
+                fRot = InStr(eString, "R=", CompareMethod.Text)
                 If fRot > 0 Then
                     ' Takes the three characters after "R=" and blanks out a comma or "]". For
                     ' example, "5, " becomes "5" and "255]" becomes "255".
@@ -702,7 +702,7 @@ Label1:
                 Dim fGreen As Integer
                 Dim fGreenCode As String
                 Dim fGreenNew As String
-                fGreen = InStr(eString, "G=", 1)
+                fGreen = InStr(eString, "G=", CompareMethod.Text)
                 If fGreen > 0 Then
                     fGreenCode = Mid(eString, fGreen + 2, 3)
                     fGreenNew = Replace(fGreenCode, ",", " ")
@@ -714,7 +714,7 @@ Label1:
                 Dim fBlau As Integer
                 Dim fBlauCode As String
                 Dim fBlauNew As String
-                fBlau = InStr(eString, "B=", 1)
+                fBlau = InStr(eString, "B=", CompareMethod.Text)
                 If fBlau > 0 Then
                     fBlauCode = Mid(eString, fBlau + 2, 3)
                     fBlauNew = Replace(fBlauCode, ",", " ")

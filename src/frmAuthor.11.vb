@@ -597,7 +597,7 @@ Partial Public Class FrmAuthor
             ' Worked example: Tag "a.ico" & sep & "C:\icons" is 14 characters long, with the
             ' separator at 6. The name is Mid(1, 5) = "a.ico". The folder starts at 7 with length
             ' 14 - 7 + 1 = 8, giving "C:\icons". The source is then "C:\icons\a.ico".
-            InX = InStr(PicName, ICPFad, 1)
+            InX = InStr(PicName, ICPFad, CompareMethod.Text)
             If InX > 0 Then
                 NewFileSTR = Mid(PicName, 1, InX - 1)
                 ' The Tag is shortened to the bare name before the copy. From now on, the picture
@@ -621,7 +621,7 @@ Partial Public Class FrmAuthor
         ' Any change to the Tag format must be made in all six blocks.
         PicName = PicGruppe_1.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, ICPFad, 1)
+            InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 PicGruppe_1.Tag = NewFileSTR
@@ -635,7 +635,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_Link_1.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, ICPFad, 1)
+            InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 Pic_Link_1.Tag = NewFileSTR
@@ -649,7 +649,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_Link_2.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, ICPFad, 1)
+            InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 Pic_Link_2.Tag = NewFileSTR
@@ -663,7 +663,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_Link_3.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, ICPFad, 1)
+            InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 Pic_Link_3.Tag = NewFileSTR
@@ -677,7 +677,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_gruppe_2.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, ICPFad, 1)
+            InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 Pic_gruppe_2.Tag = NewFileSTR
@@ -691,7 +691,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_HeadLine.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, ICPFad, 1)
+            InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 Pic_HeadLine.Tag = NewFileSTR

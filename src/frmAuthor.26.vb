@@ -19,29 +19,6 @@ Imports NsisXpTheme
 Partial Public Class FrmAuthor
 	Inherits System.Windows.Forms.Form
 
-	''' <summary>
-	''' Holds the picture box last right-clicked among the logo and the two book icons. It stays
-	''' Nothing until such a click happens.
-	''' </summary>
-	Private Pic_Focus As System.Windows.Forms.PictureBox
-	Friend WithEvents Btn_LayoutWahl As TD.SandBar.DropDownMenuItem
-	Friend WithEvents Btn_Bearbeiten As TD.SandBar.ButtonItem
-	Friend WithEvents Btn_Delete As TD.SandBar.ButtonItem
-	Friend WithEvents Btn_Create As TD.SandBar.ButtonItem
-	Friend WithEvents TrvProject As System.Windows.Forms.TreeView
-	Friend WithEvents TrvInhalt As System.Windows.Forms.TreeView
-	Public WithEvents StBarP1 As System.Windows.Forms.StatusBarPanel
-	Friend WithEvents Btn_eBook As TD.SandBar.ButtonItem
-	Friend WithEvents Btn_eBook_Web As TD.SandBar.ButtonItem
-	Friend WithEvents Btn_CrWeb_Create As System.Windows.Forms.Button
-	Friend WithEvents Pic_CrWeb_Logo As System.Windows.Forms.PictureBox
-	Friend WithEvents Pic_CrWeb_IconOpen As System.Windows.Forms.PictureBox
-	Friend WithEvents Cb_CrWeb_Skins As System.Windows.Forms.ComboBox
-	Friend WithEvents Pic_CrWeb_IconClose As System.Windows.Forms.PictureBox
-	Friend WithEvents Pic_CrWeb_Icon As System.Windows.Forms.PictureBox
-	Friend WithEvents Tx_CrWeb_Titel As System.Windows.Forms.TextBox
-	Friend WithEvents Tx_CrWeb_Logo_Link As System.Windows.Forms.TextBox
-	Friend WithEvents Cb_CrWeb_Start_Page As System.Windows.Forms.ComboBox
 
 #Region " Belnetor Web-Designer - generated code "
 
@@ -157,6 +134,33 @@ Partial Public Class FrmAuthor
 
 	Private Sub Cb_CrWeb_Start_Page_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cb_CrWeb_Start_Page.MouseHover
 		StBarP1.Text = Funktionen.ResString("9805", Select_Language)
+	End Sub
+
+	Private Sub Pic_CrWeb_Icon_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pic_CrWeb_Icon.GotFocus
+		StBarP1.Text = Funktionen.ResString("9787", Select_Language)
+	End Sub
+
+	Private Sub Pic_CrWeb_Icon_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pic_CrWeb_Icon.MouseHover
+		StBarP1.Text = Funktionen.ResString("9787", Select_Language)
+	End Sub
+
+	Private Sub Pic_CrWeb_Icon_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_CrWeb_Icon.MouseDown
+		Select Case e.Button.ToString()
+			Case "Right"
+				Pic_Focus = Pic_CrWeb_Icon
+		End Select
+	End Sub
+
+	Private Sub Lbl_CrWeb_Titel_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lbl_CrWeb_Titel.MouseHover, Tx_CrWeb_Titel.MouseHover, Tx_CrWeb_Titel.GotFocus
+		StBarP1.Text = Funktionen.ResString("9785", Select_Language)
+	End Sub
+
+	Private Sub Cb_CrWeb_Skins_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cb_CrWeb_Skins.MouseHover, Cb_CrWeb_Skins.GotFocus
+		StBarP1.Text = Funktionen.ResString("9784", Select_Language)
+	End Sub
+
+	Private Sub Xp_1_Create_WebHelp_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Xp_1_Create_WebHelp.MouseHover, Xp_2_Create_WebHelp.MouseHover
+		StBarP1.Text = ""
 	End Sub
 
 #End Region
@@ -643,6 +647,63 @@ L0:
 		Btn_eBook_Web.Enabled = False
 		TrvProject.Enabled = True
 		TrvInhalt.Enabled = True
+
+	End Sub
+
+#End Region
+
+#Region " Open / Close "
+
+	Private Sub Help_Create_Open()
+
+		Xp_1_Create_WebHelp.Size = New System.Drawing.Size(657, 734)
+		Xp_1_Create_WebHelp.Location = New System.Drawing.Point(2, 2)
+		Xp_1_Create_WebHelp.Visible = True
+		Xp_1_Create_WebHelp.Refresh()
+
+		Project_Activ_Page = "Xp_1_Create_WebHelp"
+
+	End Sub
+
+	Private Sub Help_Create_Close()
+
+		Xp_1_Create_WebHelp.Visible = False
+		Xp_1_Create_WebHelp.Size = New System.Drawing.Size(10, 10)
+		Xp_1_Create_WebHelp.Location = New System.Drawing.Point(408, 512)
+		Xp_1_Create_WebHelp.Refresh()
+
+		Project_Activ_Page = ""
+
+	End Sub
+
+	Private Sub Help_Create_Language()
+
+		Xp_1_Create_WebHelp.HeaderText = ResString("9788", Select_Language)
+		Xp_2_Create_WebHelp.HeaderText = ResString("9789", Select_Language)
+
+		Lbl_CrWeb_Titel.Text = ResString("9790", Select_Language)
+		ToolTip.SetToolTip(Lbl_CrWeb_Titel, ResString("9785", Select_Language))
+		Lbl_CrWeb_Skins.Text = ResString("9791", Select_Language)
+		ToolTip.SetToolTip(Lbl_CrWeb_Skins, ResString("9784", Select_Language))
+		Lbl_CrWeb_Icon.Text = ResString("9792", Select_Language)
+		ToolTip.SetToolTip(Lbl_CrWeb_Icon, ResString("9787", Select_Language))
+		Lbl_CrWeb_IconClose.Text = ResString("9793", Select_Language)
+		ToolTip.SetToolTip(Lbl_CrWeb_IconClose, ResString("9787", Select_Language))
+		Lbl_CrWeb_IconOpen.Text = ResString("9794", Select_Language)
+		ToolTip.SetToolTip(Lbl_CrWeb_IconOpen, ResString("9787", Select_Language))
+		Lbl_CrWeb_Logo.Text = ResString("9795", Select_Language)
+		ToolTip.SetToolTip(Lbl_CrWeb_Logo, ResString("9787", Select_Language))
+		Lbl_CrWeb_Logo_Link.Text = ResString("9796", Select_Language)
+		ToolTip.SetToolTip(Lbl_CrWeb_Logo_Link, ResString("9803", Select_Language))
+		Lbl_CrWeb_Start_Page.Text = ResString("9802", Select_Language)
+		ToolTip.SetToolTip(Lbl_CrWeb_Start_Page, ResString("9805", Select_Language))
+
+		Btn_CrWeb_View.Text = ResString("9804", Select_Language)
+		ToolTip.SetToolTip(Btn_CrWeb_View, ResString("9799", Select_Language))
+		Btn_CrWeb_Create.Text = ResString("9806", Select_Language)
+		ToolTip.SetToolTip(Btn_CrWeb_Create, ResString("9798", Select_Language))
+		Btn_CrWeb_Abort.Text = ResString("9786", Select_Language)
+		ToolTip.SetToolTip(Btn_CrWeb_Abort, ResString("9797", Select_Language))
 
 	End Sub
 

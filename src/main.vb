@@ -210,6 +210,10 @@ Module main
     Public cWebHtmlPicTo As String
     Public chelpeBookInstall As String
     Public WebSkin As Integer
+    ''' <summary>
+    ''' The page style sheet, copied from the templates and linked by every page.
+    ''' </summary>
+    Public cCssName As String = "quickhelp.css"
     Public vAktPfadPic As String
     Public Aktuel_Style
 
@@ -229,7 +233,7 @@ Module main
     ''' single-threaded apartment for clipboard, drag and drop and common dialogs.
     ''' </summary>
     <System.STAThreadAttribute()> _
-    Sub o()
+    Sub Main()
 
         ptcResource = [Assembly].GetAssembly(GetType(FrmAuthor))
         ' Must run before any window handle is created, or controls keep the classic look.

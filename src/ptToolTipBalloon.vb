@@ -3,8 +3,8 @@ Imports System.Runtime.InteropServices   ' COM Interop
 
 ''' <summary>
 ''' Restyles a Windows Forms ToolTip as a coloured balloon by sending Win32 messages to its native
-''' window. The window is read from the private "window" field; if GetField finds no such field it
-''' returns Nothing and GetValue throws.
+''' window. The window is read from the private "window" field; where the ToolTip has no such field
+''' the tip keeps its plain look.
 ''' </summary>
 Public Class ptToolTipBalloon
     ' ####################################################################################
@@ -45,10 +45,12 @@ Public Class ptToolTipBalloon
         Dim tipwin As NativeWindow
 
         ' The NativeWindow is not accessible directly, so it is read via Reflection.
-        tipwin = CType(GetType(ToolTip). _
+        Dim windowField As FieldInfo = GetType(ToolTip). _
             GetField("window", BindingFlags.Instance Or _
-            BindingFlags.NonPublic). _
-            GetValue(tip), NativeWindow)
+            BindingFlags.NonPublic)
+        ' Mono's ToolTip has no such field and no user32: the balloon look is Windows-only.
+        If windowField Is Nothing Then Exit Sub
+        tipwin = CType(windowField.GetValue(tip), NativeWindow)
 
         ' Add the balloon style.
         style = Win32.GetWindowLong(tipwin.Handle(), GWL_STYLE)
