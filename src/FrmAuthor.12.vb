@@ -54,7 +54,7 @@ Partial Public Class FrmAuthor
         End If
         'Telefonnummer
         If Trim(TxProjec_CompanySupportPhone.Text) = "" Then
-            XpMsgInfo(ResString("9778", Select_Language), "")
+            XpMsgInfo(ResString("9777", Select_Language), "")
             TxProjec_CompanySupportPhone.Focus()
             Exit Sub
         End If

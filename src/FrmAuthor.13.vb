@@ -147,10 +147,9 @@ Partial Public Class FrmAuthor
                             Pic_Link_1.Tag = ""
                         End If
 
-                    ' Keys pro09, pro11, pro13, pro15 and pro17 to pro20 only fill their text
-                    ' boxes and set no vPro variable.
                     Case "pro09"
                         TxLink_2.Text = subResult
+                        vPro_9 = subResult
 
                     Case "pro10"
                         If subResult <> "0" Then
@@ -168,6 +167,7 @@ Partial Public Class FrmAuthor
 
                     Case "pro11"
                         TxLink_3.Text = subResult
+                        vPro_11 = subResult
 
                     Case "pro12"
                         If subResult <> "0" Then
@@ -185,6 +185,7 @@ Partial Public Class FrmAuthor
 
                     Case "pro13"
                         TxDesc_Group_2.Text = subResult
+                        vPro_13 = subResult
 
                     Case "pro14"
                         If subResult <> "0" Then
@@ -202,6 +203,7 @@ Partial Public Class FrmAuthor
 
                     Case "pro15"
                         TxDesc_Headline.Text = subResult
+                        vPro_15 = subResult
 
                     Case "pro16"
                         If subResult <> "0" Then
@@ -219,15 +221,19 @@ Partial Public Class FrmAuthor
 
                     Case "pro17"
                         TxFirst_Side.Text = subResult
+                        vPro_17 = subResult
 
                     Case "pro18"
                         TxSide_Link_1.Text = subResult
+                        vPro_18 = subResult
 
                     Case "pro19"
                         TxSide_Link_2.Text = subResult
+                        vPro_19 = subResult
 
                     Case "pro20"
                         TxSide_Link_3.Text = subResult
+                        vPro_20 = subResult
 
                     Case "pro21"
                         TxProjec_CompanyName.Text = subResult

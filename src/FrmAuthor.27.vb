@@ -64,9 +64,9 @@ Partial Public Class FrmAuthor
             Case "XP Blue"
                 'Skin auswählen
                 NewSkinFolder = ProjectWebDesignVorlagenPfad & "skin_1\"
-                ' The capitalised folder name passed on differs from the lowercase path used for
-                ' default images. Both must refer to the same skin when this branch is changed.
-                MySkinFolder = "Skin_1"
+                ' The folder name passed on and the path used for default images must refer to
+                ' the same skin when this branch is changed.
+                MySkinFolder = "skin_1"
                 'Title angeben - addiert wird Current Page
                 If Trim$(Tx_CrWeb_Titel.Text) <> "" Then
                     ' The title is passed exactly as typed, with any leading or trailing spaces
@@ -225,7 +225,7 @@ Partial Public Class FrmAuthor
             Case "Green"
                 'Skin auswählen
                 NewSkinFolder = ProjectWebDesignVorlagenPfad & "skin_2\"
-                MySkinFolder = "Skin_2"
+                MySkinFolder = "skin_2"
                 'Title angeben - addiert wird Current Page
                 If Trim$(Tx_CrWeb_Titel.Text) <> "" Then
                     myTitle = Tx_CrWeb_Titel.Text
@@ -352,7 +352,7 @@ Partial Public Class FrmAuthor
             Case "Gray Blue"
                 'Skin auswählen
                 NewSkinFolder = ProjectWebDesignVorlagenPfad & "skin_3\"
-                MySkinFolder = "Skin_3"
+                MySkinFolder = "skin_3"
 
                 'Title angeben - addiert wird Current Page
                 If Trim$(Tx_CrWeb_Titel.Text) <> "" Then
@@ -480,7 +480,7 @@ Partial Public Class FrmAuthor
             Case "Silver"
                 'Skin auswählen
                 NewSkinFolder = ProjectWebDesignVorlagenPfad & "skin_4\"
-                MySkinFolder = "Skin_4"
+                MySkinFolder = "skin_4"
 
                 'Title angeben - addiert wird Current Page
                 If Trim$(Tx_CrWeb_Titel.Text) <> "" Then
@@ -609,7 +609,7 @@ Partial Public Class FrmAuthor
             Case "Black Gray"
                 'Skin auswählen
                 NewSkinFolder = ProjectWebDesignVorlagenPfad & "skin_5\"
-                MySkinFolder = "Skin_5"
+                MySkinFolder = "skin_5"
 
                 'Title angeben - addiert wird Current Page
                 If Trim$(Tx_CrWeb_Titel.Text) <> "" Then
@@ -739,7 +739,7 @@ Partial Public Class FrmAuthor
             Case "Tree White Blue"
                 'Skin auswählen
                 NewSkinFolder = ProjectWebDesignVorlagenPfad & "skin_6\"
-                MySkinFolder = "Skin_6"
+                MySkinFolder = "skin_6"
 
                 'Title angeben - addiert wird Current Page
                 If Trim$(Tx_CrWeb_Titel.Text) <> "" Then
@@ -870,7 +870,7 @@ Partial Public Class FrmAuthor
             Case "Tree Yellow Blue"
                 'Skin auswählen
                 NewSkinFolder = ProjectWebDesignVorlagenPfad & "skin_7\"
-                MySkinFolder = "Skin_7"
+                MySkinFolder = "skin_7"
 
                 'Title angeben - addiert wird Current Page
                 If Trim$(Tx_CrWeb_Titel.Text) <> "" Then
@@ -997,7 +997,7 @@ Partial Public Class FrmAuthor
             Case "Tree Green"
                 'Skin auswählen
                 NewSkinFolder = ProjectWebDesignVorlagenPfad & "skin_8\"
-                MySkinFolder = "Skin_8"
+                MySkinFolder = "skin_8"
 
                 'Title angeben - addiert wird Current Page
                 If Trim$(Tx_CrWeb_Titel.Text) <> "" Then
@@ -1124,7 +1124,7 @@ Partial Public Class FrmAuthor
             Case "Tree Black Gray"
                 'Skin auswählen
                 NewSkinFolder = ProjectWebDesignVorlagenPfad & "skin_9\"
-                MySkinFolder = "Skin_9"
+                MySkinFolder = "skin_9"
 
                 'Title angeben - addiert wird Current Page
                 If Trim$(Tx_CrWeb_Titel.Text) <> "" Then
@@ -1251,7 +1251,7 @@ Partial Public Class FrmAuthor
             Case "Tree Gray Blue"
                 'Skin auswählen
                 NewSkinFolder = ProjectWebDesignVorlagenPfad & "skin_10\"
-                MySkinFolder = "Skin_10"
+                MySkinFolder = "skin_10"
 
                 'Title angeben - addiert wird Current Page
                 If Trim$(Tx_CrWeb_Titel.Text) <> "" Then
@@ -1378,7 +1378,7 @@ Partial Public Class FrmAuthor
             Case "Tree Silver"
                 'Skin auswählen
                 NewSkinFolder = ProjectWebDesignVorlagenPfad & "skin_11\"
-                MySkinFolder = "Skin_11"
+                MySkinFolder = "skin_11"
 
                 'Title angeben - addiert wird Current Page
                 If Trim$(Tx_CrWeb_Titel.Text) <> "" Then
@@ -1505,7 +1505,7 @@ Partial Public Class FrmAuthor
             Case "Tree Steel Blue"
                 'Skin auswählen
                 NewSkinFolder = ProjectWebDesignVorlagenPfad & "skin_12\"
-                MySkinFolder = "Skin_12"
+                MySkinFolder = "skin_12"
 
                 'Title angeben - addiert wird Current Page
                 If Trim$(Tx_CrWeb_Titel.Text) <> "" Then
@@ -1634,7 +1634,7 @@ Partial Public Class FrmAuthor
             Case "Tree Titan"
                 'Skin auswählen
                 NewSkinFolder = ProjectWebDesignVorlagenPfad & "skin_13\"
-                MySkinFolder = "Skin_13"
+                MySkinFolder = "skin_13"
 
                 'Title angeben - addiert wird Current Page
                 If Trim$(Tx_CrWeb_Titel.Text) <> "" Then

@@ -16,6 +16,7 @@ Public Class Harness
     Private started As Boolean
     Private settingsDone As Boolean
     Private done As New ManualResetEventSlim
+    Private seen As New HashSet(Of Form)
     ''' <summary>What the user does in the trial dialog; by default: continue the trial.</summary>
     Public Settings As Action(Of FrmSkinSettings) = Sub(s)
                                                          s.RD_Skin_Select_3.Checked = True
@@ -96,6 +97,9 @@ Public Class Harness
     Private Sub Drive(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Visible Then Continue For
+            ' Load calls Application.DoEvents, so a form can be visible while its Load still runs:
+            ' it is driven from the next tick on.
+            If seen.Add(f) Then Continue For
             If TypeOf f Is FrmSkinSettings AndAlso Not settingsDone Then
                 settingsDone = True
                 Try
