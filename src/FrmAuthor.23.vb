@@ -289,10 +289,8 @@ Help_2_Add_HGroup_Error:
 		' and the function returns False.
 		TableNo = CInt(Mid(TableSelect, 3, 2))
 		DL_Len = Len(CStr(TableNo))
-		' These mode values mean table-text rows (3) and hyperlink rows (6) here. They differ from
-		' the meanings of the same values in Help_2_Add_HGroup.
 		Select Case cHelpModus
-			Case 3 ' Table Row
+			Case 2 ' Table Row
 				If Trim(Tx_Help_2_Table_Row.Text) = "" Then
 					Call XpMsgInfo(ResString("978", Select_Language), "")
 					Tx_Help_2_Table_Row.Focus()

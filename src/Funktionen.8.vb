@@ -469,18 +469,18 @@ Partial Module Funktionen
                     cFourthParameter = Mid(strLine, nIndex) 'catch forthparameter
 
                     ' The ".gif" test ignores case because of vbTextCompare and matches anywhere
-                    ' in the second field. The whole second field is then used as the file name
+                    ' in the first (icon) field. The whole first field is then used as the file name
                     ' under both picture folders.
-                    nGraficExist = InStr(1, cSecondParameter, cGifExtension, vbTextCompare) 'find ".gif" in cell definitions
+                    nGraficExist = InStr(1, cFirstParrameter, cGifExtension, vbTextCompare) 'find ".gif" in cell definitions
                     If nGraficExist > 0 Then                                          'test included ".gif" in text
 
                         cSourceFile = main.ProjectHtmlGif
-                        cSourceFile = cSourceFile + cSecondParameter
+                        cSourceFile = cSourceFile + cFirstParrameter
 
                         ' cTableSource is reused for the image target path. The .tbl file is
                         ' already open, so the reader is unaffected.
                         cTableSource = main.ProjectPfadSidePic
-                        cTableSource = cTableSource + cSecondParameter
+                        cTableSource = cTableSource + cFirstParrameter
 
                         ' An image already in the page picture folder is never replaced, because
                         ' the copy only runs when the target is missing. A missing source image
@@ -551,14 +551,14 @@ Partial Module Funktionen
                     nIndexTemp = nIndexTemp - nIndex
                     cFourthParameter = Mid(strLine, nIndex)                             'catch forthparameter
 
-                    nGraficExist = InStr(1, cSecondParameter, cGifExtension, vbTextCompare) 'find ".gif" in cell definitions
+                    nGraficExist = InStr(1, cFirstParrameter, cGifExtension, vbTextCompare) 'find ".gif" in cell definitions
                     If nGraficExist > 0 Then                                          'test included ".gif" in text
 
                         cSourceFile = main.ProjectHtmlGif
-                        cSourceFile = cSourceFile + cSecondParameter
+                        cSourceFile = cSourceFile + cFirstParrameter
 
                         cTableSource = main.ProjectPfadSidePic
-                        cTableSource = cTableSource + cSecondParameter
+                        cTableSource = cTableSource + cFirstParrameter
 
                         If File.Exists(cSourceFile) = True Then       'test existenz of GuidHTML file
                             If File.Exists(cTableSource) = False Then 'test existens of target help file

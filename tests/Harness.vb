@@ -138,8 +138,23 @@ Public Class Harness
     ''' </summary>
     Public Shared Sub Isolated(ByVal body As CrossAppDomainDelegate)
         Dim setup As New AppDomainSetup With {.ApplicationBase = Path.GetDirectoryName(GetType(Harness).Assembly.Location)}
-        AppDomain.CreateDomain("run" & Guid.NewGuid().ToString("N"), Nothing, setup).DoCallBack(body)
+        Dim domain As AppDomain = AppDomain.CreateDomain("run" & Guid.NewGuid().ToString("N"), Nothing, setup)
+        domain.DoCallBack(AddressOf New Runner With {.Body = body}.Run)
+        If domain.GetData("failure") IsNot Nothing Then Throw New Xunit.Sdk.XunitException(domain.GetData("failure"))
     End Sub
+
+    ''' <summary>Carries a failure out of the test's domain as text.</summary>
+    <Serializable>
+    Private Class Runner
+        Public Body As CrossAppDomainDelegate
+        Public Sub Run()
+            Try
+                Body()
+            Catch ex As Exception
+                AppDomain.CurrentDomain.SetData("failure", ex.ToString())
+            End Try
+        End Sub
+    End Class
 
     ''' <summary>Calls a private member of a form, as its own event would.</summary>
     Public Shared Function Invoke(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object

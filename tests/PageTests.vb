@@ -1,0 +1,90 @@
+Public Class PageTests
+    Shared Function Msg(ByVal key As String) As String
+        Return ResString(key, Select_Language)
+    End Function
+
+    ''' <summary>Runs a test body in a fresh program start, with an unused trial.</summary>
+    Shared Sub Run(ByVal body As CrossAppDomainDelegate)
+        For Each key As String In {"RedMond", "PosXWin", "PosXPanel"}
+            Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(key, False)
+        Next
+        Harness.Isolated(body)
+    End Sub
+
+    Shared Sub OpenProject(ByVal f As FrmAuthor)
+        f.TrvProject.SelectedNode = f.TrvProject.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "quickhelp")
+        f.MnuCon_ProjectOpen.PerformClick()
+    End Sub
+
+    ''' <summary>Runs the user's steps on an opened project and closes it again, so that the program can end.</summary>
+    Shared Sub InProject(ByVal f As FrmAuthor, ByVal steps As Action)
+        OpenProject(f)
+        Try
+            steps()
+        Finally
+            Harness.Invoke(f, "SelectProjectClose")
+        End Try
+    End Sub
+
+    Shared Function Contents(ByVal h As Harness) As String
+        Return File.ReadAllText(Path.Combine(h.Folder, "project/quickhelp/contents/contents.dat"))
+    End Function
+
+    ''' <summary>J8: chapter and section are added (empty text 9586/9587, no chapter 9588), Create writes contents.dat and reloads the tree.</summary>
+    <Fact>
+    Public Sub TableOfContentsIsEdited()
+        Run(AddressOf Toc)
+    End Sub
+
+    Shared Sub Toc()
+        Dim h As New Harness
+        Dim chapters As Integer
+        Dim expected As New List(Of String)
+        h.Start(Sub(f) InProject(f, Sub()
+                    f.MnuCon_Edit.PerformClick()
+                    f.BtnVzHGroup.PerformClick()
+                    f.BtnVzSave.PerformClick()
+                    f.TxtGroupText.Text = "Kapitel"
+                    f.BtnVzSave.PerformClick()
+                    f.BtnVzUGroup.PerformClick()
+                    f.BtnVzSave.PerformClick()
+                    f.TxtGroupText.Text = "Abschnitt"
+                    f.CbBoxSelect.Text = "Select"
+                    f.BtnVzSave.PerformClick()
+                    f.CbBoxSelect.Text = "02.00.000 Kapitel"
+                    f.BtnVzSave.PerformClick()
+                    f.BtnVzCreate.PerformClick()
+                    chapters = f.TrvInhalt.Nodes.Count
+                    expected.AddRange({Msg("9586"), Msg("9587"), Msg("9588")})
+                                   End Sub))
+        Assert.Equal(expected, h.Shown.Where(Function(s) expected.Contains(s)).ToList())
+        Assert.Contains("02.00.000" & ChrW(8226) & "Kapitel", Contents(h))
+        Assert.Contains("02.01.000" & ChrW(8226) & "Abschnitt", Contents(h))
+        Assert.Equal(2, chapters)
+    End Sub
+
+    ''' <summary>J9: a text page is saved (chapter missing: 9601) into ini\3.dat and contents.dat.</summary>
+    <Fact>
+    Public Sub TextPageIsSaved()
+        Run(AddressOf TextPage)
+    End Sub
+
+    Shared Sub TextPage()
+        Dim h As New Harness
+        Dim refusal As String = ""
+        h.Start(Sub(f) InProject(f, Sub()
+                    f.Mnu_Layout_Help_1.PerformClick()
+                    f.Btn_Uebernehmen.PerformClick()
+                    f.Cb_Help_1_Kapitel_Select.Text = "Select"
+                    f.Tx_Help_1_Text.Text = "Hallo Welt"
+                    f.Btn_Save.PerformClick()
+                    refusal = Msg("9601")
+                    f.Cb_Help_1_Kapitel_Select.SelectedIndex = f.Cb_Help_1_Kapitel_Select.FindString("01.00")
+                    f.Btn_Save.PerformClick()
+                                   End Sub))
+        Dim ini As String = Path.Combine(h.Folder, "project/quickhelp/contents/")
+        Assert.Contains(refusal, h.Shown)
+        Assert.Contains("Hallo Welt", File.ReadAllText(ini & "ini/3.dat"))
+        Assert.Contains("01.00.003", Contents(h))
+    End Sub
+End Class
