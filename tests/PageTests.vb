@@ -87,4 +87,36 @@ Public Class PageTests
         Assert.Contains("Hallo Welt", File.ReadAllText(ini & "ini/3.dat"))
         Assert.Contains("01.00.003", Contents(h))
     End Sub
+
+    ''' <summary>J11: a table page's rows, written by CreateTblFile, come back through Help_2_TblLoad with the table list.</summary>
+    <Fact>
+    Public Sub TablePageRowsReload()
+        Run(AddressOf TableRows)
+    End Sub
+
+    Shared Sub TableRows()
+        Dim h As New Harness
+        Dim before, after As String
+        Dim tables As Integer
+        h.Start(Sub(f) InProject(f, Sub()
+                    Dim sep As String = Chr(149)
+                    Dim table As TreeNode = f.Trv_Help_2.Nodes.Add("T.01.00 Name | Value")
+                    table.Tag = "T.01.00" & sep & "Name" & sep & "Value"
+                    table.Nodes.Add("R.01.01 a | first" & vbCrLf & "line").Tag = "R.01.01" & sep & "a" & sep & "first" & vbCrLf & "line"
+                    table.Nodes.Add("R.01.02 b | second").Tag = "R.01.02" & sep & "b" & sep & "second"
+                    f.Trv_Help_2.Nodes.Add("L.02.00 Text | block").Tag = "L.02.00" & sep & "Text" & sep & "block"
+                    before = Dump(f.Trv_Help_2.Nodes)
+                    Assert.True(Harness.Invoke(f, "CreateTblFile", "7"))
+                    f.Trv_Help_2.Nodes.Clear()
+                    Harness.Invoke(f, "Help_2_TblLoad", "7")
+                    after = Dump(f.Trv_Help_2.Nodes)
+                    tables = f.Cb_Help_2_Table_Select.Items.Count
+                                   End Sub))
+        Assert.Equal(before, after)
+        Assert.Equal(1, tables)
+    End Sub
+
+    Shared Function Dump(ByVal nodes As TreeNodeCollection) As String
+        Return String.Join("/", nodes.Cast(Of TreeNode)().Select(Function(n) n.Text & "=" & CStr(n.Tag) & "{" & Dump(n.Nodes) & "}"))
+    End Function
 End Class
