@@ -119,4 +119,25 @@ Public Class PageTests
     Shared Function Dump(ByVal nodes As TreeNodeCollection) As String
         Return String.Join("/", nodes.Cast(Of TreeNode)().Select(Function(n) n.Text & "=" & CStr(n.Tag) & "{" & Dump(n.Nodes) & "}"))
     End Function
+
+    ''' <summary>J14: removing the page number of a contents entry asks (9617), rewrites contents.dat and says so (9616).</summary>
+    <Fact>
+    Public Sub PageNumberIsRemoved()
+        Run(AddressOf RemovePageNumber)
+    End Sub
+
+    Shared Sub RemovePageNumber()
+        Dim h As New Harness
+        Dim expected As New List(Of String)
+        h.Start(Sub(f) InProject(f, Sub()
+                    For Each n As TreeNode In f.TrvInhalt.Nodes(0).Nodes
+                        f.TrvInhalt.SelectedNode = n
+                    Next
+                    f.MnuCon_SideDel.PerformClick()
+                    expected.AddRange({Msg("9617"), Msg("9616")})
+                                   End Sub))
+        Assert.Equal(expected, h.Shown.Where(Function(s) expected.Contains(s)).ToList())
+        Assert.Contains("01.01.000", Contents(h))
+        Assert.DoesNotContain("01.01.002", Contents(h))
+    End Sub
 End Class
