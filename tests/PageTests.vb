@@ -140,4 +140,29 @@ Public Class PageTests
         Assert.Contains("01.01.000", Contents(h))
         Assert.DoesNotContain("01.01.002", Contents(h))
     End Sub
+
+    ''' <summary>J13: deleting the open page is refused in trial mode (1100/1101) and contents.dat keeps it.</summary>
+    <Fact>
+    Public Sub PageDeleteRefusedInTrial()
+        Run(AddressOf DeletePage)
+    End Sub
+
+    Shared Sub DeletePage()
+        Dim h As New Harness
+        Dim refusal As String = ""
+        Dim enabled As Boolean
+        h.Start(Sub(f) InProject(f, Sub()
+                    For Each n As TreeNode In f.TrvInhalt.Nodes(0).Nodes
+                        f.TrvInhalt.SelectedNode = n
+                    Next
+                    f.MnuCon_Side.PerformClick()
+                    enabled = f.Btn_Delete.Enabled
+                    f.Btn_Delete.PerformClick()
+                    refusal = Msg("1100") & vbLf & vbCr & vbLf & vbCr & Msg("1101")
+                    f.Btn_Cancel.PerformClick()
+                                   End Sub))
+        Assert.True(enabled)
+        Assert.Contains(refusal, h.Shown)
+        Assert.Contains("01.01.002", Contents(h))
+    End Sub
 End Class
