@@ -109,7 +109,7 @@ Public Class MenuTests
         Assert.Equal(GetType(FrmAuthor).Assembly.GetName().Version.ToString(), version)
     End Sub
 
-    ''' <summary>Exit: refused with 9760 while a project is open; No (menu and close box) stays; Yes ends.</summary>
+    ''' <summary>Exit: refused with 9779 while project data is edited and with 9760 while a project is open; No (menu and close box) stays; Yes ends.</summary>
     <Fact>
     Public Sub ExitAsksAndIsRefusedWithOpenProject()
         Harness.Isolated(AddressOf ExitProgram)
@@ -117,12 +117,17 @@ Public Class MenuTests
 
     Shared Sub ExitProgram()
         Dim h As New Harness
-        Dim refused As String = "", question As String = ""
+        Dim refused As String = "", question As String = "", editing As String = ""
         Dim stayedOpen, stayedMenu, stayedBox As Boolean
         h.Start(Sub(f)
                     refused = ResString("9760", Select_Language)
                     question = ResString("912", Select_Language)
+                    editing = ResString("9779", Select_Language)
                     f.TrvProject.SelectedNode = f.TrvProject.Nodes(0).Nodes(0)
+                    f.MnuCon_Projectproperty.PerformClick()
+                    f.Btn_Bearbeiten.PerformClick()
+                    f.Mnu_Exit.PerformClick()
+                    f.Btn_Cancel.PerformClick()
                     f.MnuCon_ProjectOpen.PerformClick()
                     f.Mnu_Exit.PerformClick()
                     stayedOpen = f.Visible
@@ -136,7 +141,8 @@ Public Class MenuTests
                 End Sub)
         Dim asked As List(Of String) = h.Shown.Where(Function(s) s <> "FrmHoly").ToList()
         Assert.True(stayedOpen And stayedMenu And stayedBox)
-        Assert.Equal(refused, asked(0))
+        Assert.Equal(editing, asked(0))
+        Assert.Contains(refused, asked)
         Assert.Equal(3, asked.Where(Function(s) s.StartsWith(question)).Count())
     End Sub
 
