@@ -165,4 +165,32 @@ Public Class PageTests
         Assert.Contains(refusal, h.Shown)
         Assert.Contains("01.01.002", Contents(h))
     End Sub
+
+    ''' <summary>J10: on a table page a table and a row under it are added; the row keeps its texts.</summary>
+    <Fact>
+    Public Sub TableRowKeepsItsText()
+        Run(AddressOf TableRow)
+    End Sub
+
+    Shared Sub TableRow()
+        Dim h As New Harness
+        Dim rows As String = ""
+        h.Start(Sub(f) InProject(f, Sub()
+                    f.Mnu_Layout_Help_2.PerformClick()
+                    f.Btn_Uebernehmen.PerformClick()
+                    f.Btn_Help_2_Table.PerformClick()
+                    f.Tx_Help_2_Table_Titel_1.Text = "Name"
+                    f.Tx_Help_2_Table_Titel_2.Text = "Value"
+                    f.Btn_Help_2_Save.PerformClick()
+                    f.Trv_Help_2.SelectedNode = f.Trv_Help_2.Nodes(0)
+                    f.Btn_Help_2_Row.PerformClick()
+                    f.Cb_Help_2_Table_Select.Text = "T.01.00"
+                    f.Tx_Help_2_Table_Row.Text = "a"
+                    f.Tx_Help_2_Text.Text = "first"
+                    f.Btn_Help_2_Save.PerformClick()
+                    rows = String.Join("/", f.Trv_Help_2.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) CStr(n.Tag)))
+                    f.Btn_Cancel.PerformClick()
+                                   End Sub))
+        Assert.Equal("R.01.01" & Chr(149) & "a" & Chr(149) & "first", rows)
+    End Sub
 End Class
