@@ -166,9 +166,9 @@ Public Class PageTests
         Assert.Contains("01.01.002", Contents(h))
     End Sub
 
-    ''' <summary>J10: on a table page a table and a row under it are added; the row keeps its texts.</summary>
+    ''' <summary>J10/J12: a table and a row under it are added to a table page, which is saved with its .tbl and built as HTML with the row's texts.</summary>
     <Fact>
-    Public Sub TableRowKeepsItsText()
+    Public Sub TablePageIsSavedAndBuilt()
         Run(AddressOf TableRow)
     End Sub
 
@@ -189,8 +189,13 @@ Public Class PageTests
                     f.Tx_Help_2_Text.Text = "first"
                     f.Btn_Help_2_Save.PerformClick()
                     rows = String.Join("/", f.Trv_Help_2.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) CStr(n.Tag)))
-                    f.Btn_Cancel.PerformClick()
+                    f.Cb_Help_2_Kapitel_Select.SelectedIndex = f.Cb_Help_2_Kapitel_Select.FindString("01.00")
+                    f.Btn_Save.PerformClick()
+                    f.Btn_Create.PerformClick()
                                    End Sub))
         Assert.Equal("R.01.01" & Chr(149) & "a" & Chr(149) & "first", rows)
+        Dim side As String = Path.Combine(h.Folder, "project/quickhelp/contents/")
+        Assert.Contains("first", File.ReadAllText(side & "ini/3.tbl"))
+        Assert.Contains("first", File.ReadAllText(side & "side/3.html"))
     End Sub
 End Class
