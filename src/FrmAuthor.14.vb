@@ -185,13 +185,11 @@ Partial Public Class FrmAuthor
                                     SaveLayout_18()
                                     ProjectDatChange = False
                                     LayoutDatChange = False
-                                    Layout_Edit = -1
                                     ClearToVari()
                                 Case 19
                                     SaveLayout_19()
                                     ProjectDatChange = False
                                     LayoutDatChange = False
-                                    Layout_Edit = -1
                                     ClearToVari()
                             End Select
                     End Select
@@ -753,7 +751,7 @@ ErrorDat:
         If File.Exists(sPfad) = True Then
 
             ' A Bitmap created from a file keeps that file locked as long as the bitmap is alive.
-            Dim pic As New Bitmap(sPfad)
+            Dim pic As New Bitmap(File.OpenRead(sPfad))
 
             ' Sizes 16 are centered and 32 and 48 stretched. Any other size is stretched only when
             ' the image is wider than the box. A missing file leaves the current image unchanged.

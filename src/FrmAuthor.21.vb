@@ -318,7 +318,7 @@ Partial Public Class FrmAuthor
         Dim files() As String
         Dim positionLen As Integer
         Dim positionStr As Integer
-        Dim stripSlash As String = "\"
+        Dim stripSlash As String = Path.DirectorySeparatorChar
         Dim laenge As Integer
         Dim laengeGenommen As Integer
         Dim wertIndex As Integer
@@ -360,7 +360,7 @@ Partial Public Class FrmAuthor
                             ' A file that cannot be read as an image throws here. The catch then
                             ' ends the scan, and the items and images added before it stay in the
                             ' lists.
-                            gifpic = Image.FromFile(fileName)
+                            gifpic = Image.FromStream(File.OpenRead(fileName))
                             IconWeb.Images.Add(gifpic)
                             ' The item carries wertIndex - 1, the position its image just took in
                             ' IconWeb. With "None Icon" at position 0, a GIF's combo position is

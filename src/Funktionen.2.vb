@@ -130,7 +130,7 @@ Label1:
                                 ' whatever the extension. PicCopyToVz relies on this name when
                                 ' scMiniYes is set.
                                 SmallPic = NeuBild.GetThumbnailImage(sPicBreite, sPicHoehe, Nothing, Nothing)
-                                SmallPic.Save(Dateiname.DirectoryName & "\" & sSmallPicAlt & AktNeu, System.Drawing.Imaging.ImageFormat.Jpeg)
+                                SmallPic.Save(Path.Combine(Dateiname.DirectoryName, sSmallPicAlt & AktNeu), System.Drawing.Imaging.ImageFormat.Jpeg)
                                 sPic.SizeMode = PictureBoxSizeMode.CenterImage
                                 sPic.Image = SmallPic
                             End If
@@ -745,7 +745,7 @@ Label1:
         cBackPHoehen = ""
         If File.Exists(cPicPath) Then
             Dim NeuBild As System.Drawing.Bitmap
-            NeuBild = New Bitmap(cPicPath)
+            NeuBild = New Bitmap(File.OpenRead(cPicPath))
             PHre = NeuBild.Height
             PBre = NeuBild.Width
 
@@ -787,7 +787,7 @@ Label1:
         cBackPHoehen = ""
         If File.Exists(cPicPath) Then
             Dim NeuBild As System.Drawing.Bitmap
-            NeuBild = New Bitmap(cPicPath)
+            NeuBild = New Bitmap(File.OpenRead(cPicPath))
             PHre = NeuBild.Height
             PBre = NeuBild.Width
             If PBre > 0 And PHre > 0 Then

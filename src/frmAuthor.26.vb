@@ -248,27 +248,27 @@ Partial Public Class FrmAuthor
 				' If a skin folder lacks one of the files, only that picture is skipped and it
 				' keeps its old image. The other three still change.
 				If System.IO.File.Exists(skin_Path) Then
-					' Image.FromFile keeps the gif file open for as long as the image is in use,
+					' The image keeps the gif file open for as long as the image is in use,
 					' so the skin file stays held while it is shown here.
-					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_1\bookclosed.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_1\bookopen.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_1\quickhelp.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
@@ -276,25 +276,25 @@ Partial Public Class FrmAuthor
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_2\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_2\bookclosed.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_2\bookopen.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_2\quickhelp.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
@@ -302,25 +302,25 @@ Partial Public Class FrmAuthor
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_3\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_3\bookclosed.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_3\bookopen.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_3\quickhelp.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
@@ -328,25 +328,25 @@ Partial Public Class FrmAuthor
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_4\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_4\bookclosed.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_4\bookopen.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_4\quickhelp.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
@@ -354,25 +354,25 @@ Partial Public Class FrmAuthor
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_5\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_5\bookclosed.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_5\bookopen.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_5\quickhelp.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
@@ -380,25 +380,25 @@ Partial Public Class FrmAuthor
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_6\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_6\bookclosed.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_6\bookopen.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_6\quickhelp.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
@@ -406,25 +406,25 @@ Partial Public Class FrmAuthor
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_7\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_7\bookclosed.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_7\bookopen.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_7\quickhelp.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
@@ -432,25 +432,25 @@ Partial Public Class FrmAuthor
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_8\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_8\bookclosed.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_8\bookopen.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_8\quickhelp.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
@@ -458,25 +458,25 @@ Partial Public Class FrmAuthor
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_9\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_9\bookclosed.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_9\bookopen.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_9\quickhelp.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
@@ -484,25 +484,25 @@ Partial Public Class FrmAuthor
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_10\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_10\bookclosed.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_10\bookopen.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_10\quickhelp.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
@@ -510,25 +510,25 @@ Partial Public Class FrmAuthor
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_11\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_11\bookclosed.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_11\bookopen.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_11\quickhelp.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
@@ -536,25 +536,25 @@ Partial Public Class FrmAuthor
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_12\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_12\bookclosed.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_12\bookopen.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_12\quickhelp.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
@@ -562,25 +562,25 @@ Partial Public Class FrmAuthor
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_13\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Icon.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Icon.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_13\bookclosed.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconClose.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconClose.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_13\bookopen.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_IconOpen.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_IconOpen.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_13\quickhelp.gif"
 				If System.IO.File.Exists(skin_Path) Then
-					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromFile(skin_Path)
+					Pic_CrWeb_Logo.Image = System.Drawing.Image.FromStream(File.OpenRead(skin_Path))
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 

@@ -9,6 +9,8 @@ Imports System.Threading
 Public Class Harness
     Public Shown As New List(Of String)
     Public Answers As New Queue(Of String)
+    ''' <summary>Files to choose, in order, in the file dialogs the program opens.</summary>
+    Public Picks As New Queue(Of String)
     Public Folder As String
     Public Author As FrmAuthor
     Private script As Action(Of FrmAuthor)
@@ -76,6 +78,7 @@ Public Class Harness
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Visible Then Continue For
+            If f.GetType().Name = "DialogForm" Then f.Tag = f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
             If TypeOf f Is FrmMsgInfo Then
                 Shown.Add(CType(f, FrmMsgInfo).MsgText.Text)
                 CType(f, FrmMsgInfo).BtnOk.PerformClick()
@@ -87,6 +90,10 @@ Public Class Harness
                 Dim q As FrmExit = f
                 Shown.Add(q.Lbl_1.Text)
                 If Next_Answer() = "No" Then q.Btn_No.PerformClick() Else q.Btn_Yes.PerformClick()
+            ElseIf TypeOf f.Tag Is FileDialog AndAlso Picks.Count > 0 Then
+                ' Types the file name into Windows Forms' own file dialog and presses Open.
+                CType(Field(f.Tag, "fileNameComboBox"), ComboBox).Text = Picks.Dequeue()
+                CType(Field(f.Tag, "openSaveButton"), Button).PerformClick()
             ElseIf TypeOf f Is FrmHoly Then
                 Shown.Add("FrmHoly")
                 f.Close()
@@ -155,6 +162,10 @@ Public Class Harness
             End Try
         End Sub
     End Class
+
+    Private Shared Function Field(ByVal dialog As Object, ByVal name As String) As Object
+        Return GetType(FileDialog).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog)
+    End Function
 
     ''' <summary>Calls a private member of a form, as its own event would.</summary>
     Public Shared Function Invoke(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object

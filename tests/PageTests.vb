@@ -63,7 +63,7 @@ Public Class PageTests
         Assert.Equal(2, chapters)
     End Sub
 
-    ''' <summary>J9: a text page is saved (chapter missing: 9601) into ini\3.dat and contents.dat.</summary>
+    ''' <summary>J9/J12: a text page with a screenshot is refused without chapter (9601) and without picture title (943), then saved into ini\3.dat, contents.dat and contno.dat with the picture and its thumbnail, and built as HTML.</summary>
     <Fact>
     Public Sub TextPageIsSaved()
         Run(AddressOf TextPage)
@@ -71,21 +71,32 @@ Public Class PageTests
 
     Shared Sub TextPage()
         Dim h As New Harness
-        Dim refusal As String = ""
+        Dim refusals As New List(Of String)
+        Directory.CreateDirectory(Path.Combine(h.Folder, "shots"))
+        Call New System.Drawing.Bitmap(60, 40).Save(Path.Combine(h.Folder, "shots/shot.png"))
+        h.Picks.Enqueue(Path.Combine(h.Folder, "shots/shot.png"))
         h.Start(Sub(f) InProject(f, Sub()
                     f.Mnu_Layout_Help_1.PerformClick()
                     f.Btn_Uebernehmen.PerformClick()
                     f.Cb_Help_1_Kapitel_Select.Text = "Select"
                     f.Tx_Help_1_Text.Text = "Hallo Welt"
                     f.Btn_Save.PerformClick()
-                    refusal = Msg("9601")
+                    Harness.Invoke(f, "Pic_Help_1_ScreenShot_Pic_MouseDown", f.Pic_Help_1_ScreenShot_Pic, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+                    f.Mnu_Layout_PicLoad.PerformClick()
                     f.Cb_Help_1_Kapitel_Select.SelectedIndex = f.Cb_Help_1_Kapitel_Select.FindString("01.00")
                     f.Btn_Save.PerformClick()
+                    f.Tx_Help_1_ScreeShot_Title.Text = "Bild"
+                    f.Btn_Save.PerformClick()
+                    f.Btn_Create.PerformClick()
+                    refusals.AddRange({Msg("9601"), Msg("943")})
                                    End Sub))
         Dim ini As String = Path.Combine(h.Folder, "project/quickhelp/contents/")
-        Assert.Contains(refusal, h.Shown)
+        Assert.Equal(refusals, h.Shown.Where(Function(s) refusals.Contains(s)).ToList())
         Assert.Contains("Hallo Welt", File.ReadAllText(ini & "ini/3.dat"))
         Assert.Contains("01.00.003", Contents(h))
+        Assert.Equal("3", File.ReadAllText(ini & "contno.dat").Trim())
+        Assert.True(File.Exists(ini & "side/pic/minishot.png"))
+        Assert.Contains("pic/shot.png", File.ReadAllText(ini & "side/3.html"))
     End Sub
 
     ''' <summary>J11: a table page's rows, written by CreateTblFile, come back through Help_2_TblLoad with the table list.</summary>

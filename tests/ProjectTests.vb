@@ -159,28 +159,41 @@ Public Class ProjectTests
         Assert.Contains("pro09" & Chr(149) & "Link 2", ini)
     End Sub
 
-    ''' <summary>Right-click the program icon, delete it, save: the picture is emptied and the ini stores "0".</summary>
+    ''' <summary>J6: right-click pictures and a side-link box: the program icon is deleted, an icon and a page are chosen in the file dialog; after Save the properties show them, the icon is copied to outfit and the ini stores "0" for the deleted one.</summary>
     <Fact>
-    Public Sub DeletedIconIsSavedAsNone()
-        Harness.Isolated(AddressOf DeleteIcon)
+    Public Sub IconsAndSideLinkAreChosen()
+        Harness.Isolated(AddressOf Icons)
     End Sub
 
-    Shared Sub DeleteIcon()
+    Shared Sub Icons()
         Dim h As New Harness
-        Dim before, after As Boolean
+        Dim p As String = Path.Combine(h.Folder, "project/QuickHelp-English/")
+        File.WriteAllText(p & "contents/side/9.html", "")
+        h.Picks.Enqueue(Path.Combine(h.Folder, "daten/vorlagen/quickhelp/info.gif"))
+        h.Picks.Enqueue(p & "contents/side/9.html")
+        Dim right As New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)
+        Dim before, after As String
         h.Start(Sub(f)
                     f.TrvProject.SelectedNode = Sample(f)
                     f.MnuCon_Projectproperty.PerformClick()
-                    before = CStr(f.PicPrg.Tag) = "prg.gif"
+                    before = (f.PicPrg.Image IsNot Nothing) & "|" & (f.Pic_Link_1.Image IsNot Nothing)
                     f.Btn_Bearbeiten.PerformClick()
-                    Harness.Invoke(f, "PicPrg_MouseDown", f.PicPrg, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+                    Harness.Invoke(f, "PicPrg_MouseDown", f.PicPrg, right)
                     f.MnuCon_Icon_Delete.PerformClick()
-                    after = f.PicPrg.Image IsNot Nothing OrElse CStr(f.PicPrg.Tag) <> ""
+                    Harness.Invoke(f, "Pic_Link_1_MouseDown", f.Pic_Link_1, right)
+                    f.MnuCon_Icon_Select.PerformClick()
+                    Harness.Invoke(f, "TxSide_Link_1_MouseDown", f.TxSide_Link_1, right)
+                    f.MnuCon_Side_Select.PerformClick()
                     f.Btn_Save.PerformClick()
+                    f.MnuCon_Projectproperty.PerformClick()
+                    after = (f.PicPrg.Image IsNot Nothing) & "|" & (f.Pic_Link_1.Image IsNot Nothing) & "|" & f.TxSide_Link_1.Text
                 End Sub)
-        Assert.True(before)
-        Assert.False(after)
-        Assert.Contains("pro04" & Chr(149) & "0", File.ReadAllLines(Path.Combine(h.Folder, "project\QuickHelp-English\QuickHelp-English.ini"), System.Text.Encoding.Default))
+        Assert.Equal("True|False", before)
+        Assert.Equal("False|True|9.html", after)
+        Assert.True(File.Exists(p & "outfit/info.gif"))
+        Dim ini As String() = File.ReadAllLines(p & "QuickHelp-English.ini", System.Text.Encoding.Default)
+        Assert.Contains("pro04" & Chr(149) & "0", ini)
+        Assert.Contains("pro08" & Chr(149) & "info.gif", ini)
     End Sub
 
     ''' <summary>Delete project in trial mode is refused with 1100/1101; the list stays as it was.</summary>
