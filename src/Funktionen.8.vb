@@ -75,6 +75,8 @@ Partial Module Funktionen
             cwidth = Mid(cRubrik, 11)
             cRubrik = cwidth
         End If
+        ' "Select" means no section was chosen; the chapter then heads the page, as in layout 1.
+        If Trim(cRubrik) = "Select" Then cRubrik = cKapitel
 
         cwidth = ""
         nCountTemp = 1

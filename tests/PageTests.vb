@@ -99,32 +99,30 @@ Public Class PageTests
         Assert.Contains("pic/shot.png", File.ReadAllText(ini & "side/3.html"))
     End Sub
 
-    ''' <summary>J11: a table page's rows, written by CreateTblFile, come back through Help_2_TblLoad with the table list.</summary>
+    ''' <summary>J11: the sample text page opens read-only with its text and picture; after Edit, Discard (9618) brings the text back and Cancel asks 9759.</summary>
     <Fact>
-    Public Sub TablePageRowsReload()
-        Run(AddressOf TableRows)
+    Public Sub TextPageIsOpenedAndDiscarded()
+        Run(AddressOf OpenPage)
     End Sub
 
-    Shared Sub TableRows()
+    Shared Sub OpenPage()
         Dim h As New Harness
-        Dim before, after As String
-        Dim tables As Integer
+        Dim opened, discarded As String
+        Dim expected As New List(Of String)
         h.Start(Sub(f) InProject(f, Sub()
-                    Dim sep As String = Chr(149)
-                    Dim table As TreeNode = f.Trv_Help_2.Nodes.Add("T.01.00 Name | Value")
-                    table.Tag = "T.01.00" & sep & "Name" & sep & "Value"
-                    table.Nodes.Add("R.01.01 a | first" & vbCrLf & "line").Tag = "R.01.01" & sep & "a" & sep & "first" & vbCrLf & "line"
-                    table.Nodes.Add("R.01.02 b | second").Tag = "R.01.02" & sep & "b" & sep & "second"
-                    f.Trv_Help_2.Nodes.Add("L.02.00 Text | block").Tag = "L.02.00" & sep & "Text" & sep & "block"
-                    before = Dump(f.Trv_Help_2.Nodes)
-                    Assert.True(Harness.Invoke(f, "CreateTblFile", "7"))
-                    f.Trv_Help_2.Nodes.Clear()
-                    Harness.Invoke(f, "Help_2_TblLoad", "7")
-                    after = Dump(f.Trv_Help_2.Nodes)
-                    tables = f.Cb_Help_2_Table_Select.Items.Count
+                    f.TrvInhalt.SelectedNode = f.TrvInhalt.Nodes(0).Nodes(0)
+                    f.MnuCon_Side.PerformClick()
+                    opened = f.Tx_Help_1_Text.Lines(0) & "|" & f.Tx_Help_1_Text.Enabled & "|" & (f.Pic_Help_1_ScreenShot_Pic.Image IsNot Nothing)
+                    f.Btn_Bearbeiten.PerformClick()
+                    f.Tx_Help_1_Text.Text = "changed"
+                    f.Btn_Verwerfen.PerformClick()
+                    discarded = f.Tx_Help_1_Text.Lines(0)
+                    f.Btn_Cancel.PerformClick()
+                    expected.AddRange({Msg("9618"), Msg("9759")})
                                    End Sub))
-        Assert.Equal(before, after)
-        Assert.Equal(1, tables)
+        Assert.Equal("Willkommen bei QuickHelp.|False|True", opened)
+        Assert.Equal("Willkommen bei QuickHelp.", discarded)
+        Assert.Equal(expected, h.Shown.Where(Function(s) expected.Contains(s)).ToList())
     End Sub
 
     Shared Function Dump(ByVal nodes As TreeNodeCollection) As String
@@ -177,36 +175,95 @@ Public Class PageTests
         Assert.Contains("01.01.002", Contents(h))
     End Sub
 
-    ''' <summary>J10/J12: a table and a row under it are added to a table page, which is saved with its .tbl and built as HTML with the row's texts.</summary>
+    ''' <summary>J10/J11/J12: a table page gets each kind of row; a row is edited, a delete is refused in trial mode (1100/1101); the page is saved with its .tbl, built as HTML with its icons and screenshot, and opened again with its rows.</summary>
     <Fact>
     Public Sub TablePageIsSavedAndBuilt()
-        Run(AddressOf TableRow)
+        Run(AddressOf TablePage)
     End Sub
 
-    Shared Sub TableRow()
+    Shared Sub TablePage()
         Dim h As New Harness
-        Dim rows As String = ""
+        Dim rows, reopened As String
+        Dim side As String = Path.Combine(h.Folder, "project/quickhelp/contents/")
+        File.WriteAllText(side & "side/2.html", "")
+        Call New System.Drawing.Bitmap(60, 40).Save(Path.Combine(h.Folder, "shot2.png"))
+        h.Picks.Enqueue(Path.Combine(h.Folder, "shot2.png"))
         h.Start(Sub(f) InProject(f, Sub()
+                    Dim add = Sub(button As TD.SandBar.ButtonItem, title As String, text As String)
+                                  button.PerformClick()
+                                  f.Tx_Help_2_Row_Titel.Text = title
+                                  f.Tx_Help_2_Text.Text = text
+                              End Sub
+                    Dim save As Action = AddressOf f.Btn_Help_2_Save.PerformClick
                     f.Mnu_Layout_Help_2.PerformClick()
                     f.Btn_Uebernehmen.PerformClick()
                     f.Btn_Help_2_Table.PerformClick()
                     f.Tx_Help_2_Table_Titel_1.Text = "Name"
                     f.Tx_Help_2_Table_Titel_2.Text = "Value"
-                    f.Btn_Help_2_Save.PerformClick()
-                    f.Trv_Help_2.SelectedNode = f.Trv_Help_2.Nodes(0)
-                    f.Btn_Help_2_Row.PerformClick()
-                    f.Cb_Help_2_Table_Select.Text = "T.01.00"
-                    f.Tx_Help_2_Table_Row.Text = "a"
-                    f.Tx_Help_2_Text.Text = "first"
-                    f.Btn_Help_2_Save.PerformClick()
-                    rows = String.Join("/", f.Trv_Help_2.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) CStr(n.Tag)))
+                    save()
+                    For Each r As String In {"a", "b"}
+                        f.Trv_Help_2.SelectedNode = f.Trv_Help_2.Nodes(0)
+                        f.Btn_Help_2_Row.PerformClick()
+                        f.Cb_Help_2_Table_Select.Text = "T.01.00"
+                        f.Tx_Help_2_Table_Row.Text = r
+                        f.Tx_Help_2_Text.Text = "row " & r & vbCrLf & "more"
+                        save()
+                    Next
+                    f.Trv_Help_2.SelectedNode = f.Trv_Help_2.Nodes(0).Nodes(1)
+                    f.Btn_Help_2_Edit.PerformClick()
+                    f.Tx_Help_2_Text.Text = "second"
+                    save()
+                    f.Btn_Help_2_Delete.PerformClick()
+                    f.Btn_Help_2_Text.PerformClick()
+                    f.Tx_Help_2_Text_Titel.Text = "Block"
+                    f.Tx_Help_2_Text.Text = "block text"
+                    save()
+                    For Each button As TD.SandBar.ButtonItem In {f.Btn_Help_2_TableOH, f.Btn_Help_2_PicRow}
+                        f.Trv_Help_2.SelectedNode = f.Trv_Help_2.Nodes(f.Trv_Help_2.Nodes.Count - 1)
+                        button.PerformClick()
+                        f.Cb_Help_2_Table_Select.Text = "A.03.00"
+                        f.Cb_Help_2_Icon_Select.SelectedIndex = 1
+                        f.Tx_Help_2_Link_Text.Text = "Go"
+                        f.Tx_Help_2_Link.Text = "2.html"
+                        f.Tx_Help_2_Text.Text = "icon " & button.Tag
+                        save()
+                    Next
+                    add(f.Btn_Help_2_ParameterRow, "Param", "param text")
+                    f.Tx_Help_2_Row_KurzBeschr.Text = "short"
+                    save()
+                    add(f.Btn_Help_2_RemarksRow, "Remarks", "remark text")
+                    save()
+                    add(f.Btn_Help_2_ExampleRow, "Example", "code()")
+                    save()
+                    add(f.Btn_Help_2_ScreenShotOT, "Shot", "shot text")
+                    Harness.Invoke(f, "Pic_Help_2_ScreenShot_MouseDown", f.Pic_Help_2_ScreenShot, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+                    f.Mnu_Layout_PicLoad.PerformClick()
+                    save()
+                    add(f.Btn_Help_2_SeeAlsoRow, "See also", "Start:2.html#")
+                    save()
+                    rows = Dump(f.Trv_Help_2.Nodes)
                     f.Cb_Help_2_Kapitel_Select.SelectedIndex = f.Cb_Help_2_Kapitel_Select.FindString("01.00")
                     f.Btn_Save.PerformClick()
                     f.Btn_Create.PerformClick()
+                    f.Trv_Help_2.Nodes.Clear()
+                    f.TrvInhalt.SelectedNode = f.TrvInhalt.Nodes(0)
+                    f.MnuCon_Side.PerformClick()
+                    reopened = Dump(f.Trv_Help_2.Nodes)
+                    f.Btn_Cancel.PerformClick()
                                    End Sub))
-        Assert.Equal("R.01.01" & Chr(149) & "a" & Chr(149) & "first", rows)
-        Dim side As String = Path.Combine(h.Folder, "project/quickhelp/contents/")
-        Assert.Contains("first", File.ReadAllText(side & "ini/3.tbl"))
-        Assert.Contains("first", File.ReadAllText(side & "side/3.html"))
+        Assert.Contains(Msg("1100") & vbLf & vbCr & vbLf & vbCr & Msg("1101"), h.Shown)
+        Assert.Equal(rows, reopened)
+        Dim tbl As String = File.ReadAllText(side & "ini/3.tbl")
+        For Each kind As String In {"T", "R", "B", "A", "I", "P", "M", "X", "C", "L"}
+            Assert.Contains(vbLf & kind & ".", vbLf & tbl)
+        Next
+        Dim html As String = File.ReadAllText(side & "side/3.html")
+        For Each text As String In {"row a", "second", "block text", "icon Btn_Help_2_PicRow", "param text", "remark text", "code()", "shot text", "Start", "Einleitung"}
+            Assert.Contains(text, html)
+        Next
+        Assert.DoesNotContain(">Select<", html)
+        For Each name As String In {"info.gif", "shot2.png"}
+            Assert.True(File.Exists(side & "side/pic/" & name), name)
+        Next
     End Sub
 End Class
