@@ -30,7 +30,7 @@ Public Class PageTests
         Return File.ReadAllText(Path.Combine(h.Folder, "project/quickhelp/contents/contents.dat"))
     End Function
 
-    ''' <summary>J8: chapter and section are added (empty text 9586/9587, no chapter 9588), Create writes contents.dat and reloads the tree.</summary>
+    ''' <summary>J8: chapter and section are added (empty text 9586/9587, no chapter 9588); a title is renamed, while undo and cancel (9585) keep it; delete is refused in trial mode (1100/1101) and Exit before Create (9590/9591); Create writes contents.dat and reloads the tree.</summary>
     <Fact>
     Public Sub TableOfContentsIsEdited()
         Run(AddressOf Toc)
@@ -53,13 +53,25 @@ Public Class PageTests
                     f.BtnVzSave.PerformClick()
                     f.CbBoxSelect.Text = "02.00.000 Kapitel"
                     f.BtnVzSave.PerformClick()
+                    For Each finish As TD.SandBar.ButtonItem In {f.BtnVzSave, f.BtnVzUndo, f.BtnVzAbbruch}
+                        f.TrvVzStructur.SelectedNode = f.TrvVzStructur.Nodes(1)
+                        f.TrvVzStructur.SelectedNode = f.TrvVzStructur.Nodes(0)
+                        f.BtnVzEdit.PerformClick()
+                        f.TxtGroupText.Text = If(finish Is f.BtnVzSave, "Intro", "Wrong")
+                        finish.PerformClick()
+                    Next
+                    f.BtnVzDel.PerformClick()
+                    f.BtnVzExit.PerformClick()
                     f.BtnVzCreate.PerformClick()
                     chapters = f.TrvInhalt.Nodes.Count
-                    expected.AddRange({Msg("9586"), Msg("9587"), Msg("9588")})
+                    f.BtnVzExit.PerformClick()
+                    expected.AddRange({Msg("9586"), Msg("9587"), Msg("9588"), Msg("9585"), Msg("1100") & vbLf & vbCr & vbLf & vbCr & Msg("1101"),
+                                       Msg("9590") & vbLf & vbCr & vbLf & vbCr & Msg("9591")})
                                    End Sub))
         Assert.Equal(expected, h.Shown.Where(Function(s) expected.Contains(s)).ToList())
         Assert.Contains("02.00.000" & ChrW(8226) & "Kapitel", Contents(h))
         Assert.Contains("02.01.000" & ChrW(8226) & "Abschnitt", Contents(h))
+        Assert.Contains("01.00.000" & ChrW(8226) & "Intro", Contents(h))
         Assert.Equal(2, chapters)
     End Sub
 
