@@ -938,6 +938,7 @@ Kein_Project:
         Tx_Help_1_Seitennummer.Enabled = False
 
         Pic_Help_1_ScreenShot_Pic.Image = Nothing
+        Pic_Help_1_ScreenShot_Pic.Tag = ""
         RD_Help_1_ScreenShot_Ausricht_1.Checked = True
         RD_Help_1_ScreenShot_Ausricht_2.Checked = False
 

@@ -148,9 +148,10 @@ Partial Public Class FrmAuthor
     Private Sub Help_2_Clear_Modus_7()
         Tx_Help_2_Row_Titel.Text = ""
         Tx_Help_2_Text.Text = ""
-        ' The screenshot is removed by dropping the image reference, which leaves an empty picture
+        ' The screenshot and its file name are dropped, which leaves an empty picture
         ' box.
         Pic_Help_2_ScreenShot.Image = Nothing
+        Pic_Help_2_ScreenShot.Tag = ""
     End Sub
 
 

@@ -75,7 +75,7 @@ Public Class PageTests
         Assert.Equal(2, chapters)
     End Sub
 
-    ''' <summary>J9/J12: a text page with a screenshot is refused without chapter (9601) and without picture title (943), then saved into ini\3.dat, contents.dat and contno.dat with the picture and its thumbnail, and built as HTML.</summary>
+    ''' <summary>J9/J12: a text page with a screenshot is refused without chapter (9601) and without picture title (943), then saved into ini\3.dat, contents.dat and contno.dat with the picture and its thumbnail, and built as HTML; the next page starts without that picture.</summary>
     <Fact>
     Public Sub TextPageIsSaved()
         Run(AddressOf TextPage)
@@ -100,15 +100,21 @@ Public Class PageTests
                     f.Tx_Help_1_ScreeShot_Title.Text = "Bild"
                     f.Btn_Save.PerformClick()
                     f.Btn_Create.PerformClick()
+                    f.Mnu_Layout_Help_1.PerformClick()
+                    f.Btn_Uebernehmen.PerformClick()
+                    f.Tx_Help_1_Text.Text = "Zweite"
+                    f.Cb_Help_1_Kapitel_Select.SelectedIndex = f.Cb_Help_1_Kapitel_Select.FindString("01.00")
+                    f.Btn_Save.PerformClick()
                     refusals.AddRange({Msg("9601"), Msg("943")})
                                    End Sub))
         Dim ini As String = Path.Combine(h.Folder, "project/quickhelp/contents/")
         Assert.Equal(refusals, h.Shown.Where(Function(s) refusals.Contains(s)).ToList())
         Assert.Contains("Hallo Welt", File.ReadAllText(ini & "ini/3.dat"))
-        Assert.Contains("01.00.003", Contents(h))
-        Assert.Equal("3", File.ReadAllText(ini & "contno.dat").Trim())
+        Assert.Contains("01.00.004", Contents(h))
+        Assert.Equal("4", File.ReadAllText(ini & "contno.dat").Trim())
         Assert.True(File.Exists(ini & "side/pic/minishot.png"))
         Assert.Contains("pic/shot.png", File.ReadAllText(ini & "side/3.html"))
+        Assert.DoesNotContain("shot.png", File.ReadAllText(ini & "ini/4.dat"))
     End Sub
 
     ''' <summary>J11: the sample text page opens read-only with its text and picture; after Edit, Discard (9618) brings the text back and Cancel asks 9759.</summary>
@@ -187,7 +193,7 @@ Public Class PageTests
         Assert.Contains("01.01.002", Contents(h))
     End Sub
 
-    ''' <summary>J10/J11/J12: a table page gets each kind of row; a row is edited, a delete is refused in trial mode (1100/1101); the page is saved with its .tbl, built as HTML with its icons and screenshot, and opened again with its rows.</summary>
+    ''' <summary>J10/J11/J12: a table page gets each kind of row; a row is edited, a delete is refused in trial mode (1100/1101), a second screenshot row needs its own picture (1220); the page is saved with its .tbl, built as HTML with its icons and screenshot, and opened again with its rows.</summary>
     <Fact>
     Public Sub TablePageIsSavedAndBuilt()
         Run(AddressOf TablePage)
@@ -251,6 +257,9 @@ Public Class PageTests
                     Harness.Invoke(f, "Pic_Help_2_ScreenShot_MouseDown", f.Pic_Help_2_ScreenShot, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
                     f.Mnu_Layout_PicLoad.PerformClick()
                     save()
+                    add(f.Btn_Help_2_ScreenShotOT, "Shot", "no picture")
+                    save()
+                    f.Btn_Help_2_Cancel.PerformClick()
                     add(f.Btn_Help_2_SeeAlsoRow, "See also", "Start:2.html#")
                     save()
                     rows = Dump(f.Trv_Help_2.Nodes)
@@ -264,6 +273,7 @@ Public Class PageTests
                     f.Btn_Cancel.PerformClick()
                                    End Sub))
         Assert.Contains(Msg("1100") & vbLf & vbCr & vbLf & vbCr & Msg("1101"), h.Shown)
+        Assert.Contains(Msg("1220"), h.Shown)
         Assert.Equal(rows, reopened)
         Dim tbl As String = File.ReadAllText(side & "ini/3.tbl")
         For Each kind As String In {"T", "R", "B", "A", "I", "P", "M", "X", "C", "L"}
