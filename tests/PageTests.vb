@@ -75,7 +75,7 @@ Public Class PageTests
         Assert.Equal(2, chapters)
     End Sub
 
-    ''' <summary>J9/J12: a text page with a screenshot is refused without chapter (9601) and without picture title (943), then saved into ini\3.dat, contents.dat and contno.dat with the picture and its thumbnail, and built as HTML; the next page starts without that picture.</summary>
+    ''' <summary>J9/J12: a text page with a screenshot is refused without chapter (9601) and without picture title (943), then saved into ini\3.dat, contents.dat and contno.dat with the picture and its thumbnail, and built as HTML; the next page starts without that picture and may not take a section whose chapter has a page (9814/9815).</summary>
     <Fact>
     Public Sub TextPageIsSaved()
         Run(AddressOf TextPage)
@@ -104,8 +104,11 @@ Public Class PageTests
                     f.Btn_Uebernehmen.PerformClick()
                     f.Tx_Help_1_Text.Text = "Zweite"
                     f.Cb_Help_1_Kapitel_Select.SelectedIndex = f.Cb_Help_1_Kapitel_Select.FindString("01.00")
+                    f.Cb_Help_1_Rubrik_Select.SelectedIndex = f.Cb_Help_1_Rubrik_Select.FindString("01.01")
                     f.Btn_Save.PerformClick()
-                    refusals.AddRange({Msg("9601"), Msg("943")})
+                    f.Cb_Help_1_Rubrik_Select.Text = "Select"
+                    f.Btn_Save.PerformClick()
+                    refusals.AddRange({Msg("9601"), Msg("943"), Msg("9814") & vbLf & vbCr & vbLf & vbCr & Msg("9815")})
                                    End Sub))
         Dim ini As String = Path.Combine(h.Folder, "project/quickhelp/contents/")
         Assert.Equal(refusals, h.Shown.Where(Function(s) refusals.Contains(s)).ToList())
