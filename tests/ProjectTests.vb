@@ -51,29 +51,35 @@ Public Class ProjectTests
         Assert.Contains("pro25" & Chr(149) & "vTxProjec_CompanySupportPhone", File.ReadAllLines(p & "Demo.ini", System.Text.Encoding.Default))
     End Sub
 
-    ''' <summary>An empty phone and then an empty e-mail field are each named by their own message; nothing is written.</summary>
+    ''' <summary>J2 checks: each empty field, in the form's order, is named by its own message and gets the focus; nothing is written.</summary>
     <Fact>
-    Public Sub EmptyPhoneAndMailHaveOwnMessages()
-        Harness.Isolated(AddressOf EmptyPhoneAndMail)
+    Public Sub EachEmptyFieldHasOwnMessage()
+        Harness.Isolated(AddressOf EmptyFields)
     End Sub
 
-    Shared Sub EmptyPhoneAndMail()
+    Shared Sub EmptyFields()
         Dim h As New Harness
-        Dim phone, mail As String
+        Dim expected As New List(Of String), focused As New List(Of Boolean)
         h.Start(Sub(f)
-                    phone = Msg("9777")
-                    mail = Msg("9778")
                     f.Btn_NewProjekt.PerformClick()
                     Fill(f)
-                    f.TxProjec_CompanySupportPhone.Text = ""
-                    f.Btn_Save.PerformClick()
-                    f.TxProjec_CompanySupportPhone.Text = "1"
-                    f.TxProjec_CompanySupportEmail.Text = " "
-                    f.Btn_Save.PerformClick()
+                    Dim keys As String() = {"9546", "9547", "9773", "9774", "9775", "9776", "9777", "9778", "9548", "9549", "9550", "9551", "9552", "9553", "9554", "9555"}
+                    Dim fields As TextBox() = {f.TxProjectName, f.TxProjectDesc, f.TxProjec_CompanyName, f.TxProjec_CompanyStreet, f.TxProjec_CompanyState,
+                                               f.TxProjec_CompanyCity, f.TxProjec_CompanySupportPhone, f.TxProjec_CompanySupportEmail, f.TxPrgName, f.TxDesc_Group_1,
+                                               f.TxLink_1, f.TxLink_2, f.TxLink_3, f.TxDesc_Group_2, f.TxDesc_Headline, f.TxFirst_Side}
+                    For i As Integer = 0 To fields.Length - 1
+                        Dim text As String = fields(i).Text
+                        fields(i).Text = " "
+                        f.Btn_Save.PerformClick()
+                        focused.Add(fields(i).Focused)
+                        fields(i).Text = text
+                        expected.Add(Msg(keys(i)))
+                    Next
                     f.Btn_Cancel.PerformClick()
                 End Sub)
-        Assert.NotEqual(phone, mail)
-        Assert.Equal({phone, mail}, h.Shown.Where(Function(s) s <> "FrmHoly").Take(2).ToArray())
+        Assert.Equal(16, expected.Distinct().Count())
+        Assert.Equal(expected, h.Shown.Where(Function(s) s <> "FrmHoly").Take(16).ToList())
+        Assert.DoesNotContain(False, focused)
         Assert.False(Directory.Exists(Path.Combine(h.Folder, "project\Demo")))
     End Sub
 
