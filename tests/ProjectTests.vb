@@ -31,10 +31,12 @@ Public Class ProjectTests
     Shared Sub NewProject()
         Dim h As New Harness
         Dim nodes As Integer
+        h.Picks.Enqueue(Path.Combine(h.Folder, "project/QuickHelp-English/outfit/prg.gif"))
         h.Start(Sub(f)
                     f.Btn_NewProjekt.PerformClick()
                     Fill(f)
-                    f.PicPrg.Tag = "prg.gif" & Chr(149) & Path.Combine(h.Folder, "project\QuickHelp-English\outfit")
+                    Harness.Invoke(f, "PicPrg_MouseDown", f.PicPrg, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+                    f.MnuCon_Icon_Select.PerformClick()
                     f.Btn_Save.PerformClick()
                     nodes = f.TrvProject.Nodes(0).Nodes.Count
                     f.MnuCon_ProjectClose.PerformClick()
