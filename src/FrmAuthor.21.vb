@@ -346,13 +346,13 @@ Partial Public Class FrmAuthor
                     laenge = Len(stringName)
                     positionStr = InStrRev(stringName, stripSlash)
                     If positionStr > 0 Then
-                        ' This is the number of characters after the last backslash. For
+                        ' This is the number of characters after the last path separator. For
                         ' "C:\g\a.gif" the length is 10 and the backslash is at 5, giving 5
                         ' characters, so Mid from 6 takes "a.gif". The extension stays in the
                         ' shown name.
                         positionLen = laenge - positionStr
                         positionStr = positionStr + 1
-                        ' A path ending in a backslash leaves no name, so it is skipped and uses
+                        ' A path ending in a separator leaves no name, so it is skipped and uses
                         ' no image index.
                         If positionLen > 0 Then
                             wertIndex = wertIndex + 1
