@@ -136,33 +136,6 @@ Partial Public Class FrmAuthor
 		StBarP1.Text = Funktionen.ResString("9805", Select_Language)
 	End Sub
 
-	Private Sub Pic_CrWeb_Icon_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pic_CrWeb_Icon.GotFocus
-		StBarP1.Text = Funktionen.ResString("9787", Select_Language)
-	End Sub
-
-	Private Sub Pic_CrWeb_Icon_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pic_CrWeb_Icon.MouseHover
-		StBarP1.Text = Funktionen.ResString("9787", Select_Language)
-	End Sub
-
-	Private Sub Pic_CrWeb_Icon_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_CrWeb_Icon.MouseDown
-		Select Case e.Button.ToString()
-			Case "Right"
-				Pic_Focus = Pic_CrWeb_Icon
-		End Select
-	End Sub
-
-	Private Sub Lbl_CrWeb_Titel_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lbl_CrWeb_Titel.MouseHover, Tx_CrWeb_Titel.MouseHover, Tx_CrWeb_Titel.GotFocus
-		StBarP1.Text = Funktionen.ResString("9785", Select_Language)
-	End Sub
-
-	Private Sub Cb_CrWeb_Skins_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cb_CrWeb_Skins.MouseHover, Cb_CrWeb_Skins.GotFocus
-		StBarP1.Text = Funktionen.ResString("9784", Select_Language)
-	End Sub
-
-	Private Sub Xp_1_Create_WebHelp_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Xp_1_Create_WebHelp.MouseHover, Xp_2_Create_WebHelp.MouseHover
-		StBarP1.Text = ""
-	End Sub
-
 #End Region
 
 #Region " Changes "
