@@ -53,9 +53,8 @@ ERROR_Renamed:
 #Region "Sub CopySideToCombo "
 
     ''' <summary>
-    ''' Appends one "N.html|text" entry per numbered line of the index file. It returns False on any
-    ''' error and keeps the entries added so far. Existing items are not cleared, so a second call
-    ''' adds the same entries again.
+    ''' Fills the list anew with one "N.html|text" entry per numbered line of the index file. It
+    ''' returns False on any error and keeps the entries added so far.
     ''' </summary>
     Function CopySideToCombo() As Boolean
         '------------------------------------------------------------
@@ -68,6 +67,7 @@ ERROR_Renamed:
         On Error GoTo ERROR_Renamed
 
         CopySideToCombo = False
+        Cb_CrWeb_Start_Page.Items.Clear()
         Dim lTmp As Integer
 
         Dim iSep As String

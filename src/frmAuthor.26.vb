@@ -26,7 +26,7 @@ Partial Public Class FrmAuthor
 
 	''' <summary>
 	''' Focus and mouse hover show the same hint, so keyboard and mouse users see the same status
-	''' text. All three preview pictures share resource 9787.
+	''' text. All four preview pictures share resource 9787.
 	''' </summary>
 	Private Sub Pic_CrWeb_IconClose_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pic_CrWeb_IconClose.GotFocus
 		StBarP1.Text = Funktionen.ResString("9787", Select_Language)
@@ -75,6 +75,21 @@ Partial Public Class FrmAuthor
 		Select Case e.Button.ToString()
 			Case "Right"
 				Pic_Focus = Pic_CrWeb_Logo
+		End Select
+	End Sub
+
+	Private Sub Pic_CrWeb_Icon_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pic_CrWeb_Icon.GotFocus
+		StBarP1.Text = Funktionen.ResString("9787", Select_Language)
+	End Sub
+
+	Private Sub Pic_CrWeb_Icon_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pic_CrWeb_Icon.MouseHover
+		StBarP1.Text = Funktionen.ResString("9787", Select_Language)
+	End Sub
+
+	Private Sub Pic_CrWeb_Icon_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_CrWeb_Icon.MouseDown
+		Select Case e.Button.ToString()
+			Case "Right"
+				Pic_Focus = Pic_CrWeb_Icon
 		End Select
 	End Sub
 
@@ -134,6 +149,37 @@ Partial Public Class FrmAuthor
 
 	Private Sub Cb_CrWeb_Start_Page_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cb_CrWeb_Start_Page.MouseHover
 		StBarP1.Text = Funktionen.ResString("9805", Select_Language)
+	End Sub
+
+	''' <summary>
+	''' The skin list shows 9784 and the title 9785; over the page's panels the hint is cleared.
+	''' </summary>
+	Private Sub Cb_CrWeb_Skins_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cb_CrWeb_Skins.GotFocus
+		StBarP1.Text = Funktionen.ResString("9784", Select_Language)
+	End Sub
+
+	Private Sub Cb_CrWeb_Skins_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cb_CrWeb_Skins.MouseHover
+		StBarP1.Text = Funktionen.ResString("9784", Select_Language)
+	End Sub
+
+	Private Sub Lbl_CrWeb_Titel_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lbl_CrWeb_Titel.MouseHover
+		StBarP1.Text = Funktionen.ResString("9785", Select_Language)
+	End Sub
+
+	Private Sub Tx_CrWeb_Titel_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tx_CrWeb_Titel.GotFocus
+		StBarP1.Text = Funktionen.ResString("9785", Select_Language)
+	End Sub
+
+	Private Sub Tx_CrWeb_Titel_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tx_CrWeb_Titel.MouseHover
+		StBarP1.Text = Funktionen.ResString("9785", Select_Language)
+	End Sub
+
+	Private Sub Xp_1_Create_WebHelp_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Xp_1_Create_WebHelp.MouseHover
+		StBarP1.Text = ""
+	End Sub
+
+	Private Sub Xp_2_Create_WebHelp_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Xp_2_Create_WebHelp.MouseHover
+		StBarP1.Text = ""
 	End Sub
 
 #End Region
@@ -565,11 +611,12 @@ L0:
 	End Sub
 
 	''' <summary>
-	''' Items are appended, not replaced, so each call adds another thirteen entries. The order here
-	''' sets the skin_n numbering used in CreateWebHelp_DataShow.
+	''' The list is emptied first, so it holds the thirteen skins once. The order here sets the
+	''' skin_n numbering used in CreateWebHelp_DataShow.
 	''' </summary>
 	Private Sub CreateHelp_AddCombo()
 		' Function Add to ComboBox
+		Cb_CrWeb_Skins.Items.Clear()
 		Cb_CrWeb_Skins.Items.Add("XP Blue")
 		Cb_CrWeb_Skins.Items.Add("Green")
 		Cb_CrWeb_Skins.Items.Add("Gray Blue")

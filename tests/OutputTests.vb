@@ -8,6 +8,11 @@ Public Class OutputTests
         f.Btn_Create.PerformClick()
     End Sub
 
+    ''' <summary>A right click on a control, raised through the control as the mouse does.</summary>
+    Shared Sub RightClick(ByVal c As Control)
+        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)})
+    End Sub
+
     Shared Function All(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
         Return nodes.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(All(n.Nodes)))
     End Function
@@ -37,7 +42,11 @@ Public Class OutputTests
         Assert.NotEmpty(Directory.GetFiles(book, "2.html", SearchOption.AllDirectories))
     End Sub
 
-    ''' <summary>WebHelp with a menu skin and a tree skin: frameset, menu and pages are written; View opens index.html.</summary>
+    ''' <summary>
+    ''' WebHelp with a menu skin and a tree skin: frameset, menu and pages are written; View opens
+    ''' index.html. A picture picked for the page icon after one for the open book lands in the page
+    ''' icon and in top.html; a second opening lists each skin and page once.
+    ''' </summary>
     <Fact>
     Public Sub WebHelpIsBuiltAndViewed()
         Harness.Isolated(AddressOf WebHelp)
@@ -47,6 +56,9 @@ Public Class OutputTests
         Dim h As New Harness
         Dim ok As String = "", noTitle As String = ""
         Dim viewOff As Boolean, menuJs, treeJs As Boolean
+        Dim skins, pages, distinctPages As Integer, openTag, iconTag As String
+        h.Picks.Enqueue(Path.Combine(h.Folder, "daten/vorlagen/web/skin_2/bookopen.gif"))
+        h.Picks.Enqueue(Path.Combine(h.Folder, "daten/vorlagen/quickhelp/info.gif"))
         Dim web As String = Path.Combine(h.Folder, "project", "quickhelp", "install", "webhelp")
         Dim output As New StringWriter
         Console.SetOut(output)
@@ -61,6 +73,12 @@ Public Class OutputTests
                     f.Tx_CrWeb_Titel.Text = ""
                     f.Btn_CrWeb_Create.PerformClick()
                     f.Tx_CrWeb_Titel.Text = title
+                    RightClick(f.Pic_CrWeb_IconOpen)
+                    f.Mnu_Layout_PicLoad.PerformClick()
+                    RightClick(f.Pic_CrWeb_Icon)
+                    f.Mnu_Layout_PicLoad.PerformClick()
+                    openTag = f.Pic_CrWeb_IconOpen.Tag
+                    iconTag = f.Pic_CrWeb_Icon.Tag
                     f.Tx_CrWeb_Logo_Link.Text = "http://www.example.com"
                     f.Cb_CrWeb_Start_Page.SelectedIndex = 0
                     f.Cb_CrWeb_Skins.SelectedIndex = 0
@@ -70,6 +88,11 @@ Public Class OutputTests
                     f.Btn_CrWeb_Create.PerformClick()
                     treeJs = File.Exists(Path.Combine(web, "dtree.js"))
                     f.Btn_CrWeb_View.PerformClick()
+                    f.Btn_CrWeb_Abort.PerformClick()
+                    f.Btn_eBook_Web.PerformClick()
+                    skins = f.Cb_CrWeb_Skins.Items.Count
+                    pages = f.Cb_CrWeb_Start_Page.Items.Count
+                    distinctPages = f.Cb_CrWeb_Start_Page.Items.Cast(Of String)().Distinct().Count()
                     f.Btn_CrWeb_Abort.PerformClick()
                     f.MnuCon_ProjectClose.PerformClick()
                 End Sub)
@@ -83,6 +106,12 @@ Public Class OutputTests
             Assert.True(File.Exists(Path.Combine(web, name)), name)
         Next
         Assert.Contains("2.html", File.ReadAllText(Path.Combine(web, "leftmenu.html")))
+        Assert.StartsWith("bookopen.gif", openTag)
+        Assert.StartsWith("info.gif", iconTag)
+        Assert.Contains("pic/info.gif", File.ReadAllText(Path.Combine(web, "top.html")).Replace("\", "/"))
+        Assert.True(File.Exists(Path.Combine(web, "pic", "info.gif")))
+        Assert.Equal(13, skins)
+        Assert.Equal(distinctPages, pages)
         Assert.Contains(Path.Combine("webhelp", "index.html").Replace("/", "\"), output.ToString().Replace("/", "\"))
     End Sub
 End Class
