@@ -215,7 +215,8 @@ Partial Public Class FrmAuthor
                                         Project_Activ_Page = ""
                                         ProjectDatChange = False
                                         Project_Modus = 0
-                                        SelectProjectClose()
+                                        ' The properties of a project that is not open leave no project to close.
+                                        If XpProject_Open Then SelectProjectClose() Else ButtonProjectDat_AfterRedo()
                                         TrvProject.Focus()
                                         ClearToVari()
                                 End Select
@@ -750,8 +751,9 @@ ErrorDat:
         On Error GoTo ErrorPic
         If File.Exists(sPfad) = True Then
 
-            ' A Bitmap created from a file keeps that file locked as long as the bitmap is alive.
-            Dim pic As New Bitmap(File.OpenRead(sPfad))
+            ' A copy of the bitmap read from the file, for under Mono a JPEG read from a file or
+            ' stream is not drawn on screen.
+            Dim pic As New Bitmap(New Bitmap(File.OpenRead(sPfad)))
 
             ' Sizes 16 are centered and 32 and 48 stretched. Any other size is stretched only when
             ' the image is wider than the box. A missing file leaves the current image unchanged.

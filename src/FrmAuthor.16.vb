@@ -618,9 +618,10 @@ Err_NewVzNo:
                 vLeStreamWriter.WriteLine("Pr07" & ch149 & vzausricht)
 
 
-                ' Line breaks become ";" so the text stays on the single Pr08 line; a ";" typed in
-                ' the text cannot be told apart from a line break afterwards.
-                vLeStreamWriter.WriteLine("Pr08" & ch149 & Replace(Tx_Help_1_Text.Text, vbCrLf, ";"))
+                ' Line breaks (CR LF, or LF alone as under Mono) become ";" so the text stays on the
+                ' single Pr08 line; a ";" typed in the text cannot be told apart from a line break
+                ' afterwards.
+                vLeStreamWriter.WriteLine("Pr08" & ch149 & Replace(Replace(Tx_Help_1_Text.Text, vbCrLf, vbLf), vbLf, ";"))
 
             Case 19
                 'Page Layout Number 19  -- Hilfeseite mit 2 frei konfigurierbare Bilder

@@ -352,9 +352,9 @@ Help_2_EditSave_Err:
         ' their children, each parent followed by its own children. Deeper levels are not written.
         sNodeCount = Trv_Help_2.GetNodeCount(False)
         For nPos = 0 To sNodeCount - 1
-            ' The Tag can hold line breaks typed into multi-line fields. Replacing CR/LF with ";"
-            ' keeps each entry on exactly one line of the table file.
-            sExportLine = Replace(CType(Trv_Help_2.Nodes(nPos).Tag, String), vbCrLf, ";")
+            ' The Tag can hold line breaks typed into multi-line fields. Replacing CR/LF, or LF
+            ' alone as under Mono, with ";" keeps each entry on exactly one line of the table file.
+            sExportLine = Replace(Replace(CType(Trv_Help_2.Nodes(nPos).Tag, String), vbCrLf, vbLf), vbLf, ";")
             ' An entry without a Tag produces an empty line, so line positions still match the
             ' node order.
             oTblFileWriter.WriteLine(sExportLine)
@@ -362,7 +362,7 @@ Help_2_EditSave_Err:
             nSubNodeCount = Trv_Help_2.Nodes(nPos).GetNodeCount(False)
             If nSubNodeCount > 0 Then
                 For nSubPos = 0 To nSubNodeCount - 1
-                    sExportLine = Replace(CType(Trv_Help_2.Nodes(nPos).Nodes(nSubPos).Tag, String), vbCrLf, ";")
+                    sExportLine = Replace(Replace(CType(Trv_Help_2.Nodes(nPos).Nodes(nSubPos).Tag, String), vbCrLf, vbLf), vbLf, ";")
                     oTblFileWriter.WriteLine(sExportLine)
                 Next
             End If

@@ -75,7 +75,7 @@ Public Class PageTests
         Assert.Equal(2, chapters)
     End Sub
 
-    ''' <summary>J9/J12: a text page with a screenshot is refused without chapter (9601) and without picture title (943), then saved into ini\3.dat, contents.dat and contno.dat with the picture and its thumbnail, and built as HTML; the next page starts without that picture and may not take a section whose chapter has a page (9814/9815).</summary>
+    ''' <summary>J9/J11/J12: a text page with a screenshot is refused without chapter (9601) and without picture title (943), then saved into ini\3.dat, contents.dat and contno.dat with the picture and its thumbnail, and built as HTML; it reopens with both lines of its text and its thumbnail on screen; the next page starts without that picture and may not take a section whose chapter has a page (9814/9815).</summary>
     <Fact>
     Public Sub TextPageIsSaved()
         Run(AddressOf TextPage)
@@ -84,6 +84,7 @@ Public Class PageTests
     Shared Sub TextPage()
         Dim h As New Harness
         Dim refusals As New List(Of String)
+        Dim reopened As String = "", thumbnail As Boolean
         Directory.CreateDirectory(Path.Combine(h.Folder, "shots"))
         Call New System.Drawing.Bitmap(60, 40).Save(Path.Combine(h.Folder, "shots/shot.png"))
         h.Picks.Enqueue(Path.Combine(h.Folder, "shots/shot.png"))
@@ -91,7 +92,7 @@ Public Class PageTests
                     f.Mnu_Layout_Help_1.PerformClick()
                     f.Btn_Uebernehmen.PerformClick()
                     f.Cb_Help_1_Kapitel_Select.Text = "Select"
-                    f.Tx_Help_1_Text.Text = "Hallo Welt"
+                    f.Tx_Help_1_Text.Text = "Hallo" & vbLf & "Welt"
                     f.Btn_Save.PerformClick()
                     Harness.Invoke(f, "Pic_Help_1_ScreenShot_Pic_MouseDown", f.Pic_Help_1_ScreenShot_Pic, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
                     f.Mnu_Layout_PicLoad.PerformClick()
@@ -100,6 +101,11 @@ Public Class PageTests
                     f.Tx_Help_1_ScreeShot_Title.Text = "Bild"
                     f.Btn_Save.PerformClick()
                     f.Btn_Create.PerformClick()
+                    f.TrvInhalt.SelectedNode = f.TrvInhalt.Nodes(0)
+                    f.MnuCon_Side.PerformClick()
+                    reopened = String.Join("|", f.Tx_Help_1_Text.Lines)
+                    thumbnail = OnScreen(f.Pic_Help_1_ScreenShot_Pic).ToArgb() <> f.Pic_Help_1_ScreenShot_Pic.BackColor.ToArgb()
+                    f.Btn_Cancel.PerformClick()
                     f.Mnu_Layout_Help_1.PerformClick()
                     f.Btn_Uebernehmen.PerformClick()
                     f.Tx_Help_1_Text.Text = "Zweite"
@@ -112,7 +118,9 @@ Public Class PageTests
                                    End Sub))
         Dim ini As String = Path.Combine(h.Folder, "project/quickhelp/contents/")
         Assert.Equal(refusals, h.Shown.Where(Function(s) refusals.Contains(s)).ToList())
-        Assert.Contains("Hallo Welt", File.ReadAllText(ini & "ini/3.dat"))
+        Assert.Contains("Hallo;Welt", File.ReadAllText(ini & "ini/3.dat"))
+        Assert.Equal("Hallo|Welt", reopened)
+        Assert.True(thumbnail)
         Assert.Contains("01.00.004", Contents(h))
         Assert.Equal("4", File.ReadAllText(ini & "contno.dat").Trim())
         Assert.True(File.Exists(ini & "side/pic/minishot.png"))
@@ -145,6 +153,19 @@ Public Class PageTests
         Assert.Equal("Willkommen bei QuickHelp.", discarded)
         Assert.Equal(expected, h.Shown.Where(Function(s) expected.Contains(s)).ToList())
     End Sub
+
+    ''' <summary>The colour the screen shows at the middle of a control, once the window has painted.</summary>
+    Shared Function OnScreen(ByVal c As Control) As System.Drawing.Color
+        For i As Integer = 1 To 20
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+        Dim shot As New System.Drawing.Bitmap(1, 1)
+        Using g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(shot)
+            g.CopyFromScreen(c.PointToScreen(New System.Drawing.Point(c.Width \ 2, c.Height \ 2)), System.Drawing.Point.Empty, shot.Size)
+        End Using
+        Return shot.GetPixel(0, 0)
+    End Function
 
     Shared Function Dump(ByVal nodes As TreeNodeCollection) As String
         Return String.Join("/", nodes.Cast(Of TreeNode)().Select(Function(n) n.Text & "=" & CStr(n.Tag) & "{" & Dump(n.Nodes) & "}"))
@@ -227,7 +248,7 @@ Public Class PageTests
                         f.Btn_Help_2_Row.PerformClick()
                         f.Cb_Help_2_Table_Select.Text = "T.01.00"
                         f.Tx_Help_2_Table_Row.Text = r
-                        f.Tx_Help_2_Text.Text = "row " & r & vbCrLf & "more"
+                        f.Tx_Help_2_Text.Text = "row " & r & vbLf & "more"
                         save()
                     Next
                     f.Trv_Help_2.SelectedNode = f.Trv_Help_2.Nodes(0).Nodes(1)
@@ -237,7 +258,7 @@ Public Class PageTests
                     f.Btn_Help_2_Delete.PerformClick()
                     f.Btn_Help_2_Text.PerformClick()
                     f.Tx_Help_2_Text_Titel.Text = "Block"
-                    f.Tx_Help_2_Text.Text = "block text"
+                    f.Tx_Help_2_Text.Text = "block text" & vbLf & "second line"
                     save()
                     For Each button As TD.SandBar.ButtonItem In {f.Btn_Help_2_TableOH, f.Btn_Help_2_PicRow}
                         f.Trv_Help_2.SelectedNode = f.Trv_Help_2.Nodes(f.Trv_Help_2.Nodes.Count - 1)
@@ -277,7 +298,7 @@ Public Class PageTests
                                    End Sub))
         Assert.Contains(Msg("1100") & vbLf & vbCr & vbLf & vbCr & Msg("1101"), h.Shown)
         Assert.Contains(Msg("1220"), h.Shown)
-        Assert.Equal(rows, reopened)
+        Assert.Equal(rows, reopened.Replace(vbCr, ""))
         Dim tbl As String = File.ReadAllText(side & "ini/3.tbl")
         For Each kind As String In {"T", "R", "B", "A", "I", "P", "M", "X", "C", "L"}
             Assert.Contains(vbLf & kind & ".", vbLf & tbl)

@@ -129,7 +129,7 @@ Public Class ProjectTests
         Assert.Contains(Msg("9569"), h.Shown)
     End Sub
 
-    ''' <summary>Properties: shown read-only; Discard brings back every field; Save writes the ini (9567); Cancel asks 9759.</summary>
+    ''' <summary>Properties: shown read-only; Discard brings back every field; Save writes the ini (9567); Cancel asks 9759 and leaves the toolbar as after closing a project, with no 9569.</summary>
     <Fact>
     Public Sub PropertiesEditDiscardSave()
         Harness.Isolated(AddressOf Properties)
@@ -137,7 +137,7 @@ Public Class ProjectTests
 
     Shared Sub Properties()
         Dim h As New Harness
-        Dim shown, restored As String, readOnlyAtFirst As Boolean
+        Dim shown, restored As String, readOnlyAtFirst, newAndDelete As Boolean
         h.Start(Sub(f)
                     f.TrvProject.SelectedNode = Sample(f)
                     f.MnuCon_Projectproperty.PerformClick()
@@ -156,8 +156,11 @@ Public Class ProjectTests
                     f.MnuCon_Projectproperty.PerformClick()
                     f.Btn_Bearbeiten.PerformClick()
                     f.Btn_Cancel.PerformClick()
+                    newAndDelete = f.Btn_NewProjekt.Enabled AndAlso f.Btn_ProjektDel.Enabled
                 End Sub)
         Assert.True(readOnlyAtFirst)
+        Assert.True(newAndDelete)
+        Assert.DoesNotContain(Msg("9569"), h.Shown)
         Assert.Equal("Link 2|2.html", shown)
         Assert.Equal("Link 2|Link 3|Topics|Overview|1|2.html|2.html", restored)
         Assert.Contains(Msg("9567"), h.Shown)
