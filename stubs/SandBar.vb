@@ -257,8 +257,9 @@ Namespace TD.SandBar
 
     Public Class MenuBar
         Inherits ToolBar
-        ' Opens the menu on a right click of the control.
+        ' Opens the menu on a right click of the control, in place of a menu of the control's own (as Mono's TextBox has).
         Public Sub SetSandBarMenu(control As Control, menu As ContextMenuBarItem)
+            control.ContextMenu = Nothing
             control.ContextMenuStrip = menu.Menu
         End Sub
     End Class
@@ -336,10 +337,18 @@ Namespace TD.SandBar
             Set(value As Office2003ColorScheme)
                 _scheme = value
                 For Each f As Form In Application.OpenForms
-                    f.Invalidate(True)
+                    Repaint(f)
                 Next
             End Set
         End Property
+
+        ' Under Mono, Invalidate(True) reaches only a control's own children, not the bars inside the containers.
+        Private Shared Sub Repaint(control As Control)
+            control.Invalidate()
+            For Each c As Control In control.Controls
+                Repaint(c)
+            Next
+        End Sub
 
         Protected Overrides Sub OnRenderToolStripBackground(e As ToolStripRenderEventArgs)
             If TypeOf e.ToolStrip Is ToolStripDropDown Then

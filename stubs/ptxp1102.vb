@@ -156,12 +156,17 @@ Namespace ptxp1102
         Inherits XPHeaderBox
     End Class
 
-    ' A dialog body: header band on top and a band along the bottom DockPadding.
+    ' A dialog body: header band on top, a dark body for the light text written on it, and a band
+    ' along the bottom DockPadding.
     Public Class XPLetterBox
         Inherits XPHeaderBox
 
         Protected Overrides Sub OnPaintBackground(e As PaintEventArgs)
             MyBase.OnPaintBackground(e)
+            Dim top = Math.Max(Padding.Top - 12, 24)
+            Using b As New SolidBrush(Luna.Strong(Theme))
+                e.Graphics.FillRectangle(b, 1, top, Width - 2, Height - top - 1)
+            End Using
             Dim h = Padding.Bottom - 12
             If h > 0 Then
                 Using b As New SolidBrush(ControlPaint.LightLight(Luna.Strong(Theme)))

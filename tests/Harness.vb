@@ -19,6 +19,7 @@ Public Class Harness
     Private settingsDone As Boolean
     Private done As New ManualResetEventSlim
     Private seen As New HashSet(Of Form)
+    Private answered As New HashSet(Of Form)
     ''' <summary>What the user does in the trial dialog; by default: continue the trial.</summary>
     Public Settings As Action(Of FrmSkinSettings) = Sub(s)
                                                          s.RD_Skin_Select_3.Checked = True
@@ -77,7 +78,8 @@ Public Class Harness
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Visible Then Continue For
+            ' A closed dialog may still show until its modal loop ends: each is answered once.
+            If Not f.Visible OrElse Not answered.Add(f) Then Continue For
             If f.GetType().Name = "DialogForm" Then f.Tag = f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
             If TypeOf f Is FrmMsgInfo Then
                 Shown.Add(CType(f, FrmMsgInfo).MsgText.Text)
