@@ -99,7 +99,9 @@ Label1:
             Dim Dateiname As System.IO.FileInfo = New System.IO.FileInfo(PicSaveOut)
             AktNeu = Dateiname.Name
             Pfad1 = ProjectPfadOutFit & AktNeu
-            NeuBild = New Bitmap(PicSaveOut)
+            ' A copy of the bitmap read from the file, for under Mono a bitmap read from a file or
+            ' stream is not drawn on screen in a box of its size or larger.
+            NeuBild = New Bitmap(New Bitmap(File.OpenRead(PicSaveOut)))
             Dim BildW As Integer = sPic.Width
             Select Case BildW
                 Case 20

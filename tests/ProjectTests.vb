@@ -22,7 +22,7 @@ Public Class ProjectTests
         f.TxFirst_Side.Text = "5"
     End Sub
 
-    ''' <summary>New project: files, list line, copied icon, new node; then a fourth project is refused in trial mode.</summary>
+    ''' <summary>New project: files, list line, copied icon shown in its box, new node; then a fourth project is refused in trial mode.</summary>
     <Fact>
     Public Sub NewProjectIsCreated()
         Harness.Isolated(AddressOf NewProject)
@@ -31,12 +31,20 @@ Public Class ProjectTests
     Shared Sub NewProject()
         Dim h As New Harness
         Dim nodes As Integer
-        h.Picks.Enqueue(Path.Combine(h.Folder, "project/QuickHelp-English/outfit/prg.gif"))
+        Dim shown As System.Drawing.Color
+        ' A 24-bit BMP, kept out of the dialog's start folder, where Mono's dialog draws thumbnails of
+        ' pictures and can hang when Open is pressed meanwhile.
+        Using icon As New System.Drawing.Bitmap(32, 32, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
+            System.Drawing.Graphics.FromImage(icon).Clear(System.Drawing.Color.Red)
+            icon.Save(Path.Combine(h.Folder, "project/group1.bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
+        End Using
+        h.Picks.Enqueue(Path.Combine(h.Folder, "project/group1.bmp"))
         h.Start(Sub(f)
                     f.Btn_NewProjekt.PerformClick()
                     Fill(f)
-                    Harness.Invoke(f, "PicPrg_MouseDown", f.PicPrg, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+                    Harness.Invoke(f, "PicGruppe_1_MouseDown", f.PicGruppe_1, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
                     f.MnuCon_Icon_Select.PerformClick()
+                    shown = PageTests.OnScreen(f.PicGruppe_1)
                     f.Btn_Save.PerformClick()
                     nodes = f.TrvProject.Nodes(0).Nodes.Count
                     f.MnuCon_ProjectClose.PerformClick()
@@ -44,9 +52,10 @@ Public Class ProjectTests
                 End Sub)
         Dim p As String = Path.Combine(h.Folder, "project\Demo\")
         Assert.Equal(3, nodes)
+        Assert.Equal(System.Drawing.Color.Red.ToArgb(), shown.ToArgb())
         Assert.Contains(Msg("9561", "9562"), h.Shown)
         Assert.Contains(Msg("1100", "1102"), h.Shown)
-        For Each name As String In {"Demo.ini", "Demoen.ini", "contents\contno.dat", "outfit\prg.gif", "contents\side\style.css"}
+        For Each name As String In {"Demo.ini", "Demoen.ini", "contents\contno.dat", "outfit\group1.bmp", "contents\side\style.css"}
             Assert.True(File.Exists(p & name), name)
         Next
         Assert.Contains("Demo" & Chr(149) & "vTxProjectDesc", File.ReadAllLines(Path.Combine(h.Folder, "project\project.dat"), System.Text.Encoding.Default))
