@@ -173,12 +173,12 @@ HandleErr:
         Dim Zeile6 As String
         Zeile6 = "</td></tr></table>"
 
-        ' Whitespace-only logo names count as empty because of Trim. In that case Raum is assigned
-        ' but never written.
+        ' Whitespace-only logo names count as empty because of Trim. In that case Raum stands in
+        ' for the image and the link is closed after it.
         If Trim(cPicLogo) <> "" Then
-            Zeile4 = "<img src=" & s & "pic/" & cPicLogo & s & " alt=" & s & cLogoLink & "QuickHelp - WebHelp" & s & s & " width=" & s & "125px" & s & " height=" & s & "13" & s & " hspace=" & s & "0" & s & " vspace=" & s & "10" & s & " border=" & s & "0" & s & ">" & "</a>"
+            Zeile4 = "<img src=" & s & "pic/" & cPicLogo & s & " alt=" & s & cLogoLink & "QuickHelp - WebHelp" & s & " width=" & s & "125px" & s & " height=" & s & "13" & s & " hspace=" & s & "0" & s & " vspace=" & s & "10" & s & " border=" & s & "0" & s & ">" & "</a>"
         Else
-            Zeile4 = Raum
+            Zeile4 = Raum & "</a>"
         End If
         ' Datei aufmachen
 
@@ -189,11 +189,8 @@ HandleErr:
         sw.WriteLine(Zeile1)
         sw.WriteLine(Zeile2)
         sw.WriteLine(Zeile3)
-        ' Only a non-blank logo writes the image together with the closing </a>. A blank logo
-        ' leaves the anchor from Zeile3 without content or a closing tag.
-        If Trim(cPicLogo) <> "" Then
-            sw.WriteLine(Zeile4)
-        End If
+        ' Zeile4 holds the image or the spacer, and closes the anchor from Zeile3.
+        sw.WriteLine(Zeile4)
         sw.WriteLine(Zeile6)
         ' Datei schliessen
         sw.Close()
@@ -217,7 +214,7 @@ HandleErr:
         Dim Zeile2 As String
         ' This row is closed by Zeile3, and Zeile4 closes one more enclosing row and table. The
         ' caller must therefore have two tables open before calling this.
-        Zeile2 = "<tr><td valign=" & s & "center" & s & " valign=" & s & "bottom" & s & ">"
+        Zeile2 = "<tr><td align=" & s & "center" & s & " valign=" & s & "bottom" & s & ">"
         Dim Zeile3 As String
         Zeile3 = "</td></tr></table>"
         Dim Zeile4 As String

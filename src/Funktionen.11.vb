@@ -414,6 +414,7 @@ Partial Module Funktionen
         CreateWebHelp = False
         Exit Function
 Err:
+        If Not InhaltReader Is Nothing Then InhaltReader.Close()
         CreateWebHelp = False
     End Function
 
@@ -499,6 +500,7 @@ Err:
         CopyWebHelpFile = True
         Exit Function
 Err:
+        If Not InhaltReader Is Nothing Then InhaltReader.Close()
         CopyWebHelpFile = False
     End Function
     ''' <summary>

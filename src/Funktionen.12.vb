@@ -37,8 +37,8 @@ Partial Module Funktionen
 
         cMsg.Text = ResString("9827", Select_Language)
 
-        ' If the project settings cannot be read, nothing is built and only the status line is
-        ' cleared.
+        ' If the project settings cannot be read, nothing is built, the status line is cleared
+        ' and False is returned.
         If ProjectIniRead(Project_Name) = True Then
 
             ' All three settings must be non-blank. Only the first missing one is reported, so the
@@ -156,7 +156,7 @@ Partial Module Funktionen
             Return True
         Else
             cMsg.Text = ""
-            Return True
+            Return False
         End If
 ErrExit:
         Return False
@@ -241,6 +241,7 @@ ErrExit:
 
         Return True
 ErrExit:
+        If Not s Is Nothing Then s.Close()
         Return False
     End Function
 

@@ -63,6 +63,7 @@ Partial Module Funktionen
         End If
         Exit Function
 Label1:
+        If Not VtCheck Is Nothing Then VtCheck.Close()
     End Function
 
     ''' <summary>
@@ -101,7 +102,11 @@ Label1:
             Pfad1 = ProjectPfadOutFit & AktNeu
             ' A copy of the bitmap read from the file, for under Mono a bitmap read from a file or
             ' stream is not drawn on screen in a box of its size or larger.
-            NeuBild = New Bitmap(New Bitmap(File.OpenRead(PicSaveOut)))
+            Dim PicStream As FileStream = File.OpenRead(PicSaveOut)
+            Dim FileBild As New Bitmap(PicStream)
+            NeuBild = New Bitmap(FileBild)
+            FileBild.Dispose()
+            PicStream.Close()
             Dim BildW As Integer = sPic.Width
             Select Case BildW
                 Case 20
@@ -138,6 +143,7 @@ Label1:
                             End If
                     End Select
             End Select
+            If Not sPic.Image Is NeuBild Then NeuBild.Dispose()
             ' The Tag format is file name, the separator character, then source directory.
             ' PicCopyToVz splits it at that separator. Tag and the remembered path are set
             ' whenever a file was chosen, even when no branch above assigned an image.
@@ -181,9 +187,6 @@ Label1:
                 ' Example: for Tag "x.gif" + separator + "dir", ePos = 6, the name is characters 1
                 ' to 5, and the directory is everything from position 7 to the end.
                 cPicNameAktSm = Mid(cVari, 1, ePos - 1)
-                ' Tag is cut down to the bare name, so a later call on the same box finds no
-                ' separator and copies nothing.
-                sPic.Tag = cPicNameAktSm
                 cFound = ePos
                 cFound += 1
                 eLaeng = Len(cVari)
@@ -201,6 +204,9 @@ Label1:
                         File.Copy(CopySourceMini, CopyTargetMini)
                     End If
                 End If
+                ' Once copied, Tag is cut down to the bare name, so a later call on the same box
+                ' finds no separator and copies nothing. A failed copy keeps the full Tag.
+                sPic.Tag = cPicNameAktSm
                 cCopyYes = True
             Else
                 cCopyYes = True
@@ -404,10 +410,8 @@ Label1:
         If Not Directory.Exists(ContentVz) Then Directory.CreateDirectory(ContentVz)
         If Not Directory.Exists(IniVz) Then Directory.CreateDirectory(IniVz)
         If Not Directory.Exists(SideContVz) Then Directory.CreateDirectory(SideContVz)
-        ' Order matters here. File.Copy does not overwrite, so if style.css already exists in side
-        ' it raises. The handler then returns False before the pic and install folders are
-        ' created.
-        If File.Exists(HelpSrcFile) Then File.Copy(HelpSrcFile, HelpSrcFilecopy)
+        ' A style.css already in side is kept, as the folders are.
+        If File.Exists(HelpSrcFile) AndAlso Not File.Exists(HelpSrcFilecopy) Then File.Copy(HelpSrcFile, HelpSrcFilecopy)
         If Not Directory.Exists(SidePicVz) Then Directory.CreateDirectory(SidePicVz)
         If Not Directory.Exists(InstalVz) Then Directory.CreateDirectory(InstalVz)
         If Not Directory.Exists(InstalSubVzDaten) Then Directory.CreateDirectory(InstalSubVzDaten)
@@ -747,9 +751,12 @@ Label1:
         cBackPHoehen = ""
         If File.Exists(cPicPath) Then
             Dim NeuBild As System.Drawing.Bitmap
-            NeuBild = New Bitmap(File.OpenRead(cPicPath))
+            Dim PicStream As FileStream = File.OpenRead(cPicPath)
+            NeuBild = New Bitmap(PicStream)
             PHre = NeuBild.Height
             PBre = NeuBild.Width
+            NeuBild.Dispose()
+            PicStream.Close()
 
             If sH > 0 And PBre > 0 Then
                 Select Case scBack
@@ -789,9 +796,12 @@ Label1:
         cBackPHoehen = ""
         If File.Exists(cPicPath) Then
             Dim NeuBild As System.Drawing.Bitmap
-            NeuBild = New Bitmap(File.OpenRead(cPicPath))
+            Dim PicStream As FileStream = File.OpenRead(cPicPath)
+            NeuBild = New Bitmap(PicStream)
             PHre = NeuBild.Height
             PBre = NeuBild.Width
+            NeuBild.Dispose()
+            PicStream.Close()
             If PBre > 0 And PHre > 0 Then
                 ' Assigning to an Integer rounds the division. A width of 100 gives 33, then 66. A
                 ' width of 200 gives 67, then 134.

@@ -133,18 +133,18 @@ Partial Module Funktionen
         If Trim(s4) = "Select" Then s4 = ""
 
         ' s3 loses its first 10 characters to give the page heading. For example, a 25-character
-        ' s3 yields characters 11 to 25, which is 15 characters. Input of 0 or 1 characters gives
-        ' an empty heading.
+        ' s3 yields characters 11 to 25, which is 15 characters. Input of 10 characters or fewer
+        ' gives an empty heading.
         iLenght = Len(s3)
-        If (iLenght > 1) Then
+        If (iLenght > 10) Then
             sTitName = Mid(s3, 11, iLenght - 10)
         Else
             sTitName = ""
         End If
-        ' s4 is cut the same way to give the HTML title and the table header. When s4 is empty or
-        ' was "Select", the heading from s3 is used instead.
+        ' s4 is cut the same way to give the HTML title and the table header. When s4 has 10
+        ' characters or fewer or was "Select", the heading from s3 is used instead.
         iLenght = Len(s4)
-        If (iLenght > 1) Then
+        If (iLenght > 10) Then
             sScript = Mid(s4, 11, iLenght - 10)
         Else
             sScript = sTitName
@@ -154,7 +154,7 @@ Partial Module Funktionen
         ' assigned above are replaced before any write.
         sOM1 = "<!DOCTYPE html PUBLIC " & sComma & "-//W3C//DTD HTML 4.01 Transitional//EN" & sComma & ">"
         sOM2 = "<html><head><title>" & sScript & "</title>"
-        sOM3 = "<meta http-equiv=" & sComma & " content-type" & sComma & " content=" & sComma & "text/html; charset=Windows-1252" & sComma & ">"
+        sOM3 = "<meta http-equiv=" & sComma & "content-type" & sComma & " content=" & sComma & "text/html; charset=Windows-1252" & sComma & ">"
         sOM4 = "<meta name=" & sComma & "author" & sComma & " content=" & sComma & "QuickHelp - eBook Ebooksite.Example" & sComma & ">"
         sOM5 = "<meta name=" & sComma & "publisher" & sComma & " content=" & sComma & "QuickHelp - eBook - Example Publishing Co." & sComma & ">"
         sOM6 = "<meta name=" & sComma & "copyright" & sComma & " content=" & sComma & "QuickHelp - eBook - Example Publishing Co." & sComma & ">"

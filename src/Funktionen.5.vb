@@ -141,18 +141,18 @@ Partial Module Funktionen
         End If
 
         lenc = Len(s3)
-        If lenc > 1 Then
+        If lenc > 10 Then
             ' Drops the first ten characters of s3 and keeps the rest. A 15-character s3 gives
-            ' characters 11 to 15. A value of zero or one character gives an empty caption.
+            ' characters 11 to 15. A value of ten characters or fewer gives an empty caption.
             caption = Mid(s3, 11, lenc - 10)
         Else
             caption = ""
         End If
 
         lenc = Len(s4)
-        If lenc > 1 Then
-            ' s4 is cut the same way. When s4 is empty or was "Select", the page title and table
-            ' header fall back to the h1 caption.
+        If lenc > 10 Then
+            ' s4 is cut the same way. When s4 has ten characters or fewer or was "Select", the
+            ' page title and table header fall back to the h1 caption.
             caption2 = Mid(s4, 11, lenc - 10)
         Else
             caption2 = caption
@@ -171,7 +171,7 @@ Partial Module Funktionen
 
         in1 = "<!DOCTYPE html PUBLIC " & Chr(34) & "-//W3C//DTD HTML 4.01 Transitional//EN" & Chr(34) & ">"
         ibody = "<html><head><title>" & caption2 & "</title>"
-        ibanner = "<meta http-equiv=" & Chr(34) & " content-type" & Chr(34) & " content=" & Chr(34) & "text/html; charset=Windows-1252" & Chr(34) & ">"
+        ibanner = "<meta http-equiv=" & Chr(34) & "content-type" & Chr(34) & " content=" & Chr(34) & "text/html; charset=Windows-1252" & Chr(34) & ">"
         inbanner = "<meta name=" & Chr(34) & "author" & Chr(34) & " content=" & Chr(34) & "QuickHelp - eBook Helpbooks.example" & Chr(34) & ">"
         ihdr = "<meta name=" & Chr(34) & "publisher" & Chr(34) & " content=" & Chr(34) & "QuickHelp - eBook - Sample Publishing Ltd." & Chr(34) & ">"
         idiv = "<meta name=" & Chr(34) & "copyright" & Chr(34) & " content=" & Chr(34) & "QuickHelp - eBook - Sample Publishing Ltd." & Chr(34) & ">"
@@ -223,14 +223,14 @@ Partial Module Funktionen
         ftdclose = "</td></tr></tbody></table>"
 
         ftextueberbg = "<p>" & itdp & "</p>"
-        ftextteilo = "<table class=" & Chr(34) & "dtTABLE" & Chr(34) & " cellspacing=" & Chr(34) & "0" & Chr(34) & " style=" & Chr(34) & "WIDTH: 94%" & Chr(34) & " & KZu"
+        ftextteilo = "<table class=" & Chr(34) & "dtTABLE" & Chr(34) & " cellspacing=" & Chr(34) & "0" & Chr(34) & " style=" & Chr(34) & "WIDTH: 94%" & Chr(34) & cChar2
         ftextteil = s6
         ftextteilu = "</th></tr></thead><tbody>"
         ftextuzbg = "<td style=" & Chr(34) & "text-align: center;" & Chr(34) & cChar2
 
         ' The picture is referenced relative to the page, so it must lie in a pic folder beside
         ' the html file.
-        Bild1 = "<img src=" & Chr(34) & "pic/" & s5 & Chr(34) & piclink & Chr(34) & cChar2 & Replace1
+        Bild1 = "<img src=" & Chr(34) & "pic/" & s5 & Chr(34) & piclink & cChar2 & Replace1
 
         ftextulu = "<p>" & Replace1 & Replace1 & fCopyr & "</p> " & Replace1 & Replace1
 
@@ -375,7 +375,7 @@ err_CreateLayout_18_Html_2:
 
         s1 = "<html><head><title>" & cSideTitel & "</title>"
 
-        s2 = "<meta http-equiv=" & Chr(34) & " content-type" & Chr(34) & " content=" & Chr(34) & "text/html; charset=Windows-1252" & Chr(34) & ">"
+        s2 = "<meta http-equiv=" & Chr(34) & "content-type" & Chr(34) & " content=" & Chr(34) & "text/html; charset=Windows-1252" & Chr(34) & ">"
         s3 = "<meta name=" & Chr(34) & "author" & Chr(34) & " content=" & Chr(34) & "QuickHelp - eBook Helpbooks.example" & Chr(34) & ">"
         s4 = "<meta name=" & Chr(34) & "publisher" & Chr(34) & " content=" & Chr(34) & "QuickHelp - eBook - Sample Publishing Ltd." & Chr(34) & ">"
         s5 = "<meta name=" & Chr(34) & "copyright" & Chr(34) & " content=" & Chr(34) & "QuickHelp - eBook - Sample Publishing Ltd." & Chr(34) & ">"

@@ -216,8 +216,8 @@ OpenFileErr:
             If nPosStart > 0 Then
 
                 ' The title ends at the first ':' at or after nPos. If that ':' lies beyond
-                ' this '#', the negative length makes Mid raise, and the function returns
-                ' False after the header is already appended.
+                ' this '#', the negative length makes Mid raise, and the function closes the
+                ' file and returns False after the header is already appended.
                 nPosEnd = InStr(nPos, cText, ":", CompareMethod.Text)
 
                 If nPosEnd > 0 Then
@@ -260,6 +260,7 @@ OpenFileErr:
         Exit Function
 
 OpenFileErr:
+        If Not WriteObj Is Nothing Then WriteObj.Close()
         SeeAlsoRow = False
     End Function
 

@@ -144,13 +144,13 @@ Partial Module Funktionen
             ' or an unknown letter it writes nothing in the loop.
             cFinalTemplate = Mid(strLine, 1, 1)      ' Get Type of the Line
 
-            ' While nCountTemp is still 1, cHeader1Temp keeps the first seven characters of the
-            ' first T or A line. cHeader2Temp takes the same seven characters of every T or A
+            ' cHeader1Temp keeps the first seven characters of the first T or A line, whatever
+            ' lines come before it. cHeader2Temp takes the same seven characters of every T or A
             ' line. The type letter is one of the seven, so a T line key never equals an A line
             ' key.
             Select Case cFinalTemplate
                 Case "T"
-                    If nCountTemp = 1 Then
+                    If cHeader1Temp = "" Then
                         cHeader1Temp = Mid(strLine, 1, 7)
                     End If
                     cHeader2Temp = Mid(strLine, 1, 7)
@@ -159,7 +159,7 @@ Partial Module Funktionen
                     ' SideBeginTable then receives.
                     nCountTemp = nCountTemp + 1
                 Case "A"
-                    If nCountTemp = 1 Then
+                    If cHeader1Temp = "" Then
                         cHeader1Temp = Mid(strLine, 1, 7)
                     End If
                     cHeader2Temp = Mid(strLine, 1, 7)
@@ -826,7 +826,9 @@ Partial Module Funktionen
 
 
 ' Reached only through On Error from a statement above. The normal path returns before this label.
+' A reader already opened is closed here too.
 ErrHandel1:
+        If Not rd Is Nothing Then rd.Close()
         lReturn = False
         Return (lReturn)
     End Function

@@ -46,7 +46,7 @@ Partial Module Funktionen
         cLine2 = "<html><head><title>" & cTitle & "</title>"
         ' This declares Windows-1252, but the writer below uses Encoding.Default, the system ANSI
         ' code page. The two match only where that code page is 1252.
-        cLine3 = "<meta http-equiv=" & cPunkt & " content-type" & cPunkt & " content=" & cPunkt & "text/html; charset=Windows-1252" & cPunkt & cArrow 'Western Europe
+        cLine3 = "<meta http-equiv=" & cPunkt & "content-type" & cPunkt & " content=" & cPunkt & "text/html; charset=Windows-1252" & cPunkt & cArrow 'Western Europe
         cLine4 = "<meta name=" & cPunkt & "author" & cPunkt & " content=" & cPunkt & "QuickHelp - Webhelp eBook Evrofen.example" & cPunkt & cArrow
         cLine5 = "<meta name=" & cPunkt & "publisher" & cPunkt & " content=" & cPunkt & "QuickHelp - Webhelp eBook - Sample Publisher Ltd." & cPunkt & cArrow
         cLine6 = "<meta name=" & cPunkt & "copyright" & cPunkt & " content=" & cPunkt & "QuickHelp - Webhelp eBook - Sample Publisher Ltd." & cPunkt & cArrow
@@ -340,7 +340,7 @@ nError:
         cLine1 = "<table cellpadding=" & cPunkt & "0" & cPunkt & " " & "cellspacing=" & cPunkt & "0" & cPunkt & " " & "border=" & cPunkt & "0" & cPunkt & " style=" & cPunkt & "text-align: left; height: " & cTableHeight & "px; width: 100%" & cPunkt & cArrow
         cLine2 = "<tr><td valign=" & cPunkt & "top" & cPunkt & cArrow
         cLine3 = ("<table cellpadding=" & cPunkt & "0" & cPunkt & " cellspacing=" & cPunkt & "0" & cPunkt & " border=" & cPunkt & "0" & cPunkt & " style=" & cPunkt) & _
-            "text-align: left; height: 100%; width: 100%; bgcolor=" & cPunkt & cBgColor & cPunkt & cArrow
+            "text-align: left; height: 100%; width: 100%" & cPunkt & " bgcolor=" & cPunkt & cBgColor & cPunkt & cArrow
         cLine4 = "<tr><td valign=" & cPunkt & "top" & cPunkt & cArrow
         ' cA is a single quote, so the id is written as id='masterdiv'.
         cLine5 = "<div id=" & cA & "masterdiv" & cA & cArrow

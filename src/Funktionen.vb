@@ -418,12 +418,13 @@ Weiter:
         Dim ckey As String
         Dim ip As Integer
         Dim tks As Boolean
+        Dim inStream As StreamReader
         Dim il As String = ProjectPfad & sProName & "\" & sProName & ".ini"
 
         If File.Exists(il) Then
             ClearVariProject()
             Dim fstStream As New FileStream(il, FileMode.Open, FileAccess.ReadWrite)
-            Dim inStream As New StreamReader(fstStream, System.Text.Encoding.Default)
+            inStream = New StreamReader(fstStream, System.Text.Encoding.Default)
             maus_ = ""
             inStream.BaseStream.Seek(0, SeekOrigin.Begin)
             Do While (inStream.Peek() > -1)
@@ -434,10 +435,8 @@ Weiter:
                 ip = ip + 1
                 ' The line layout is a five-character key, one separator character, then the value
                 ' from column 7. For "pro21=abcd" (length 10), ip is 10 - 7 + 1 = 4, so caus is
-                ' "abcd". A line of exactly 6 characters gives an empty value. A shorter line
-                ' makes the Mid length negative, which raises an error and returns False while
-                ' keeping the values read so far.
-                caus = Mid(maus_, 7, ip)
+                ' "abcd". A line of 6 characters or fewer gives an empty value.
+                caus = Mid(maus_, 7, Math.Max(ip, 0))
                 Select Case ckey
                     Case "pro18"
                         vPro_18 = caus
@@ -473,6 +472,7 @@ Weiter:
 
         Return tks
 enda:
+        If Not inStream Is Nothing Then inStream.Close()
         Return tks
     End Function
 
@@ -728,9 +728,9 @@ ein:
         For Each FI In fis
             zn = FI.Name
             ' ToDir must end with a backslash, since the file name is appended directly: "C:\out\"
-            ' with "a.gif" gives "C:\out\a.gif". Files already present at the target are skipped,
-            ' so the overwrite flag never replaces anything.
-            If Not File.Exists(ToDir & zn) Then FI.CopyTo(ToDir & zn, True)
+            ' with "a.gif" gives "C:\out\a.gif". Files already present at the target are replaced,
+            ' so a source edited since the last export is copied again.
+            FI.CopyTo(ToDir & zn, True)
         Next
         Return True
 ein:

@@ -17,7 +17,7 @@ Public Class OutputTests
         Return nodes.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(All(n.Nodes)))
     End Function
 
-    ''' <summary>eBook: with a page open the button builds install\helpebook with contents, ini files, pages and the reader.</summary>
+    ''' <summary>eBook: with a page open the button builds install\helpebook with contents, ini files, pages and the reader; without the project's settings file it reports failure.</summary>
     <Fact>
     Public Sub EBookIsBuilt()
         Harness.Isolated(AddressOf EBook)
@@ -25,16 +25,19 @@ Public Class OutputTests
 
     Shared Sub EBook()
         Dim h As New Harness
-        Dim ok As String = ""
+        Dim ok As String = "", failed As String = ""
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "helpebook.exe"), Path.Combine(h.Folder, "helpebook.exe"))
         h.Start(Sub(f)
                     ok = ResString("9836", Select_Language)
+                    failed = ResString("9838", Select_Language)
                     OpenPage(f)
+                    f.Btn_eBook.PerformClick()
+                    File.Delete(ProjectIni)
                     f.Btn_eBook.PerformClick()
                     f.MnuCon_ProjectClose.PerformClick()
                 End Sub)
         Dim book As String = Path.Combine(h.Folder, "project", "quickhelp", "install", "helpebook")
-        Assert.Contains(ok, h.Shown)
+        Assert.Equal({ok, failed}, h.Shown.Where(Function(s) s = ok OrElse s = failed))
         Assert.True(File.Exists(Path.Combine(book, "helpebook.exe")))
         Assert.True(File.Exists(Path.Combine(book, "help", "error.html")))
         Assert.True(File.Exists(Path.Combine(book, "help", "ebook.ini")))
@@ -43,7 +46,7 @@ Public Class OutputTests
     End Sub
 
     ''' <summary>
-    ''' WebHelp with a menu skin and a tree skin: frameset, menu and pages are written; View opens
+    ''' WebHelp with a menu skin and a tree skin: frameset, menu (its style attributes whole) and pages are written; View opens
     ''' index.html. A picture picked for the page icon after one for the open book lands in the page
     ''' icon and in top.html; a second opening lists each skin and page once.
     ''' </summary>
@@ -56,7 +59,7 @@ Public Class OutputTests
         Dim h As New Harness
         Dim ok As String = "", noTitle As String = ""
         Dim viewOff As Boolean, menuJs, treeJs As Boolean
-        Dim skins, pages, distinctPages As Integer, openTag, iconTag As String
+        Dim skins, pages, distinctPages As Integer, openTag, iconTag, menuHtml As String
         h.Picks.Enqueue(Path.Combine(h.Folder, "daten/vorlagen/web/skin_2/bookopen.gif"))
         h.Picks.Enqueue(Path.Combine(h.Folder, "daten/vorlagen/quickhelp/info.gif"))
         Dim web As String = Path.Combine(h.Folder, "project", "quickhelp", "install", "webhelp")
@@ -84,6 +87,7 @@ Public Class OutputTests
                     f.Cb_CrWeb_Skins.SelectedIndex = 0
                     f.Btn_CrWeb_Create.PerformClick()
                     menuJs = File.Exists(Path.Combine(web, "leftmenu.js"))
+                    menuHtml = File.ReadAllText(Path.Combine(web, "leftmenu.html"))
                     f.Cb_CrWeb_Skins.SelectedIndex = 7
                     f.Btn_CrWeb_Create.PerformClick()
                     treeJs = File.Exists(Path.Combine(web, "dtree.js"))
@@ -101,6 +105,7 @@ Public Class OutputTests
         Assert.Contains(noTitle, h.Shown)
         Assert.Equal(2, h.Shown.Where(Function(s) s = ok).Count())
         Assert.True(menuJs)
+        Assert.DoesNotMatch("style=""[^""]*=", menuHtml)
         Assert.True(treeJs)
         For Each name As String In {"index.html", "top.html", "leftmenu.html", Path.Combine("side", "2.html")}
             Assert.True(File.Exists(Path.Combine(web, name)), name)
