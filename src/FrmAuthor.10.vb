@@ -358,6 +358,7 @@ Partial Public Class FrmAuthor
     Private Sub Mnu_About_Activate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Mnu_About.Activate
         Dim Frm_Info As New FrmAbout
         Frm_Info.ShowDialog()
+        Frm_Info.Dispose()
     End Sub
 
     '-----------------------------------------------------------------------------------

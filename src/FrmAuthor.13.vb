@@ -44,9 +44,7 @@ Partial Public Class FrmAuthor
             'Sichern 
             Funktionen.ClearVariProject()
 
-            ' The file is opened for read and write even though it is only read. A read-only or
-            ' locked file therefore fails here and the function returns False.
-            fs = New FileStream(strFile, FileMode.Open, FileAccess.ReadWrite)
+            fs = New FileStream(strFile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
             ' Encoding.Default is the system ANSI code page, so the file must be saved in that
             ' code page for non-ASCII text to load correctly.
             sr = New StreamReader(fs, System.Text.Encoding.Default)
@@ -63,10 +61,10 @@ Partial Public Class FrmAuthor
                 s1 = 7
                 l1 = Len(sInhalt) - s1
                 ' Worked example: a line of length 10 gives l1 = 10 - 7 + 1 = 4, so Mid returns
-                ' the four characters at positions 7 to 10. A line of length 5 or 6 yields an
-                ' empty value. A shorter or blank line gives a negative length, and Mid raises an
-                ' error that ends reading through wegsprung with False.
+                ' the four characters at positions 7 to 10. A shorter or blank line yields an
+                ' empty value.
                 l1 = l1 + 1
+                If l1 < 0 Then l1 = 0
                 subResult = Mid(sInhalt, s1, l1)
 
                 ' Unknown keys are ignored. If a key appears twice, the later line overwrites the
@@ -319,6 +317,7 @@ Partial Public Class FrmAuthor
 
         Return Gef
 wegsprung:
+        If Not sr Is Nothing Then sr.Close()
         Return Gef
     End Function
 

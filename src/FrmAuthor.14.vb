@@ -572,12 +572,12 @@ DbError:
         Dim Seite As String
         Dim iTreefind As Integer
         Dim id As Char = Chr(149)
+        Dim hFs As FileStream
         If File.Exists(Projectverzeichnis) Then
 
-            ' The file is opened before the tree is cleared. If opening fails (missing write
-            ' access, since ReadWrite is requested), the error handler leaves the previous tree as
-            ' it was.
-            Dim hFs As New FileStream(Projectverzeichnis, FileMode.Open, FileAccess.ReadWrite)
+            ' The file is opened before the tree is cleared. If opening fails, the error handler
+            ' leaves the previous tree as it was.
+            hFs = New FileStream(Projectverzeichnis, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
             Dim hFile As New StreamReader(hFs, System.Text.Encoding.Default)
 
             hFile.BaseStream.Seek(0, SeekOrigin.Begin)
@@ -639,7 +639,7 @@ DbError:
         ' This keeps the normal path from falling into the error label.
         Exit Sub
 ErrorHandler:
-
+        If hFs IsNot Nothing Then hFs.Close()
     End Sub
 #End Region
 
@@ -753,7 +753,12 @@ ErrorDat:
 
             ' A copy of the bitmap read from the file, for under Mono a JPEG read from a file or
             ' stream is not drawn on screen.
-            Dim pic As New Bitmap(New Bitmap(File.OpenRead(sPfad)))
+            ' The file and the bitmap read from it are released once copied.
+            Dim picFile As FileStream = File.OpenRead(sPfad)
+            Dim picRead As New Bitmap(picFile)
+            Dim pic As New Bitmap(picRead)
+            picRead.Dispose()
+            picFile.Close()
 
             ' Sizes 16 are centered and 32 and 48 stretched. Any other size is stretched only when
             ' the image is wider than the box. A missing file leaves the current image unchanged.

@@ -128,6 +128,7 @@ Exit_SelectProjectOpen:
                 ' The dialog is modal. The project is opened afterwards whatever its result.
                 Dim Form_Holy As New FrmHoly()
                 Form_Holy.ShowDialog(Me)
+                Form_Holy.Dispose()
             End If
         End If
 
@@ -140,6 +141,7 @@ Exit_SelectProjectOpen:
             If CMenuItemGreenColor = 12 Or CMenuItemGreenColor = 1 Then
                 Dim Form_Holy As New FrmHoly()
                 Form_Holy.ShowDialog(Me)
+                Form_Holy.Dispose()
             End If
         End If
 
@@ -237,9 +239,9 @@ Exit_SaveProjectMappe:
         ' Last Change :                                           07.04.2005 *
         '-----------------------------------------------------------------------
         On Error GoTo Exit_ProjectInhaltLoad
+        Dim objFileStream As FileStream
 
         If (File.Exists(ProjectInhaltStructur)) Then
-            Dim objFileStream As FileStream
             Dim objStreamReader As StreamReader
             Dim Vz1, Vz2, Vz3, Vz1Vz2Vz3 As String
             Dim Vz345x, Vz6789, VzSiteNo As String
@@ -250,7 +252,7 @@ Exit_SaveProjectMappe:
             Dim cRecordTrenn As String = Chr(149)
 
             ' Inhalts -struktur einlesen
-            objFileStream = New FileStream(ProjectInhaltStructur, FileMode.Open, FileAccess.ReadWrite)
+            objFileStream = New FileStream(ProjectInhaltStructur, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
             objStreamReader = New StreamReader(objFileStream, System.Text.Encoding.Default)
 
             Vz012 = 0
@@ -282,9 +284,9 @@ Exit_SaveProjectMappe:
                     ' becomes "005" and "12" becomes "012".
                     Select Case VzLenRect
                         Case 1
-                            Vz3 = "00" & VzSiteNo
+                            Vz3 = "00" & Trim(VzSiteNo)
                         Case 2
-                            Vz3 = "0" & VzSiteNo
+                            Vz3 = "0" & Trim(VzSiteNo)
                         Case 3
                             Select Case VzSiteNo
                                 Case "000" : Vz3 = "000"
@@ -350,7 +352,7 @@ Exit_SaveProjectMappe:
         Exit Sub
 
 Exit_ProjectInhaltLoad:
-
+        If objFileStream IsNot Nothing Then objFileStream.Close()
     End Sub
 
     Private Sub DeletedProject()

@@ -194,7 +194,7 @@ Err_SaveVzFile:
 
         If File.Exists(ProjectInhaltStructur) = True Then
 
-            VzFildStream = New FileStream(ProjectInhaltStructur, FileMode.Open, FileAccess.ReadWrite)
+            VzFildStream = New FileStream(ProjectInhaltStructur, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
             VzStreamReader = New StreamReader(VzFildStream, System.Text.Encoding.Default)
 
             vZStufe1 = 0
@@ -225,9 +225,9 @@ Err_SaveVzFile:
                     ' kept as it stands.
                     Select Case Vzlength
                         Case 1
-                            VztitelNo = "00" & vZNummer
+                            VztitelNo = "00" & Trim(vZNummer)
                         Case 2
-                            VztitelNo = "0" & vZNummer
+                            VztitelNo = "0" & Trim(vZNummer)
                         Case 3
                             If vZNummer <> "000" Then
                                 VztitelNo = vZNummer
@@ -279,7 +279,7 @@ Err_SaveVzFile:
 
 
 Err_VzStructurLoad:
-
+        If VzFildStream IsNot Nothing Then VzFildStream.Close()
 
     End Sub
 
@@ -670,7 +670,7 @@ ErrSave:
         Dim vNrlayout As String = ""
 
         If File.Exists(file1) = True Then
-            Dim vInpFildStream As New FileStream(file1, FileMode.Open, FileAccess.ReadWrite)
+            Dim vInpFildStream As New FileStream(file1, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
             Dim VzStreamReader As New StreamReader(vInpFildStream, System.Text.Encoding.Default)
             VzStreamReader.BaseStream.Seek(0, SeekOrigin.Begin)
 

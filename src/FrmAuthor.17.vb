@@ -36,6 +36,7 @@ Partial Public Class FrmAuthor
         Dim nLen As Integer
         Dim nLength As Integer
         Dim nStartPos As Integer
+        Dim r As StreamReader
 
         ' Site number is used as given, so "7" reads a file ending in "7.dat".
         cFileName = ProjectLayoutIni & pSiteNo & ".dat"
@@ -43,8 +44,8 @@ Partial Public Class FrmAuthor
 
         If File.Exists(cFileName) Then
 
-            Dim F As New FileStream(cFileName, FileMode.Open, FileAccess.ReadWrite)
-            Dim r As New StreamReader(F, System.Text.Encoding.Default)
+            Dim F As New FileStream(cFileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+            r = New StreamReader(F, System.Text.Encoding.Default)
 
             r.BaseStream.Seek(0, SeekOrigin.Begin)
             While r.Peek() > -1
@@ -160,6 +161,7 @@ Partial Public Class FrmAuthor
         Exit Function
 
 Layout_Fehler:
+        If Not r Is Nothing Then r.Close()
 
     End Function
 
@@ -611,6 +613,7 @@ DELETEDSITE:
         Exit Function
 
 Layout_Fehler:
+        If Not r Is Nothing Then r.Close()
 
         RubrikKapitelCheck = False
     End Function

@@ -26,8 +26,8 @@ Partial Public Class FrmAuthor
     ''' </summary>
     Private Sub SaveLayout_18()
 
-        ' Any runtime error jumps to IsError and ends the sub without a message. Steps already
-        ' done, such as the rewritten combo box text, are not undone.
+        ' Any runtime error jumps to IsError and ends the sub with the message of a failed save.
+        ' Steps already done, such as the rewritten combo box text, are not undone.
         On Error GoTo IsError
 
         ' Each check below shows a message, puts focus on the field at fault and leaves the sub.
@@ -230,8 +230,9 @@ Partial Public Class FrmAuthor
             Cb_Help_1_Kapitel_Select.Focus()
             Exit Sub
         End If
+        Exit Sub
 IsError:
-
+        XpMsgInfo(ResString("1055", Select_Language), "")
     End Sub
 
     Private Sub Help_2_Open()

@@ -158,8 +158,7 @@ Partial Public Class FrmAuthor
 			' which jumps to vErr.
 			vZMidString2 = Mid(Cb_Help_2_Rubrik_Select.Text, 11, vZMidStringLenght2 - 10)
 			' CInt followed by CStr drops leading zeros, so "007" becomes "7" before it is padded
-			' again. An empty or non-numeric page number raises an error here and the save stops
-			' with no message.
+			' again. An empty or non-numeric page number raises an error here and the save stops.
 			vZUgNum = CInt(vZSeitenNummer)
 			vZHgNumString = CStr(vZUgNum)
 			
@@ -235,8 +234,9 @@ Partial Public Class FrmAuthor
 		End If
 		Exit Sub
         
-' Any runtime error in the save ends here silently. Changes made before the error, such as the
-' renumbered combo text, are not undone.
+' Any runtime error in the save ends here with the same message as a failed write. Changes made
+' before the error, such as the renumbered combo text, are not undone.
 vErr: 
+		Call XpMsgInfo(ResString("1055", Select_Language), "")
 	End Sub
 End Class

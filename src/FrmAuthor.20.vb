@@ -10,8 +10,9 @@ Partial Public Class FrmAuthor
     Inherits System.Windows.Forms.Form
 
     Private Sub TB_Help_2_ButtonClick(ByVal sender As Object, ByVal e As TD.SandBar.ToolBarItemEventArgs) Handles TB_Help_2.ButtonClick
-        ' Any runtime error jumps to error_ at the end. The handler then returns with no message,
-        ' and buttons, tree state and cHelpEditModus stay as they were at the failing step.
+        ' Any runtime error jumps to error_ at the end. The handler then returns with the message
+        ' of a failed save, and buttons, tree state and cHelpEditModus stay as they were at the
+        ' failing step.
         On Error GoTo error_
 
         Dim Btn As ButtonItemBase = e.Item
@@ -23,7 +24,7 @@ Partial Public Class FrmAuthor
         ' Überprüfen ob Zeilen vorhanden sind. 
         Dim iCount As Integer = Trv_Help_2.GetNodeCount(True)
         ' iCount is read once, before any action runs, so it counts the tree as it was before a
-        ' delete.
+        ' delete; the Delete button is set from a fresh count after it.
         Select Case Tools
 
             Case "Btn_Help_2_Delete"        'Löschen markierte Zeile
@@ -38,7 +39,7 @@ Partial Public Class FrmAuthor
                     ' After the delete the add and edit buttons come back on and Save and Cancel
                     ' go off, since no entry is being entered.
                     Help_2_Del_Item()
-                    If iCount > 0 Then
+                    If Trv_Help_2.GetNodeCount(True) > 0 Then
                         Btn_Help_2_Delete.Enabled = True
                     Else
                         Btn_Help_2_Delete.Enabled = False
@@ -645,8 +646,8 @@ Partial Public Class FrmAuthor
                         Select Case cHelpEditModus
                             Case 1  'Neu Eintrag
                                 ' Setting SelectedIndex to 0 needs at least one item in
-                                ' Cb_Help_2_Icon_Select. On an empty list it raises an error, and
-                                ' the handler ends at error_ with the panel still open.
+                                ' Cb_Help_2_Icon_Select; the layout of the mode has put "None
+                                ' Icon" there.
                                 Cb_Help_2_Icon_Select.SelectedIndex = 0
                                 Help_2_Clear_Modus_4()
                             Case 2  'Edit
@@ -778,6 +779,7 @@ Partial Public Class FrmAuthor
         ' The normal path leaves here, so error_ is reached only through On Error.
         Exit Sub
 error_:
+        XpMsgInfo(ResString("1055", Select_Language), "")
     End Sub
 
 End Class

@@ -325,7 +325,7 @@ Partial Public Class FrmAuthor
         Dim stringName As String
         Dim gifpic As Image
         ' When the folder is missing, neither the combo nor IconWeb is touched, so both keep
-        ' whatever an earlier load put there.
+        ' whatever an earlier load put there; a combo never filled gets "None Icon" alone.
         If System.IO.Directory.Exists(ProjectHtmlGif) Then
             laenge = 0
             laengeGenommen = 0
@@ -377,11 +377,12 @@ Partial Public Class FrmAuthor
                 Else
                     IsSuccessfulLoad = False
                 End If
-                Exit Function
+                Return IsSuccessfulLoad
             Catch ex As Exception
                 IsSuccessfulLoad = False
             End Try
         Else
+            If Cb_Help_2_Icon_Select.Items.Count = 0 Then Cb_Help_2_Icon_Select.Items.Add(New ImageComboItem("None Icon", -1))
             IsSuccessfulLoad = False
         End If
         Return IsSuccessfulLoad

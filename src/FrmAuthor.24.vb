@@ -98,8 +98,8 @@ Partial Public Class FrmAuthor
                             Tx_Help_2_Text.Enabled = False
                             vID = Mid(Switch_Value, 1, 7) ' TAbellen-ID
                             Cb_Help_2_Table_Select.Enabled = True
-                            ' This is the ID stored by whichever T or A node was selected before,
-                            ' not the ID of this node.
+                            ' The ID of the table node the row sits under.
+                            If Not sTrventry.Parent Is Nothing Then Help_2_TableSelect = Mid(sTrventry.Parent.Text, 1, 7)
                             Cb_Help_2_Table_Select.Text = Help_2_TableSelect
                             Cb_Help_2_Table_Select.Enabled = False
                         End If
@@ -179,6 +179,7 @@ Partial Public Class FrmAuthor
                             Call Help_2_Modus_6()
                             vID = Mid(Switch_Value, 1, 7) ' TAbellen-ID
                             Cb_Help_2_Table_Select.Enabled = True
+                            If Not sTrventry.Parent Is Nothing Then Help_2_TableSelect = Mid(sTrventry.Parent.Text, 1, 7)
                             Cb_Help_2_Table_Select.Text = Help_2_TableSelect
                             Cb_Help_2_Table_Select.Enabled = False
                             vBuf_Int_Loop = 9
@@ -456,10 +457,10 @@ Err_Help_WF23:
             ' Everything after the ID and its space, e.g. "Title | Text" from "T.05.00 Title |
             ' Text".
             vBuf_Int_8 = Mid(Trv_Help_2.Nodes.Item(w_1).Text, 9, vBuf_Int_9 - 8)
-            s_kennung_2 = w_1
+            s_kennung_2 = w_1 + 1
 
-            ' The length of the 0-based index picks the padding: indexes 0 to 9 take Case 1, 10 to
-            ' 99 take Case 2. For index 2 the number is "03", so "T.05.00 Title | Text" becomes
+            ' The length of the new number picks the padding: 1 to 9 take Case 1, 10 to 99 take
+            ' Case 2. For index 2 the number is "03", so "T.05.00 Title | Text" becomes
             ' "T.03.00 Title | Text".
             Select Case Len(s_kennung_2)
                 Case 1
@@ -496,7 +497,7 @@ Err_Help_WF23:
 
                     vBuf_Int_8 = Mid(Trv_Help_2.Nodes.Item(w_1).Nodes.Item(w_2).Text, 9, vBuf_Int_9 - 8)
 
-                    s_kennung_2 = w_2
+                    s_kennung_2 = w_2 + 1
 
                     Select Case Len(s_kennung_2)
                         Case 1

@@ -2,8 +2,9 @@ Partial Public Class FrmAuthor
     Inherits System.Windows.Forms.Form
 
     Private Sub Btn_CrWeb_Create_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_CrWeb_Create.Click
-        ' Any runtime error from here on jumps to the empty label at the end. The click then ends
-        ' with no message, the view button keeps its state and the status label is not updated.
+        ' Any runtime error from here on jumps to the label at the end. The click then ends with
+        ' the message of a failed build, the view button keeps its state and the status label is
+        ' not updated.
         On Error GoTo ErrorHandler
         Dim myPos As Integer
         Dim myFile As String
@@ -23,7 +24,7 @@ Partial Public Class FrmAuthor
             Call Cb_CrWeb_Skins.Focus()
             Return
         End If
-        If Trim$(Tx_CrWeb_Logo_Link.Text) = "" Or Trim$(Tx_CrWeb_Logo_Link.Text = "http://www.") Then
+        If Trim$(Tx_CrWeb_Logo_Link.Text) = "" Or Trim$(Tx_CrWeb_Logo_Link.Text) = "http://www." Then
             Call XpMsgInfo(ResString("9808", Select_Language), "")
             Call Tx_CrWeb_Logo_Link.Focus()
             Return
@@ -464,7 +465,7 @@ Partial Public Class FrmAuthor
 
                 MyLogo_URL = Trim$(Tx_CrWeb_Logo_Link.Text)
                 MyBorder = "#F3F3F3"
-                MyHighlight = "#8792ABE"
+                MyHighlight = "#8792AB"
                 MyMarginColor = "#f5f5f5"
 
                 ' All six sizes are 16 here, the same as in Tree White Blue, Tree Yellow Blue and
@@ -1778,7 +1779,7 @@ Partial Public Class FrmAuthor
         ' Stops a normal run before it reaches the error label.
         Exit Sub
 ErrorHandler:
-
+        Call XpMsgInfo(ResString("9809", Select_Language), "")
     End Sub
 
 End Class

@@ -97,7 +97,7 @@ ERROR_Renamed:
                 ' Fixed columns: 7 to 9 hold the page number, 10 is skipped, and 11 to the end
                 ' hold the text. For example, "xxxxxx012 Intro" gives "012" and "Intro".
                 mNumb = Mid(iSep, 7, 3) ' Seite Nummer
-                SideText = Mid(iSep, 11, lTmp - 10) ' Seite Text
+                SideText = Mid(iSep, 11) ' Seite Text
 
                 '----------------------- ist Eingabe eine Zahl ----------------------------------------
 
@@ -124,6 +124,7 @@ ERROR_Renamed:
         Exit Function
 
 ERROR_Renamed: 
+        If Not RefTextRead Is Nothing Then RefTextRead.Close()
         MsgBox("ja Error")
         CopySideToCombo = False
     End Function
@@ -179,7 +180,7 @@ ERROR_Renamed:
 
                 Dim mNumb As String
                 mNumb = Mid(MySepin, 7, 3) ' Seite Nummer
-                SideText = Mid(MySepin, 11, LRTmp - 10) ' Seite Text
+                SideText = Mid(MySepin, 11) ' Seite Text
 
                 '----------------------- ist Eingabe eine Zahl ----------------------------------------
 
@@ -212,6 +213,7 @@ ERROR_Renamed:
         Exit Function
 
 ERROR_Renamed: 
+        If Not RefTextRead Is Nothing Then RefTextRead.Close()
         SideCheck = False
         Exit Function
 

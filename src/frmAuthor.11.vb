@@ -481,7 +481,8 @@ Partial Public Class FrmAuthor
 #Region " Projekt Load  and Save  _Functions "
     ''' <summary>
     ''' This blanks every project field and picture. Each text box that was not already empty raises
-    ''' TextChanged, and so calls ProDatChange. The picture Tags are not touched here.
+    ''' TextChanged, and so calls ProDatChange. The picture Tags are emptied too, so no icon of the
+    ''' last project shown is saved with a new one.
     ''' </summary>
     Private Sub XpProjectDat_FieldClear()
 
@@ -500,18 +501,25 @@ Partial Public Class FrmAuthor
         TxProjec_CompanySupportEmail.Text = ""
 
         PicPrg.Image = NULL
+        PicPrg.Tag = ""
         TxDesc_Group_1.Text = ""
         PicGruppe_1.Image = NULL
+        PicGruppe_1.Tag = ""
         TxLink_1.Text = ""
         Pic_Link_1.Image = NULL
+        Pic_Link_1.Tag = ""
         TxLink_2.Text = ""
         Pic_Link_2.Image = NULL
+        Pic_Link_2.Tag = ""
         TxLink_3.Text = ""
         Pic_Link_3.Image = NULL
+        Pic_Link_3.Tag = ""
         TxDesc_Group_2.Text = ""
         Pic_gruppe_2.Image = NULL
+        Pic_gruppe_2.Tag = ""
         TxDesc_Headline.Text = ""
         Pic_HeadLine.Image = NULL
+        Pic_HeadLine.Tag = ""
         TxFirst_Side.Text = ""
         TxSide_Link_1.Text = ""
         TxSide_Link_2.Text = ""
@@ -576,8 +584,8 @@ Partial Public Class FrmAuthor
     ''' <summary>
     ''' This copies each chosen icon into the project folder and rewrites its picture Tag to the
     ''' bare file name. It returns True only when all six pictures were handled. On the first error
-    ''' it jumps to L0 and returns False. Tags already rewritten before the error stay rewritten,
-    ''' and the remaining pictures are left unprocessed.
+    ''' it jumps to L0 and returns False. Tags already rewritten before the error stay rewritten; the
+    ''' failed one and the remaining pictures are left unprocessed.
     ''' </summary>
     Private Function NewProjectPicCopie() As Boolean
         On Error GoTo L0
@@ -600,9 +608,6 @@ Partial Public Class FrmAuthor
             InX = InStr(PicName, ICPFad, CompareMethod.Text)
             If InX > 0 Then
                 NewFileSTR = Mid(PicName, 1, InX - 1)
-                ' The Tag is shortened to the bare name before the copy. From now on, the picture
-                ' refers to the file by its name inside the project folder.
-                PicPrg.Tag = NewFileSTR
                 InXVar1 = InX
                 InXVar1 = InXVar1 + 1
                 InX = Len(PicName)
@@ -615,6 +620,9 @@ Partial Public Class FrmAuthor
                 ' A file of the same name already in the project folder is kept and not replaced.
                 ' Two different icons with one name would therefore share the first copy.
                 If Not File.Exists(FirstPfad) Then File.Copy(SourcePfad, FirstPfad, True)
+                ' The Tag is shortened to the bare name once the copy is made. From now on, the
+                ' picture refers to the file by its name inside the project folder.
+                PicPrg.Tag = NewFileSTR
             End If
         End If
         ' The next five blocks repeat the same steps for the group, link and headline pictures.
@@ -624,13 +632,13 @@ Partial Public Class FrmAuthor
             InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
-                PicGruppe_1.Tag = NewFileSTR
                 InXVar1 = InXVar1 + 1
                 InX = Len(PicName)
                 InX = InX - InXVar1
                 SourcePfad = Mid(PicName, InXVar1, InX + 1) & "\" & NewFileSTR
                 FirstPfad = ProjectPfadOutFit & NewFileSTR
                 If Not File.Exists(FirstPfad) Then File.Copy(SourcePfad, FirstPfad, True)
+                PicGruppe_1.Tag = NewFileSTR
             End If
         End If
         PicName = Pic_Link_1.Tag
@@ -638,13 +646,13 @@ Partial Public Class FrmAuthor
             InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
-                Pic_Link_1.Tag = NewFileSTR
                 InXVar1 = InXVar1 + 1
                 InX = Len(PicName)
                 InX = InX - InXVar1
                 SourcePfad = Mid(PicName, InXVar1, InX + 1) & "\" & NewFileSTR
                 FirstPfad = ProjectPfadOutFit & NewFileSTR
                 If Not File.Exists(FirstPfad) Then File.Copy(SourcePfad, FirstPfad, True)
+                Pic_Link_1.Tag = NewFileSTR
             End If
         End If
         PicName = Pic_Link_2.Tag
@@ -652,13 +660,13 @@ Partial Public Class FrmAuthor
             InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
-                Pic_Link_2.Tag = NewFileSTR
                 InXVar1 = InXVar1 + 1
                 InX = Len(PicName)
                 InX = InX - InXVar1
                 SourcePfad = Mid(PicName, InXVar1, InX + 1) & "\" & NewFileSTR
                 FirstPfad = ProjectPfadOutFit & NewFileSTR
                 If Not File.Exists(FirstPfad) Then File.Copy(SourcePfad, FirstPfad, True)
+                Pic_Link_2.Tag = NewFileSTR
             End If
         End If
         PicName = Pic_Link_3.Tag
@@ -666,13 +674,13 @@ Partial Public Class FrmAuthor
             InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
-                Pic_Link_3.Tag = NewFileSTR
                 InXVar1 = InXVar1 + 1
                 InX = Len(PicName)
                 InX = InX - InXVar1
                 SourcePfad = Mid(PicName, InXVar1, InX + 1) & "\" & NewFileSTR
                 FirstPfad = ProjectPfadOutFit & NewFileSTR
                 If Not File.Exists(FirstPfad) Then File.Copy(SourcePfad, FirstPfad, True)
+                Pic_Link_3.Tag = NewFileSTR
             End If
         End If
         PicName = Pic_gruppe_2.Tag
@@ -680,13 +688,13 @@ Partial Public Class FrmAuthor
             InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
-                Pic_gruppe_2.Tag = NewFileSTR
                 InXVar1 = InXVar1 + 1
                 InX = Len(PicName)
                 InX = InX - InXVar1
                 SourcePfad = Mid(PicName, InXVar1, InX + 1) & "\" & NewFileSTR
                 FirstPfad = ProjectPfadOutFit & NewFileSTR
                 If Not File.Exists(FirstPfad) Then File.Copy(SourcePfad, FirstPfad, True)
+                Pic_gruppe_2.Tag = NewFileSTR
             End If
         End If
         PicName = Pic_HeadLine.Tag
@@ -694,13 +702,13 @@ Partial Public Class FrmAuthor
             InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
-                Pic_HeadLine.Tag = NewFileSTR
                 InXVar1 = InXVar1 + 1
                 InX = Len(PicName)
                 InX = InX - InXVar1
                 SourcePfad = Mid(PicName, InXVar1, InX + 1) & "\" & NewFileSTR
                 FirstPfad = ProjectPfadOutFit & NewFileSTR
                 If Not File.Exists(FirstPfad) Then File.Copy(SourcePfad, FirstPfad, True)
+                Pic_HeadLine.Tag = NewFileSTR
             End If
         End If
         ' This is reached only when no statement above raised an error. Skipped pictures count as

@@ -57,7 +57,7 @@ Public Class ptToolTipBalloon
 
         ' Remove the window's border to
         ' eliminate the tip's rectangle.
-        style = style Xor ToolTipStyle.WS_BORDER
+        style = style And Not ToolTipStyle.WS_BORDER
 
         ' Add balloon style to get rounded
         ' corners and the balloon tail.

@@ -75,7 +75,7 @@ Public Class PageTests
         Assert.Equal(2, chapters)
     End Sub
 
-    ''' <summary>J9/J11/J12: a text page with a screenshot is refused without chapter (9601) and without picture title (943), then saved into ini\3.dat, contents.dat and contno.dat with the picture and its thumbnail, and built as HTML; it reopens with both lines of its text and its thumbnail on screen; the next page starts without that picture and may not take a section whose chapter has a page (9814/9815).</summary>
+    ''' <summary>J9/J11/J12: a text page with a screenshot is refused without chapter (9601) and without picture title (943), then saved into ini\3.dat, contents.dat and contno.dat with the picture and its thumbnail, and built as HTML, also under a short typed chapter and section; it reopens with both lines of its text and its thumbnail on screen; the next page starts without that picture and may not take a section whose chapter has a page (9814/9815).</summary>
     <Fact>
     Public Sub TextPageIsSaved()
         Run(AddressOf TextPage)
@@ -100,6 +100,8 @@ Public Class PageTests
                     f.Btn_Save.PerformClick()
                     f.Tx_Help_1_ScreeShot_Title.Text = "Bild"
                     f.Btn_Save.PerformClick()
+                    f.Cb_Help_1_Kapitel_Select.Text = "Intro"
+                    f.Cb_Help_1_Rubrik_Select.Text = "Tipps"
                     f.Btn_Create.PerformClick()
                     f.TrvInhalt.SelectedNode = f.TrvInhalt.Nodes(0)
                     f.MnuCon_Side.PerformClick()
@@ -114,6 +116,9 @@ Public Class PageTests
                     f.Btn_Save.PerformClick()
                     f.Cb_Help_1_Rubrik_Select.Text = "Select"
                     f.Btn_Save.PerformClick()
+                    f.Cb_Help_1_Kapitel_Select.Text = "Intro"
+                    f.Cb_Help_1_Rubrik_Select.Text = "Tipps"
+                    f.Btn_Create.PerformClick()
                     refusals.AddRange({Msg("9601"), Msg("943"), Msg("9814") & vbLf & vbCr & vbLf & vbCr & Msg("9815")})
                                    End Sub))
         Dim ini As String = Path.Combine(h.Folder, "project/quickhelp/contents/")
@@ -124,7 +129,10 @@ Public Class PageTests
         Assert.Contains("01.00.004", Contents(h))
         Assert.Equal("4", File.ReadAllText(ini & "contno.dat").Trim())
         Assert.True(File.Exists(ini & "side/pic/minishot.png"))
-        Assert.Contains("pic/shot.png", File.ReadAllText(ini & "side/3.html"))
+        Assert.Equal(2, h.Shown.Where(Function(s) s = Msg("9622")).Count())
+        Dim html As String = File.ReadAllText(ini & "side/3.html")
+        Assert.Contains("pic/shot.png", html)
+        Assert.Equal(System.Text.RegularExpressions.Regex.Matches(html, "<table").Count, System.Text.RegularExpressions.Regex.Matches(html, "<table[^<>]*>").Count)
         Assert.DoesNotContain("shot.png", File.ReadAllText(ini & "ini/4.dat"))
     End Sub
 
@@ -217,7 +225,7 @@ Public Class PageTests
         Assert.Contains("01.01.002", Contents(h))
     End Sub
 
-    ''' <summary>J10/J11/J12: a table page gets each kind of row; a row is edited, a delete is refused in trial mode (1100/1101), a second screenshot row needs its own picture (1220); the page is saved with its .tbl, built as HTML with its icons and screenshot, and opened again with its rows.</summary>
+    ''' <summary>J10/J11/J12: a table page gets each kind of row, a remark before its first table; a row is edited, a delete is refused in trial mode (1100/1101), a second screenshot row needs its own picture (1220), a typed chapter that names none fails the save (1055), an icon row without the icon folder offers None Icon; the page is saved with its .tbl, built as HTML with its icons and screenshot, and opened again with its rows.</summary>
     <Fact>
     Public Sub TablePageIsSavedAndBuilt()
         Run(AddressOf TablePage)
@@ -225,7 +233,7 @@ Public Class PageTests
 
     Shared Sub TablePage()
         Dim h As New Harness
-        Dim rows, reopened As String
+        Dim rows, reopened, noIcons As String
         Dim side As String = Path.Combine(h.Folder, "project/quickhelp/contents/")
         File.WriteAllText(side & "side/2.html", "")
         Call New System.Drawing.Bitmap(60, 40).Save(Path.Combine(h.Folder, "shot2.png"))
@@ -239,19 +247,21 @@ Public Class PageTests
                     Dim save As Action = AddressOf f.Btn_Help_2_Save.PerformClick
                     f.Mnu_Layout_Help_2.PerformClick()
                     f.Btn_Uebernehmen.PerformClick()
+                    add(f.Btn_Help_2_RemarksRow, "Note", "first note")
+                    save()
                     f.Btn_Help_2_Table.PerformClick()
                     f.Tx_Help_2_Table_Titel_1.Text = "Name"
                     f.Tx_Help_2_Table_Titel_2.Text = "Value"
                     save()
                     For Each r As String In {"a", "b"}
-                        f.Trv_Help_2.SelectedNode = f.Trv_Help_2.Nodes(0)
+                        f.Trv_Help_2.SelectedNode = f.Trv_Help_2.Nodes(1)
                         f.Btn_Help_2_Row.PerformClick()
-                        f.Cb_Help_2_Table_Select.Text = "T.01.00"
+                        f.Cb_Help_2_Table_Select.Text = "T.02.00"
                         f.Tx_Help_2_Table_Row.Text = r
                         f.Tx_Help_2_Text.Text = "row " & r & vbLf & "more"
                         save()
                     Next
-                    f.Trv_Help_2.SelectedNode = f.Trv_Help_2.Nodes(0).Nodes(1)
+                    f.Trv_Help_2.SelectedNode = f.Trv_Help_2.Nodes(1).Nodes(1)
                     f.Btn_Help_2_Edit.PerformClick()
                     f.Tx_Help_2_Text.Text = "second"
                     save()
@@ -260,10 +270,17 @@ Public Class PageTests
                     f.Tx_Help_2_Text_Titel.Text = "Block"
                     f.Tx_Help_2_Text.Text = "block text" & vbLf & "second line"
                     save()
+                    ' Without the icon folder an icon row offers "None Icon" alone.
+                    Dim gifs As String = Path.Combine(h.Folder, "daten/vorlagen/quickhelp")
+                    Directory.Move(gifs, gifs & "-away")
+                    f.Btn_Help_2_TableOH.PerformClick()
+                    noIcons = f.Cb_Help_2_Icon_Select.Text
+                    f.Btn_Help_2_Cancel.PerformClick()
+                    Directory.Move(gifs & "-away", gifs)
                     For Each button As TD.SandBar.ButtonItem In {f.Btn_Help_2_TableOH, f.Btn_Help_2_PicRow}
                         f.Trv_Help_2.SelectedNode = f.Trv_Help_2.Nodes(f.Trv_Help_2.Nodes.Count - 1)
                         button.PerformClick()
-                        f.Cb_Help_2_Table_Select.Text = "A.03.00"
+                        f.Cb_Help_2_Table_Select.Text = "A.04.00"
                         f.Cb_Help_2_Icon_Select.SelectedIndex = 1
                         f.Tx_Help_2_Link_Text.Text = "Go"
                         f.Tx_Help_2_Link.Text = "2.html"
@@ -287,6 +304,8 @@ Public Class PageTests
                     add(f.Btn_Help_2_SeeAlsoRow, "See also", "Start:2.html#")
                     save()
                     rows = Dump(f.Trv_Help_2.Nodes)
+                    f.Cb_Help_2_Kapitel_Select.Text = "Intro"
+                    f.Btn_Save.PerformClick()
                     f.Cb_Help_2_Kapitel_Select.SelectedIndex = f.Cb_Help_2_Kapitel_Select.FindString("01.00")
                     f.Btn_Save.PerformClick()
                     f.Btn_Create.PerformClick()
@@ -298,13 +317,16 @@ Public Class PageTests
                                    End Sub))
         Assert.Contains(Msg("1100") & vbLf & vbCr & vbLf & vbCr & Msg("1101"), h.Shown)
         Assert.Contains(Msg("1220"), h.Shown)
+        Assert.Contains(Msg("1055"), h.Shown)
+        Assert.Equal("None Icon", noIcons)
         Assert.Equal(rows, reopened.Replace(vbCr, ""))
         Dim tbl As String = File.ReadAllText(side & "ini/3.tbl")
         For Each kind As String In {"T", "R", "B", "A", "I", "P", "M", "X", "C", "L"}
             Assert.Contains(vbLf & kind & ".", vbLf & tbl)
         Next
         Dim html As String = File.ReadAllText(side & "side/3.html")
-        For Each text As String In {"row a", "second", "block text", "icon Btn_Help_2_PicRow", "param text", "remark text", "code()", "shot text", "Start", "Einleitung"}
+        Assert.Equal(System.Text.RegularExpressions.Regex.Matches(html, "<table").Count, System.Text.RegularExpressions.Regex.Matches(html, "</table>").Count)
+        For Each text As String In {"first note", "row a", "second", "block text", "icon Btn_Help_2_PicRow", "param text", "remark text", "code()", "shot text", "Start", "Einleitung"}
             Assert.Contains(text, html)
         Next
         Assert.DoesNotContain(">Select<", html)

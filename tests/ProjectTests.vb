@@ -22,7 +22,7 @@ Public Class ProjectTests
         f.TxFirst_Side.Text = "5"
     End Sub
 
-    ''' <summary>New project: files, list line, copied icon shown in its box, new node; then a fourth project is refused in trial mode.</summary>
+    ''' <summary>New project after viewing another's properties: files, list line, copied icon shown in its box, no icon of the other project, new node; then a fourth project is refused in trial mode.</summary>
     <Fact>
     Public Sub NewProjectIsCreated()
         Harness.Isolated(AddressOf NewProject)
@@ -40,6 +40,8 @@ Public Class ProjectTests
         End Using
         h.Picks.Enqueue(Path.Combine(h.Folder, "project/group1.bmp"))
         h.Start(Sub(f)
+                    f.TrvProject.SelectedNode = Sample(f)
+                    f.MnuCon_Projectproperty.PerformClick()
                     f.Btn_NewProjekt.PerformClick()
                     Fill(f)
                     Harness.Invoke(f, "PicGruppe_1_MouseDown", f.PicGruppe_1, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
@@ -60,6 +62,7 @@ Public Class ProjectTests
         Next
         Assert.Contains("Demo" & Chr(149) & "vTxProjectDesc", File.ReadAllLines(Path.Combine(h.Folder, "project\project.dat"), System.Text.Encoding.Default))
         Assert.Contains("pro25" & Chr(149) & "vTxProjec_CompanySupportPhone", File.ReadAllLines(p & "Demo.ini", System.Text.Encoding.Default))
+        Assert.Contains("pro04" & Chr(149) & "0", File.ReadAllLines(p & "Demo.ini", System.Text.Encoding.Default))
     End Sub
 
     ''' <summary>J2 checks: each empty field, in the form's order, is named by its own message and gets the focus; nothing is written.</summary>
