@@ -639,7 +639,7 @@ DbError:
         ' This keeps the normal path from falling into the error label.
         Exit Sub
 ErrorHandler:
-        If hFs IsNot Nothing Then hFs.Close()
+        If Not hFs Is Nothing Then hFs.Close()
     End Sub
 #End Region
 

@@ -352,7 +352,7 @@ Exit_SaveProjectMappe:
         Exit Sub
 
 Exit_ProjectInhaltLoad:
-        If objFileStream IsNot Nothing Then objFileStream.Close()
+        If Not objFileStream Is Nothing Then objFileStream.Close()
     End Sub
 
     Private Sub DeletedProject()

@@ -279,7 +279,7 @@ Err_SaveVzFile:
 
 
 Err_VzStructurLoad:
-        If VzFildStream IsNot Nothing Then VzFildStream.Close()
+        If Not VzFildStream Is Nothing Then VzFildStream.Close()
 
     End Sub
 
