@@ -1,4 +1,0 @@
-Partial Public Class FrmAuthor
-    Inherits System.Windows.Forms.Form
-
-End Class
