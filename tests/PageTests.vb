@@ -30,7 +30,7 @@ Public Class PageTests
         Return File.ReadAllText(Path.Combine(h.Folder, "project/quickhelp/contents/contents.dat"))
     End Function
 
-    ''' <summary>J8: chapter and section are added (empty text 9586/9587, no chapter 9588); a title is renamed, while undo and cancel (9585) keep it; delete is refused in trial mode (1100/1101) and Exit before Create (9590/9591); Create writes contents.dat and reloads the tree.</summary>
+    ''' <summary>Contents editor: chapter and section are added (empty text 9586/9587, no chapter 9588); a title is renamed, while undo and cancel (9585) keep it; delete is refused in trial mode (1100/1101) and Exit before Create (9590/9591); Create writes contents.dat and reloads the tree.</summary>
     <Fact>
     Public Sub TableOfContentsIsEdited()
         Run(AddressOf Toc)
@@ -75,7 +75,7 @@ Public Class PageTests
         Assert.Equal(2, chapters)
     End Sub
 
-    ''' <summary>J9/J11/J12: a text page with a screenshot is refused without chapter (9601) and without picture title (943), then saved into ini\3.dat, contents.dat and contno.dat with the picture and its thumbnail, and built as HTML, also under a short typed chapter and section; it reopens with both lines of its text and its thumbnail on screen; the next page starts without that picture and may not take a section whose chapter has a page (9814/9815).</summary>
+    ''' <summary>A text page with a screenshot is refused without chapter (9601) and without picture title (943), then saved into ini\3.dat, contents.dat and contno.dat with the picture and its thumbnail, and built as HTML, also under a short typed chapter and section; it reopens with both lines of its text and its thumbnail on screen; the next page starts without that picture and may not take a section whose chapter has a page (9814/9815).</summary>
     <Fact>
     Public Sub TextPageIsSaved()
         Run(AddressOf TextPage)
@@ -136,7 +136,7 @@ Public Class PageTests
         Assert.DoesNotContain("shot.png", File.ReadAllText(ini & "ini/4.dat"))
     End Sub
 
-    ''' <summary>J11: the sample text page opens read-only with its text and picture; after Edit, Discard (9618) brings the text back and Cancel asks 9759.</summary>
+    ''' <summary>The sample text page opens read-only with its text and picture; after Edit, Discard (9618) brings the text back and Cancel asks 9759.</summary>
     <Fact>
     Public Sub TextPageIsOpenedAndDiscarded()
         Run(AddressOf OpenPage)
@@ -179,7 +179,7 @@ Public Class PageTests
         Return String.Join("/", nodes.Cast(Of TreeNode)().Select(Function(n) n.Text & "=" & CStr(n.Tag) & "{" & Dump(n.Nodes) & "}"))
     End Function
 
-    ''' <summary>J14: removing the page number of a contents entry asks (9617), rewrites contents.dat and says so (9616).</summary>
+    ''' <summary>Removing the page number of a contents entry asks (9617), rewrites contents.dat and says so (9616).</summary>
     <Fact>
     Public Sub PageNumberIsRemoved()
         Run(AddressOf RemovePageNumber)
@@ -200,7 +200,7 @@ Public Class PageTests
         Assert.DoesNotContain("01.01.002", Contents(h))
     End Sub
 
-    ''' <summary>J13: deleting the open page is refused in trial mode (1100/1101) and contents.dat keeps it.</summary>
+    ''' <summary>Deleting the open page is refused in trial mode (1100/1101) and contents.dat keeps it.</summary>
     <Fact>
     Public Sub PageDeleteRefusedInTrial()
         Run(AddressOf DeletePage)
@@ -225,7 +225,7 @@ Public Class PageTests
         Assert.Contains("01.01.002", Contents(h))
     End Sub
 
-    ''' <summary>J10/J11/J12: a table page gets each kind of row, a remark before its first table; a row is edited, a delete is refused in trial mode (1100/1101), a second screenshot row needs its own picture (1220), a typed chapter that names none fails the save (1055), an icon row without the icon folder offers None Icon; the page is saved with its .tbl, built as HTML with its icons and screenshot, and opened again with its rows.</summary>
+    ''' <summary>A table page gets each kind of row, a remark before its first table; a row is edited, a delete is refused in trial mode (1100/1101), a second screenshot row needs its own picture (1220), a typed chapter that names none fails the save (1055), an icon row without the icon folder offers None Icon; the page is saved with its .tbl, built as HTML with its icons and screenshot, and opened again with its rows.</summary>
     <Fact>
     Public Sub TablePageIsSavedAndBuilt()
         Run(AddressOf TablePage)

@@ -65,7 +65,7 @@ Public Class ProjectTests
         Assert.Contains("pro04" & Chr(149) & "0", File.ReadAllLines(p & "Demo.ini", System.Text.Encoding.Default))
     End Sub
 
-    ''' <summary>J2 checks: each empty field, in the form's order, is named by its own message and gets the focus; nothing is written.</summary>
+    ''' <summary>New-project checks: each empty field, in the form's order, is named by its own message and gets the focus; nothing is written.</summary>
     <Fact>
     Public Sub EachEmptyFieldHasOwnMessage()
         Harness.Isolated(AddressOf EmptyFields)
@@ -182,7 +182,7 @@ Public Class ProjectTests
         Assert.Contains("pro09" & Chr(149) & "Link 2", ini)
     End Sub
 
-    ''' <summary>J6: right-click pictures and a side-link box: the program icon is deleted, an icon and a page are chosen in the file dialog; after Save the properties show them, the icon is copied to outfit and the ini stores "0" for the deleted one.</summary>
+    ''' <summary>Project icons and side links: right-click pictures and a side-link box: the program icon is deleted, an icon and a page are chosen in the file dialog; after Save the properties show them, the icon is copied to outfit and the ini stores "0" for the deleted one.</summary>
     <Fact>
     Public Sub IconsAndSideLinkAreChosen()
         Harness.Isolated(AddressOf Icons)
