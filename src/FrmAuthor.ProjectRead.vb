@@ -20,18 +20,15 @@ Partial Public Class FrmAuthor
         ' before the error keep their new values.
         On Error GoTo wegsprung
 
-        Dim Merker As String
-        Dim sText As String
         Dim Gef As Boolean
         Dim sInhalt As String
         Dim strFile As String
         Dim sPicPath As String = ProjectPfad & sProName & "\outfit\"
         Dim sKey As String
-        Dim iLoop As Int32
         Dim s1 As Int32
         Dim l1 As Int32
 
-        Dim strFileSize As String
+        Dim sPicFile As String
         Dim subResult As String
         Dim fs As FileStream
         Dim sr As StreamReader
@@ -53,7 +50,7 @@ Partial Public Class FrmAuthor
 
             While sr.Peek() > -1
 
-                sInhalt = sr.ReadLine.ToString
+                sInhalt = sr.ReadLine
                 ' The key is always the first five characters. Character six is skipped as a
                 ' separator, and the value runs from character seven to the end of the line.
                 sKey = Mid(sInhalt, 1, 5)
@@ -93,11 +90,11 @@ Partial Public Class FrmAuthor
                         If subResult <> "0" Then
                             PicPrg.Tag = subResult
 
-                            strFileSize = sPicPath & subResult
+                            sPicFile = sPicPath & subResult
                             ' The number passed to ViewPicture differs per slot: 16 for the
                             ' program and link icons, 32 for the group icons, 48 for the headline
                             ' icon.
-                            ViewPicture(PicPrg, strFileSize, 16)
+                            ViewPicture(PicPrg, sPicFile, 16)
 
                             ' This copy must follow ViewPicture so that vPro_4 receives the image
                             ' just loaded rather than the previous one. The same order applies to
@@ -117,8 +114,8 @@ Partial Public Class FrmAuthor
                         If subResult <> "0" Then
                             PicGruppe_1.Tag = subResult
 
-                            strFileSize = sPicPath & subResult
-                            ViewPicture(PicGruppe_1, strFileSize, 32)
+                            sPicFile = sPicPath & subResult
+                            ViewPicture(PicGruppe_1, sPicFile, 32)
 
                             vPro_6.Image = PicGruppe_1.Image
                             vPro_6.Tag = subResult
@@ -135,8 +132,8 @@ Partial Public Class FrmAuthor
                         If subResult <> "0" Then
                             Pic_Link_1.Tag = subResult
 
-                            strFileSize = sPicPath & subResult
-                            ViewPicture(Pic_Link_1, strFileSize, 16)
+                            sPicFile = sPicPath & subResult
+                            ViewPicture(Pic_Link_1, sPicFile, 16)
 
                             vPro_8.Image = Pic_Link_1.Image
                             vPro_8.Tag = subResult
@@ -153,8 +150,8 @@ Partial Public Class FrmAuthor
                         If subResult <> "0" Then
                             Pic_Link_2.Tag = subResult
 
-                            strFileSize = sPicPath & subResult
-                            ViewPicture(Pic_Link_2, strFileSize, 16)
+                            sPicFile = sPicPath & subResult
+                            ViewPicture(Pic_Link_2, sPicFile, 16)
 
                             vPro_10.Image = Pic_Link_2.Image
                             vPro_10.Tag = subResult
@@ -171,8 +168,8 @@ Partial Public Class FrmAuthor
                         If subResult <> "0" Then
                             Pic_Link_3.Tag = subResult
 
-                            strFileSize = sPicPath & subResult
-                            ViewPicture(Pic_Link_3, strFileSize, 16)
+                            sPicFile = sPicPath & subResult
+                            ViewPicture(Pic_Link_3, sPicFile, 16)
 
                             vPro_12.Image = Pic_Link_3.Image
                             vPro_12.Tag = subResult
@@ -189,8 +186,8 @@ Partial Public Class FrmAuthor
                         If subResult <> "0" Then
                             Pic_gruppe_2.Tag = subResult
 
-                            strFileSize = sPicPath & subResult
-                            ViewPicture(Pic_gruppe_2, strFileSize, 32)
+                            sPicFile = sPicPath & subResult
+                            ViewPicture(Pic_gruppe_2, sPicFile, 32)
 
                             vPro_14.Image = Pic_gruppe_2.Image
                             vPro_14.Tag = subResult
@@ -207,8 +204,8 @@ Partial Public Class FrmAuthor
                         If subResult <> "0" Then
                             Pic_HeadLine.Tag = subResult
 
-                            strFileSize = sPicPath & subResult
-                            ViewPicture(Pic_HeadLine, strFileSize, 48)
+                            sPicFile = sPicPath & subResult
+                            ViewPicture(Pic_HeadLine, sPicFile, 48)
 
                             vPro_16.Image = Pic_HeadLine.Image
                             vPro_16.Tag = subResult
