@@ -27,7 +27,7 @@ Partial Public Class FrmAuthor
 
         Dim BtnCases As TD.SandBar.ButtonItemBase = e.Item
         Dim BtnTag As Object
-        BtnTag = CType(BtnCases.Tag, Object)
+        BtnTag = BtnCases.Tag
         Dim iCheck, jCheck As Integer
 
         '###########################################################  Befehle des Menüband abarbeiten
@@ -413,16 +413,14 @@ Partial Public Class FrmAuthor
                             Case 18
                                 Pic_Help_1_ScreenShot_Pic.Enabled = True
 
-                                Dim ipi As Integer
-                                Dim pict As Boolean
+                                Dim NoScreenShot As Boolean
                                 ' With no screenshot loaded the page is built by
                                 ' CreateLayout_18_Html, otherwise by CreateLayout_18_Html_2. Both
                                 ' take the same arguments.
-                                pict = Pic_Help_1_ScreenShot_Pic.Image Is Nothing
+                                NoScreenShot = Pic_Help_1_ScreenShot_Pic.Image Is Nothing
                                 Pic_Help_1_ScreenShot_Pic.Enabled = False
 
-                                If pict = True Then
-                                    ipi = 1
+                                If NoScreenShot = True Then
                                     XpMsgYesNo(ResString("9621", Select_Language), "")
                                     If AntYesNo = 1 Then
                                         StBarP1.Text = ""
@@ -430,45 +428,44 @@ Partial Public Class FrmAuthor
                                         ' The wait form is shown modeless and refreshed so it
                                         ' paints before the synchronous build blocks the UI
                                         ' thread. It is closed and disposed on both outcomes.
-                                        Dim frm30 As New FrmWait
-                                        frm30.StartPosition = FormStartPosition.CenterParent
-                                        frm30.Show()
-                                        frm30.Refresh()
+                                        Dim WaitForm As New FrmWait
+                                        WaitForm.StartPosition = FormStartPosition.CenterParent
+                                        WaitForm.Show()
+                                        WaitForm.Refresh()
                                         ' Startet die Erstellung einer html-Hilfedatei
                                         If CreateLayout_18_Html(Project_Name, Tx_Help_1_Seitennummer.Text, Cb_Help_1_Kapitel_Select.Text, Cb_Help_1_Rubrik_Select.Text, _
                                                       CType(Pic_Help_1_ScreenShot_Pic.Tag, String), Tx_Help_1_ScreeShot_Title.Text, vZAusRicht, Tx_Help_1_Text.Text) = True Then
-                                            frm30.Close()
-                                            frm30.Dispose()
+                                            WaitForm.Close()
+                                            WaitForm.Dispose()
                                             XpMsgInfo(ResString("9622", Select_Language), "")
                                         Else
-                                            frm30.Close()
-                                            frm30.Dispose()
+                                            WaitForm.Close()
+                                            WaitForm.Dispose()
                                             XpMsgInfo(ResString("9623", Select_Language), ResString("9624", Select_Language))
                                         End If
                                     End If
                                     '########################################################################
                                 Else
 
-                                    ipi = 2
                                     XpMsgYesNo(ResString("9621", Select_Language), "")
                                     If AntYesNo = 1 Then
                                         StBarP1.Text = ""
                                         Me.Refresh()
-                                        Dim frm31 As New FrmWait
-                                        frm31.StartPosition = FormStartPosition.CenterParent
-                                        frm31.Show()
-                                        frm31.Refresh()
+                                        Dim WaitForm As New FrmWait
+                                        WaitForm.StartPosition = FormStartPosition.CenterParent
+                                        WaitForm.Show()
+                                        WaitForm.Refresh()
                                         ' Startet die Erstellung einer html-Hilfedatei
 
                                         If CreateLayout_18_Html_2(Project_Name, Tx_Help_1_Seitennummer.Text, Cb_Help_1_Kapitel_Select.Text, Cb_Help_1_Rubrik_Select.Text, _
                                        CType(Pic_Help_1_ScreenShot_Pic.Tag, String), Tx_Help_1_ScreeShot_Title.Text, vZAusRicht, Tx_Help_1_Text.Text) = True Then
 
-                                            frm31.Close()
-                                            frm31.Dispose()
+                                            WaitForm.Close()
+                                            WaitForm.Dispose()
                                             XpMsgInfo(ResString("9622", Select_Language), "")
                                         Else
-                                            frm31.Close()
-                                            frm31.Dispose()
+                                            WaitForm.Close()
+                                            WaitForm.Dispose()
                                             XpMsgInfo(ResString("9623", Select_Language), ResString("9624", Select_Language))
                                         End If
                                     End If
@@ -479,19 +476,19 @@ Partial Public Class FrmAuthor
                                 If AntYesNo = 1 Then
                                     StBarP1.Text = ""
                                     Me.Refresh()
-                                    Dim frm37 As New FrmWait
-                                    frm37.StartPosition = FormStartPosition.CenterParent
-                                    frm37.Show()
-                                    frm37.Refresh()
+                                    Dim WaitForm As New FrmWait
+                                    WaitForm.StartPosition = FormStartPosition.CenterParent
+                                    WaitForm.Show()
+                                    WaitForm.Refresh()
                                     ' Startet die Erstellung einer html-Hilfedatei
                                     If CreateHelpSite(Tx_Help_2_Seitennummer.Text, Cb_Help_2_Kapitel_Select.Text, Cb_Help_2_Rubrik_Select.Text) = True Then
 
-                                        frm37.Close()
-                                        frm37.Dispose()
+                                        WaitForm.Close()
+                                        WaitForm.Dispose()
                                         XpMsgInfo(ResString("9622", Select_Language), "")
                                     Else
-                                        frm37.Close()
-                                        frm37.Dispose()
+                                        WaitForm.Close()
+                                        WaitForm.Dispose()
                                         XpMsgInfo(ResString("9623", Select_Language), ResString("9624", Select_Language))
                                     End If
                                 End If
@@ -517,7 +514,7 @@ DbError:
     Private Sub ProjectDatOpen()
         ' Cancel closes the page only when Project_Activ_Page equals "XpProjectDat", so this
         ' relies on the control's Name being exactly that.
-        Project_Activ_Page = XpProjectDat.Name.ToString
+        Project_Activ_Page = XpProjectDat.Name
         XpProject_Open = True
         XpProjectDat_Open()
         Enabled_True_XpProjectDat()
@@ -567,11 +564,11 @@ DbError:
         On Error GoTo ErrorHandler
         Dim hZeile As Integer
         Dim hStr As String
-        Dim lngX As Integer
+        Dim iPos As Integer
         Dim nodeNew As Integer
         Dim Seite As String
         Dim iTreefind As Integer
-        Dim id As Char = Chr(149)
+        Dim cTrenn As Char = Chr(149)
         Dim hFs As FileStream
         If File.Exists(Projectverzeichnis) Then
 
@@ -595,18 +592,18 @@ DbError:
                     ' hZeile starts at 1 and is raised before each read, so the first file line is
                     ' 2. cIsLanguage therefore sees only the first two file lines.
                     hZeile = hZeile + 1
-                    hStr = hFile.ReadLine.ToString
-                    lngX = InStr(hStr, CType(id, String), CompareMethod.Text)
+                    hStr = hFile.ReadLine
+                    iPos = InStr(hStr, cTrenn, CompareMethod.Text)
                     ' Each line of the project file is "page<Chr(149)>content". For
-                    ' "Intro<sep>abc" (length 9), lngX is 6 and Seite is "Intro". lngX then
+                    ' "Intro<sep>abc" (length 9), iPos is 6 and Seite is "Intro". iPos then
                     ' becomes 7, hLen is 9 - 7 = 2, and Mid(hStr, 7, 3) gives "abc". A line
-                    ' without the separator makes lngX 0 and Mid$ raise an error, which ends the
+                    ' without the separator makes iPos 0 and Mid$ raise an error, which ends the
                     ' load at that line.
-                    Seite = Mid$(hStr, 1, lngX - 1)
-                    lngX = lngX + 1
+                    Seite = Mid$(hStr, 1, iPos - 1)
+                    iPos = iPos + 1
                     Dim hLen As Integer = Len(hStr)
-                    hLen = hLen - lngX
-                    Dim Inhalt As String = Mid(hStr, lngX, hLen + 1)
+                    hLen = hLen - iPos
+                    Dim Inhalt As String = Mid(hStr, iPos, hLen + 1)
 
                     If cWinPanelPosX = True Then
                         If hZeile = 2 Or hZeile = 3 Then
@@ -648,18 +645,18 @@ ErrorHandler:
     Private Function AddItemProject(ByVal sNewItem As String, ByVal sSubItem As String) As Boolean
 
         On Error GoTo Err_ICreateItem
-        Dim s1 As FileStream
+        Dim fs As FileStream
         Dim iTrvIndexAdd As Integer = 0
         ' This returns False unless every step below succeeds.
         AddItemProject = False
-        Dim Help_id As Char = Chr(149)
+        Dim cTrenn As Char = Chr(149)
 
-        s1 = New FileStream(Projectverzeichnis, FileMode.Append, FileAccess.Write)
-        Dim sw1 As New StreamWriter(s1, System.Text.Encoding.Default)
+        fs = New FileStream(Projectverzeichnis, FileMode.Append, FileAccess.Write)
+        Dim sw1 As New StreamWriter(fs, System.Text.Encoding.Default)
         ' This writes the same format LoadProjectFromFile reads. The reader splits at the first
         ' separator, so sNewItem must not contain Chr(149) while sSubItem may. Neither may contain
         ' a line break, or the reader would see two entries.
-        Dim Newitem As String = sNewItem & Help_id & sSubItem
+        Dim Newitem As String = sNewItem & cTrenn & sSubItem
         sw1.BaseStream.Seek(0, SeekOrigin.End)
         ' The line is written to the file before the tree is touched. If the tree update fails,
         ' the file keeps the new entry but the function still returns False.
@@ -708,7 +705,7 @@ Err_ICreateItem:
         On Error GoTo ErrorDat
         ' With no selected node this line errors and the handler ends the method silently.
         Dim selectnode As TreeNode = TrvProject.SelectedNode
-        Dim SeitenInhalt As String = selectnode.Text.ToString
+        Dim SeitenInhalt As String = selectnode.Text
         Dim SeitenTag As String = CType(selectnode.Tag, String)
 
         ' The root node has no Tag and Trim of Nothing is "", so selecting the root does nothing.
