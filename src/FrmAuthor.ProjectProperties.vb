@@ -584,19 +584,19 @@ Partial Public Class FrmAuthor
     ''' <summary>
     ''' This copies each chosen icon into the project folder and rewrites its picture Tag to the
     ''' bare file name. It returns True only when all six pictures were handled. On the first error
-    ''' it jumps to L0 and returns False. Tags already rewritten before the error stay rewritten; the
+    ''' it jumps to Fehler1 and returns False. Tags already rewritten before the error stay rewritten; the
     ''' failed one and the remaining pictures are left unprocessed.
     ''' </summary>
     Private Function NewProjectPicCopie() As Boolean
-        On Error GoTo L0
+        On Error GoTo Fehler1
         Dim InX As Integer
-        Dim XpPFad As Boolean = False
+        Dim Ok As Boolean = False
         Dim NewFileSTR As String
         Dim InXVar1 As Integer
         ' A Tag pointing outside the project has the form name & Chr(149) & source folder. A Tag
         ' without this separator is taken to be a bare name already, and is neither changed nor
         ' copied.
-        Dim ICPFad As Char = Chr(149)
+        Dim cTrenn As Char = Chr(149)
         Dim SourcePfad, FirstPfad As String
         Dim PicName As String = PicPrg.Tag
         ' Trim turns a Tag of Nothing into an empty string, so pictures with no icon are skipped.
@@ -605,7 +605,7 @@ Partial Public Class FrmAuthor
             ' Worked example: Tag "a.ico" & sep & "C:\icons" is 14 characters long, with the
             ' separator at 6. The name is Mid(1, 5) = "a.ico". The folder starts at 7 with length
             ' 14 - 7 + 1 = 8, giving "C:\icons". The source is then "C:\icons\a.ico".
-            InX = InStr(PicName, ICPFad, CompareMethod.Text)
+            InX = InStr(PicName, cTrenn, CompareMethod.Text)
             If InX > 0 Then
                 NewFileSTR = Mid(PicName, 1, InX - 1)
                 InXVar1 = InX
@@ -629,7 +629,7 @@ Partial Public Class FrmAuthor
         ' Any change to the Tag format must be made in all six blocks.
         PicName = PicGruppe_1.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
+            InXVar1 = InStr(PicName, cTrenn, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 InXVar1 = InXVar1 + 1
@@ -643,7 +643,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_Link_1.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
+            InXVar1 = InStr(PicName, cTrenn, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 InXVar1 = InXVar1 + 1
@@ -657,7 +657,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_Link_2.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
+            InXVar1 = InStr(PicName, cTrenn, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 InXVar1 = InXVar1 + 1
@@ -671,7 +671,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_Link_3.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
+            InXVar1 = InStr(PicName, cTrenn, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 InXVar1 = InXVar1 + 1
@@ -685,7 +685,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_gruppe_2.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
+            InXVar1 = InStr(PicName, cTrenn, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 InXVar1 = InXVar1 + 1
@@ -699,7 +699,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_HeadLine.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, ICPFad, CompareMethod.Text)
+            InXVar1 = InStr(PicName, cTrenn, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 InXVar1 = InXVar1 + 1
@@ -713,12 +713,12 @@ Partial Public Class FrmAuthor
         End If
         ' This is reached only when no statement above raised an error. Skipped pictures count as
         ' handled.
-        XpPFad = True
-        Return XpPFad
-' This is the error exit. XpPFad is still False here, so the caller only sees failure and not
+        Ok = True
+        Return Ok
+' This is the error exit. Ok is still False here, so the caller only sees failure and not
 ' which picture caused it.
-L0:
-        Return XpPFad
+Fehler1:
+        Return Ok
     End Function
 
 #End Region
