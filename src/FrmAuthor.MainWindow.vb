@@ -389,8 +389,7 @@ Partial Public Class FrmAuthor
         ' Project_Modus 2 on the XpProjectDat page blocks exit. XpProjectDat_Close resets the mode
         ' to 0 and clears the page, which lifts this block.
         If Project_Activ_Page = "XpProjectDat" And Project_Modus = 2 Then
-            Dim alter_x As String = ResString("9779", Select_Language)
-            XpMsgInfo(alter_x, "")
+            XpMsgInfo(ResString("9779", Select_Language), "")
             Exit Sub
         End If
 
@@ -405,8 +404,7 @@ Partial Public Class FrmAuthor
                     Exit Sub
             End Select
         Else
-            Dim alter_x As String = ResString("9760", Select_Language)
-            XpMsgInfo(alter_x, "")
+            XpMsgInfo(ResString("9760", Select_Language), "")
             Exit Sub
         End If
     End Sub
@@ -421,16 +419,14 @@ Partial Public Class FrmAuthor
         ' These checks run in the same order as in Mnu_Exit_Activate. The page/mode check comes
         ' first, then the open project, and only then the splash case and the exit question.
         If Project_Activ_Page = "XpProjectDat" And Project_Modus = 2 Then
-            Dim alter_x As String = ResString("9779", Select_Language)
-            XpMsgInfo(alter_x, "")
+            XpMsgInfo(ResString("9779", Select_Language), "")
             e.Cancel = True
             Exit Sub
         End If
 
         ' Projekt offen abfrage
         If XpProject_Open = True Then
-            Dim alter_x As String = ResString("9760", Select_Language)
-            XpMsgInfo(alter_x, "")
+            XpMsgInfo(ResString("9760", Select_Language), "")
             e.Cancel = True
             Exit Sub
         End If
