@@ -10,11 +10,11 @@ Public Class FrmWait
 
     Private Sub FrmWait_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim cColor As New XpStyles.Create
+        Dim MyFormStyle As New XpStyles.Create
         ' Layout is suspended while every control is restyled, and DoEvents lets the window paint
         ' before the message is set.
         Me.SuspendLayout()
-        cColor.SetControlsToFlatStyle(New System.Windows.Forms.Control, Me, False)
+        MyFormStyle.SetControlsToFlatStyle(New System.Windows.Forms.Control, Me, False)
 
         FrmSetStyle(Aktuel_Style)
         Application.DoEvents()
@@ -34,8 +34,7 @@ Public Class FrmWait
     ''' </summary>
     Private Sub SetThemeMain(ByVal ctrl As System.Windows.Forms.Control, ByVal theme As ptxp1102.ThemeStyle)
         If TypeOf ctrl Is ptxp1102.IThemed Then
-            Dim themedControl As ptxp1102.IThemed = CType(ctrl, ptxp1102.IThemed)
-            themedControl.Theme = theme
+            CType(ctrl, ptxp1102.IThemed).Theme = theme
         End If
         Dim c As System.Windows.Forms.Control
         For Each c In ctrl.Controls
