@@ -79,9 +79,8 @@ Public Class ptToolTipBalloon
     ' A utility routine to set the tool tip caption.
     Private Sub SetToolTipCaption(ByVal tip As NativeWindow, _
             ByVal Caption As String)
-        ' wParam 1 selects the info icon, the same value as TTI_INFO.
         Win32.SendMessage(tip.Handle(), _
-            CInt(ToolTipStyle.TTM_SETTITLE), 1, Caption)
+            CInt(ToolTipStyle.TTM_SETTITLE), CInt(ToolTipIcon.TTI_INFO), Caption)
     End Sub
 
     ' A utility routine to set the back color.
