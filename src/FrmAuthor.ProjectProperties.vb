@@ -144,57 +144,43 @@ Partial Public Class FrmAuthor
     ''' picture actually clicked. A left click leaves the previous target in place.
     ''' </summary>
     Private Sub PicGruppe_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicGruppe_1.MouseDown
-        Dim Check As String
-        Check = e.Button.ToString()
-        If Check = "Right" Then
+        If e.Button.ToString() = "Right" Then
             Pic_Focus = PicGruppe_1
         End If
     End Sub
 
     Private Sub Pic_gruppe_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_gruppe_2.MouseDown
-        Dim Check As String
-        Check = e.Button.ToString()
-        If Check = "Right" Then
+        If e.Button.ToString() = "Right" Then
             Pic_Focus = Pic_gruppe_2
         End If
     End Sub
 
     Private Sub Pic_HeadLine_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_HeadLine.MouseDown
-        Dim Check As String
-        Check = e.Button.ToString()
-        If Check = "Right" Then
+        If e.Button.ToString() = "Right" Then
             Pic_Focus = Pic_HeadLine
         End If
     End Sub
 
     Private Sub Pic_Link_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_Link_1.MouseDown
-        Dim Check As String
-        Check = e.Button.ToString()
-        If Check = "Right" Then
+        If e.Button.ToString() = "Right" Then
             Pic_Focus = Pic_Link_1
         End If
     End Sub
 
     Private Sub Pic_Link_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_Link_2.MouseDown
-        Dim Check As String
-        Check = e.Button.ToString()
-        If Check = "Right" Then
+        If e.Button.ToString() = "Right" Then
             Pic_Focus = Pic_Link_2
         End If
     End Sub
 
     Private Sub Pic_Link_3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_Link_3.MouseDown
-        Dim Check As String
-        Check = e.Button.ToString()
-        If Check = "Right" Then
+        If e.Button.ToString() = "Right" Then
             Pic_Focus = Pic_Link_3
         End If
     End Sub
 
     Private Sub PicPrg_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicPrg.MouseDown
-        Dim Check As String
-        Check = e.Button.ToString()
-        If Check = "Right" Then
+        If e.Button.ToString() = "Right" Then
             Pic_Focus = PicPrg
         End If
     End Sub
@@ -204,25 +190,19 @@ Partial Public Class FrmAuthor
     ''' sets Tex_Focus.
     ''' </summary>
     Private Sub TxSide_Link_1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TxSide_Link_1.MouseDown
-        Dim Check As String
-        Check = e.Button.ToString()
-        If Check = "Right" Then
+        If e.Button.ToString() = "Right" Then
             Tex_Focus = TxSide_Link_1
         End If
     End Sub
 
     Private Sub TxSide_Link_2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TxSide_Link_2.MouseDown
-        Dim Check As String
-        Check = e.Button.ToString()
-        If Check = "Right" Then
+        If e.Button.ToString() = "Right" Then
             Tex_Focus = TxSide_Link_2
         End If
     End Sub
 
     Private Sub TxSide_Link_3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TxSide_Link_3.MouseDown
-        Dim Check As String
-        Check = e.Button.ToString()
-        If Check = "Right" Then
+        If e.Button.ToString() = "Right" Then
             Tex_Focus = TxSide_Link_3
         End If
     End Sub
