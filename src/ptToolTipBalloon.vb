@@ -90,7 +90,7 @@ Public Class ptToolTipBalloon
         ' GhostWhite (248, 248, 255) becomes &HFFF8F8.
         Dim color1 As Integer = _
             ColorTranslator.ToWin32(Color.FromArgb _
-                (Convert.ToInt32(c.R), Convert.ToInt32(c.G), Convert.ToInt32(c.B)))
+                (c.R, c.G, c.B))
         Win32.SetToolColors(tip.Handle(), _
             CInt(ToolTipStyle.TTM_SETTIPBKCOLOR), color1, 0)
     End Sub
@@ -101,7 +101,7 @@ Public Class ptToolTipBalloon
         ' Same packing for the text colour: OliveDrab (107, 142, 35) becomes &H238E6B.
         Dim color1 As Integer = _
             ColorTranslator.ToWin32(Color.FromArgb _
-                (Convert.ToInt32(c.R), Convert.ToInt32(c.G), Convert.ToInt32(c.B)))
+                (c.R, c.G, c.B))
         Win32.SetToolColors(tip.Handle(), _
             CInt(ToolTipStyle.TTM_SETTIPTEXTCOLOR), color1, 0)
     End Sub
