@@ -74,11 +74,9 @@ Partial Public Class FrmAuthor
         MySize()
     End Sub
     Private Sub MySize()
-        Dim Stat As String
         ' The state is matched by its enum name, so the Case strings must spell FormWindowState
         ' members exactly. Any other text matches no Case and changes nothing.
-        Stat = WindowState.ToString()
-        Select Case Stat
+        Select Case WindowState.ToString()
             Case "Normal"
                 ' Normal and Minimized both return the panels to fixed heights of 234 and 278.
                 XpProjekte.Height = 234
