@@ -24,23 +24,22 @@ Partial Module Funktionen
         Dim ctd1 As String  'TD1
         Dim cTD2 As String 'TD2
         Dim ctr_ As String 'TR_
-        Dim ctable_ As String       'Table_
         Dim cDiv1_ As String   'Div_
         Dim fs As FileStream
-        Dim i As Char, chr_34 As Char
-        ' chr_34 holds Chr(62), the ">" that closes each opening tag, and i holds Chr(34), the
-        ' double quote around attribute values. For example, "<div id=" & i & "nsbanner" & i &
-        ' chr_34 gives <div id="nsbanner">.
-        chr_34 = Chr(62)
-        i = Chr(34)
+        Dim cQuote As Char, cArrow As Char
+        ' cArrow holds Chr(62), the ">" that closes each opening tag, and cQuote holds Chr(34),
+        ' the double quote around attribute values. For example, "<div id=" & cQuote &
+        ' "nsbanner" & cQuote & cArrow gives <div id="nsbanner">.
+        cArrow = Chr(62)
+        cQuote = Chr(34)
 
         SideHeader_1 = False
-        cDiv1 = "<div id=" & i & "nsbanner" & i & chr_34
-        cDiv2 = "<div id=" & i & "bannerrow1" & i & chr_34
-        cTable = "<table class=" & i & "bannerparthead" & i & " cellspacing=" & i & "0" & i & " id=" & i & "Table1" & i & chr_34
-        ctr1 = "<tr id=" & i & "hdr" & i & chr_34
-        ctd1 = "<td class=" & i & "runninghead" & i & chr_34 & cTitle & "</td>"
-        cTD2 = "<td class=" & i & "product" & i & chr_34 & "</td>"
+        cDiv1 = "<div id=" & cQuote & "nsbanner" & cQuote & cArrow
+        cDiv2 = "<div id=" & cQuote & "bannerrow1" & cQuote & cArrow
+        cTable = "<table class=" & cQuote & "bannerparthead" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " id=" & cQuote & "Table1" & cQuote & cArrow
+        ctr1 = "<tr id=" & cQuote & "hdr" & cQuote & cArrow
+        ctd1 = "<td class=" & cQuote & "runninghead" & cQuote & cArrow & cTitle & "</td>"
+        cTD2 = "<td class=" & cQuote & "product" & cQuote & cArrow & "</td>"
         ctr_ = "</tr></table>"
         cDiv1_ = "</div>"
 
@@ -85,16 +84,16 @@ Endp:
         Dim brief As String   'Brief
 
         Dim fs As FileStream
-        Dim i, chr_34 As Char
-        chr_34 = Chr(62)
-        i = Chr(34)
+        Dim cQuote, cArrow As Char
+        cArrow = Chr(62)
+        cQuote = Chr(34)
         SideHeader_2 = False
-        cDiv1 = "<div id=" & i & "TitleRow" & i & chr_34
-        ch1 = "<h1 class=" & i & "dtH1" & i & chr_34 & cTitle & "</h1>"
+        cDiv1 = "<div id=" & cQuote & "TitleRow" & cQuote & cArrow
+        ch1 = "<h1 class=" & cQuote & "dtH1" & cQuote & cArrow & cTitle & "</h1>"
         cDiv1_ = "</div>"
         cDiv2 = "</div>"
 
-        nstext = "<div id=" & i & "nstext" & i & chr_34
+        nstext = "<div id=" & cQuote & "nstext" & cQuote & cArrow
         brief = "<br><br>"
 
         fs = New FileStream(cFile, FileMode.Append, FileAccess.Write)
@@ -123,13 +122,13 @@ Endp:
     Public Function SideFirstText(ByVal cFile As String, ByVal cText As String) As Boolean
         On Error GoTo Endp
         Dim cDiv As String
-        Dim cNstext, cP As String
+        Dim cP As String
         Dim fs As FileStream
-        Dim i, chr_34 As Char
-        chr_34 = Chr(62)
-        i = Chr(34)
+        Dim cQuote, cArrow As Char
+        cArrow = Chr(62)
+        cQuote = Chr(34)
         SideFirstText = False
-        cDiv = "<div id=" & i & "nstext" & i & chr_34
+        cDiv = "<div id=" & cQuote & "nstext" & cQuote & cArrow
 
         cP = "<p>" & cText & "</p>"
 
@@ -152,16 +151,16 @@ Endp:
 
         Dim cText1, ch4, cP1, cP2 As String
         Dim fs As FileStream
-        Dim i, chr_34 As Char, brief As String
+        Dim cQuote, cArrow As Char, brief As String
         brief = "<br>"
-        chr_34 = Chr(62)
-        i = Chr(34)
+        cArrow = Chr(62)
+        cQuote = Chr(34)
 
         SideTextBlock = False
         ' Each semicolon in the text becomes "<br>", so "a;b" gives "a<br>b". A literal semicolon
         ' cannot appear in the output.
         cText1 = Replace(cText, ";", brief)
-        ch4 = "<h4 class=" & i & "dtH4" & i & chr_34 & cTitel & "</h4>"
+        ch4 = "<h4 class=" & cQuote & "dtH4" & cQuote & cArrow & cTitel & "</h4>"
         cP1 = "<p>"
         cP2 = cText1
         ' cText is ByVal, so reusing it for the closing tags does not change the caller's string.
@@ -191,19 +190,18 @@ Endp:
 
         Dim cTableSet, ctheader, ctr, ctd1_, ctd2_, ctr_ As String
         Dim fs As FileStream
-        Dim i, chr_34 As Char, brief As String
-        brief = "<br>"
-        chr_34 = Chr(62)
-        i = Chr(34)
+        Dim cQuote, cArrow As Char
+        cArrow = Chr(62)
+        cQuote = Chr(34)
 
         SideBeginTable = False
         ' cTableNo is appended to the id, so "2" gives ID="Table2". Distinct numbers keep the
         ' table ids on one page distinct.
-        cTableSet = "<table class=" & i & "dtTABLE" & i & " cellspacing=" & i & "0" & i & " style=" & i & "WIDTH: 94%" & i & " ID=" & i & "Table" & cTableNo & i & chr_34
+        cTableSet = "<table class=" & cQuote & "dtTABLE" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " style=" & cQuote & "WIDTH: 94%" & cQuote & " ID=" & cQuote & "Table" & cTableNo & cQuote & cArrow
         ctheader = "<thead>"
-        ctr = "<tr valign=" & i & "top" & i & chr_34
-        ctd1_ = "<th width=" & i & "40%" & i & chr_34 & cTitel_1 & "</th>"
-        ctd2_ = "<th width=" & i & "60%" & i & chr_34 & cTitel_2 & "</th>"
+        ctr = "<tr valign=" & cQuote & "top" & cQuote & cArrow
+        ctd1_ = "<th width=" & cQuote & "40%" & cQuote & cArrow & cTitel_1 & "</th>"
+        ctd2_ = "<th width=" & cQuote & "60%" & cQuote & cArrow & cTitel_2 & "</th>"
         ctr_ = "</tr></thead><tbody>"
 
         fs = New FileStream(cFile, FileMode.Append, FileAccess.Write)
@@ -233,36 +231,36 @@ Endp:
 
         Dim cText1, cDivTabelle, cTableSet, ctr, ctd1, cTD2, cTD3, cTD4, cTR2 As String
         Dim fs As FileStream
-        Dim i, chr_34 As Char, brief As String
+        Dim cQuote, cArrow As Char, brief As String
         Dim cpic As String
         brief = "<br>"
-        chr_34 = Chr(62)
-        i = Chr(34)
+        cArrow = Chr(62)
+        cQuote = Chr(34)
 
         BeginTableOHeader = False
         cText1 = Replace(cText, ";", brief)
 
-        cDivTabelle = "<div class=" & i & "tablediv" & i & chr_34
+        cDivTabelle = "<div class=" & cQuote & "tablediv" & cQuote & cArrow
 
-        cTableSet = "<table class=" & i & "dtTABLE" & i & " cellspacing=" & i & "0" & i & " style=" & i & "WIDTH: 94%" & i & " ID=" & i & "Table" & cTableNo & i & chr_34
-        ctr = "<tr valign=" & i & "top" & i & chr_34
-        ctd1 = "<td width=" & i & "40%" & i & chr_34
+        cTableSet = "<table class=" & cQuote & "dtTABLE" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " style=" & cQuote & "WIDTH: 94%" & cQuote & " ID=" & cQuote & "Table" & cTableNo & cQuote & cArrow
+        ctr = "<tr valign=" & cQuote & "top" & cQuote & cArrow
+        ctd1 = "<td width=" & cQuote & "40%" & cQuote & cArrow
         ' An icon name of "0", after trimming spaces, means no icon. Any other value becomes an
         ' img under pic/. cpic is only set here, so the write further down must test the same
         ' condition.
         If Trim(cCIcon) <> "0" Then
-            cpic = "<img src=" & i & "pic/" & cCIcon & i & chr_34
+            cpic = "<img src=" & cQuote & "pic/" & cCIcon & cQuote & cArrow
         End If
 
         ' An empty or blank href writes the link text as plain text. Either branch closes the
         ' first cell.
         If Trim(cLHref) <> "" Then
-            cTD2 = "<a href=" & i & cLHref & i & chr_34 & cLinkText & "</a></td>"
+            cTD2 = "<a href=" & cQuote & cLHref & cQuote & cArrow & cLinkText & "</a></td>"
         Else
             cTD2 = cLinkText & "</td>"
         End If
 
-        cTR2 = "<td width=" & i & "60%" & i & chr_34
+        cTR2 = "<td width=" & cQuote & "60%" & cQuote & cArrow
         cTD3 = cText1
         cTD4 = "</td></tr>"
 
@@ -299,28 +297,28 @@ Endp:
 
         Dim ctr, ctd_1, ctd_2, ctd_3, ctr_ As String
         Dim fs As FileStream
-        Dim i, chr_34 As Char, brief As String
+        Dim cQuote, cArrow As Char, brief As String
         Dim cText1, cpic As String
         brief = "<br>"
-        chr_34 = Chr(62)
-        i = Chr(34)
+        cArrow = Chr(62)
+        cQuote = Chr(34)
 
         TableRowIcon = False
         cText1 = Replace(cText, ";", brief)
 
         'erste Spalte 40% 
-        ctr = "<tr valign=" & i & "top" & i & chr_34
-        ctd_1 = "<td width=" & i & "40%" & i & chr_34
+        ctr = "<tr valign=" & cQuote & "top" & cQuote & cArrow
+        ctd_1 = "<td width=" & cQuote & "40%" & cQuote & cArrow
         If Trim(cCIcon) <> "0" Then
-            cpic = "<img src=" & i & "pic/" & cCIcon & i & chr_34
+            cpic = "<img src=" & cQuote & "pic/" & cCIcon & cQuote & cArrow
         End If
         If Trim(cLHref) <> "" Then
-            ctd_2 = "<a href=" & i & cLHref & i & chr_34 & cLinkText & "</a></td>"
+            ctd_2 = "<a href=" & cQuote & cLHref & cQuote & cArrow & cLinkText & "</a></td>"
         Else
             ctd_2 = cLinkText & "</td>"
         End If
         '2te Spalte 60%
-        ctd_3 = "<td width=" & i & "60%" & i & chr_34
+        ctd_3 = "<td width=" & cQuote & "60%" & cQuote & cArrow
         ctr_ = "</td></tr>"
 
         fs = New FileStream(cFile, FileMode.Append, FileAccess.Write)
@@ -353,7 +351,7 @@ Endp:
     Public Function EndTableOHeader(ByVal cFile As String) As Boolean
         On Error GoTo Endp
 
-        Dim ctable_, cDivTabelle_ As String
+        Dim ctable_ As String
         Dim fs As FileStream
         EndTableOHeader = False
         ctable_ = "</table></div><br>" 'Ende ohne Header... Tabelle
@@ -380,17 +378,17 @@ Endp:
 
         Dim ctr, ctd_1, ctd_2, ctd_3, ctd_4, ctr_ As String
         Dim fs As FileStream
-        Dim i, chr_34 As Char
+        Dim cQuote, cArrow As Char
         Dim cText1, cBrief As String
         cBrief = "<br>"
         cText1 = Replace(cText, ";", cBrief)
-        chr_34 = Chr(62)
-        i = Chr(34)
+        cArrow = Chr(62)
+        cQuote = Chr(34)
 
         SideTableRow = False
 
         'erste Spalte 40% 
-        ctr = "<tr valign=" & i & "top" & i & chr_34
+        ctr = "<tr valign=" & cQuote & "top" & cQuote & cArrow
         ctd_1 = "<td><p><b>" & cText_Titel & "</b></p></td>"
         '2te Spalte 60%
         ctd_2 = "<td><p>"
@@ -450,18 +448,18 @@ Endp:
 
         Dim ch4, ch4_, cRTitel1, cdttext, cdt, cdd, cddtext, cdd_ As String
         Dim fs As FileStream
-        Dim i, chr_34 As Char
+        Dim cQuote, cArrow As Char
         Dim cText1, cBrief As String
         cBrief = "<br>"
         cText1 = Replace(cText, ";", cBrief)
-        chr_34 = Chr(62)
-        i = Chr(34)
+        cArrow = Chr(62)
+        cQuote = Chr(34)
 
         ParameterRow = False
 
         ' The heading's opening tag and its text are written on separate lines. HTML treats that
         ' line break as plain whitespace.
-        ch4 = "<h4 class=" & i & "dtH4" & i & chr_34
+        ch4 = "<h4 class=" & cQuote & "dtH4" & cQuote & cArrow
         ch4_ = cRTitel & "</h4>"
         cRTitel1 = "<dl><dt><i>"
         cdttext = cKText
@@ -500,21 +498,21 @@ Endp:
 
         Dim ch4, ch4_, cRTitel1, cRTitel2, cRTitel3, cRTitel4 As String
         Dim fs As FileStream
-        Dim i, chr_34 As Char
+        Dim cQuote, cArrow As Char
         Dim cText1, cBrief As String
         cBrief = "<br>"
         cText1 = Replace(cText, ";", cBrief)
-        chr_34 = Chr(62)
-        i = Chr(34)
+        cArrow = Chr(62)
+        cQuote = Chr(34)
 
         RemarksRow = False
 
-        ch4 = "<h4 class=" & i & "dtH4" & i & chr_34
+        ch4 = "<h4 class=" & cQuote & "dtH4" & cQuote & cArrow
         ch4_ = cRTitel & "</h4>"
         cRTitel1 = "<p>"
         'Missing
-        cRTitel2 = "<span class=" & i & "missing" & i & chr_34
-        cRTitel3 = cText1 & ""
+        cRTitel2 = "<span class=" & cQuote & "missing" & cQuote & cArrow
+        cRTitel3 = cText1
         cRTitel4 = "</span></p>" & cBrief
 
         fs = New FileStream(cFile, FileMode.Append, FileAccess.Write)
