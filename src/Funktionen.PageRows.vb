@@ -16,10 +16,8 @@ Partial Module Funktionen
         Dim cCode As String
         Dim cFooter As String
         Dim cBr As String = "<br>"
-        Dim nPosLast As Integer
-        Dim cCodeline As String
-        Dim cLastchar As Char
-        Dim cFirstchar As Char
+        Dim cArrow As Char
+        Dim cQuote As Char
         Dim cTextReplace As String
 
         ' Each ';' in the text becomes a line break, so a literal semicolon cannot be written
@@ -27,8 +25,8 @@ Partial Module Funktionen
         cTextReplace = Replace(cText, ";", cBr)
 
         ' ChrW(62) is '>' and ChrW(34) is '"', used to close tags and quote attribute values.
-        cLastchar = ChrW(62)
-        cFirstchar = ChrW(34)
+        cArrow = ChrW(62)
+        cQuote = ChrW(34)
 
 
         ExampleRow = False
@@ -37,8 +35,8 @@ Partial Module Funktionen
         ' gives the plain pre block.
         If Trim(cBorder) = "Yes" Then
 
-            cHeader = "<h4 class=" & cFirstchar & "dtH4" & cFirstchar & cLastchar & cRTitel & "</h4>"
-            cCodeHead = "<div class=" & cFirstchar & "syntax" & cFirstchar & cLastchar
+            cHeader = "<h4 class=" & cQuote & "dtH4" & cQuote & cArrow & cRTitel & "</h4>"
+            cCodeHead = "<div class=" & cQuote & "syntax" & cQuote & cArrow
             ' This opens a second div, which is why the footer closes two.
             cCodeFoot = "<div>"
             cCode = cTextReplace
@@ -46,9 +44,9 @@ Partial Module Funktionen
         Else
 
             ' In the plain layout the title goes on the next line, still inside the h4.
-            cHeader = "<h4 class=" & cFirstchar & "dtH4" & cFirstchar & cLastchar
+            cHeader = "<h4 class=" & cQuote & "dtH4" & cQuote & cArrow
             cCodeHead = cRTitel & "</h4><p>"
-            cCodeFoot = "<pre class=" & cFirstchar & "code" & cFirstchar & cLastchar
+            cCodeFoot = "<pre class=" & cQuote & "code" & cQuote & cArrow
             cCode = cTextReplace
             cFooter = "</pre></p>" & cBr
         End If
@@ -87,32 +85,31 @@ OpenFileErr:
         Dim cCode As String
         Dim cFooter As String
         Dim cBr As String = "<br>"
-        Dim nPosLast As Integer
         Dim cCodeline As String
-        Dim cLastchar As Char
-        Dim cFirstchar As Char
+        Dim cArrow As Char
+        Dim cQuote As Char
         Dim cTextReplace As String
 
         cTextReplace = Replace(cText, ";", cBr)
 
-        cLastchar = ChrW(62)
-        cFirstchar = ChrW(34)
+        cArrow = ChrW(62)
+        cQuote = ChrW(34)
 
         ScreenShotRow = False
 
-        cHeader = "<h4 class=" & cFirstchar & "dtH4" & cFirstchar & cLastchar
+        cHeader = "<h4 class=" & cQuote & "dtH4" & cQuote & cArrow
         cCodeHead = cRTitel & "</h4><p>"
         cCodeFoot = cTextReplace & "</p>"
 
         ' "Yes" aligns the image left; anything else centres it.
         If Trim(cAusr) = "Yes" Then
-            cCode = "<div style=" & cFirstchar & "text-align: left;" & cFirstchar & cLastchar
+            cCode = "<div style=" & cQuote & "text-align: left;" & cQuote & cArrow
         Else
-            cCode = "<div style=" & cFirstchar & "text-align: center;" & cFirstchar & cLastchar
+            cCode = "<div style=" & cQuote & "text-align: center;" & cQuote & cArrow
         End If
 
         ' The picture path is relative to a "pic" folder beside the page.
-        cCodeline = "<img src=" & cFirstchar & "pic/" & cPicFile & cFirstchar & cLastchar
+        cCodeline = "<img src=" & cQuote & "pic/" & cPicFile & cQuote & cArrow
         cFooter = "</div>" & cBr
 
         Dim StreamObj As FileStream = New FileStream(cFile, FileMode.Append, FileAccess.Write)
@@ -152,7 +149,7 @@ OpenFileErr:
         Dim nPos As Integer
         Dim nCounts As Integer
         Dim i As Integer
-        Dim cReplace As String
+        Dim cZeichen As String
         Dim nLenght As Integer
         Dim nPosStart As Integer
         Dim nPosEnd As Integer
@@ -160,11 +157,11 @@ OpenFileErr:
         Dim nLinkNr As Integer
         Dim cLink As String
         Dim cTitel As String
-        Dim cLastchar As Char
-        Dim cFirstchar As Char
+        Dim cArrow As Char
+        Dim cQuote As Char
 
-        cLastchar = ChrW(62)
-        cFirstchar = ChrW(34)
+        cArrow = ChrW(62)
+        cQuote = ChrW(34)
 
         SeeAlsoRow = False
 
@@ -174,9 +171,9 @@ OpenFileErr:
         nLenght = Len(cText)
 
         For i = 1 To nLenght
-            cReplace = Mid(cText, i, 1)
+            cZeichen = Mid(cText, i, 1)
 
-            If Trim(cReplace) = "#" Then
+            If Trim(cZeichen) = "#" Then
                 nCounts = nCounts + 1
             End If
         Next
@@ -188,7 +185,7 @@ OpenFileErr:
             Exit Function
         End If
 
-        cHeader = "<h4 class=" & cFirstchar & "dtH4" & cFirstchar & cLastchar
+        cHeader = "<h4 class=" & cQuote & "dtH4" & cQuote & cArrow
         cCodeHead = cRTitel & "</h4>"
         cCodeFoot = "<p>"
         cCode = ""
@@ -230,7 +227,7 @@ OpenFileErr:
                     cLink = Mid(cText, nPosEnd, nLenTitel)
 
 
-                    cCode = "<a href=" & cFirstchar & cLink & cFirstchar & cLastchar
+                    cCode = "<a href=" & cQuote & cLink & cQuote & cArrow
                     cCodeLine = cTitel & "</a>"
 
                     WriteObj.WriteLine(cCode)
