@@ -17,24 +17,15 @@ Partial Module Funktionen
         Dim lReturn As Boolean
         Dim nCount As Integer
         Dim cFinalTemplate As String 'A for Start Header  I for Insert T for  Table     C for Column Definitions 
-        Dim cZeile As String
-        Dim cZeileTemp As String       ' this String save the Row Info
-        Dim cFinalZeile As String
-        Dim cFinalZeileTemp As String       ' this String save the Row Info
         Dim nIndex As Integer
         Dim nIndexTemp As Integer
         Dim cFirstParrameter As String
         Dim cSecondParameter As String
         Dim cThirdParameter As String
         Dim cFourthParameter As String
-        Dim cTextblockSource As String
-        Dim cTextblockTarget As String
         Dim nGraficExist As Integer
         Dim lOpenTable As Boolean
-        Dim lReturnTable As Boolean
-        Dim cTableRow As String
         Dim [cType] As String
-        Dim cYear As String
         Dim cGifExtension As String
         Dim cSourceFile As String
         Dim cTableSource As String
@@ -42,9 +33,6 @@ Partial Module Funktionen
         Dim nCountTemp As Integer
         Dim cHeader1Temp As String
         Dim cHeader2Temp As String
-        Dim cclass As String
-        Dim cwidth As String
-        Dim strName As String
         Dim fs As FileStream
         Dim rd As StreamReader
         Dim strLine As String
@@ -66,19 +54,16 @@ Partial Module Funktionen
         cGifExtension = ".gif"
         ' Drops the first 10 characters of the chapter text, so a 15-character text keeps only
         ' characters 11 to 15. A text of 10 characters or fewer becomes empty.
-        cwidth = Mid(cKapitel, 11)      'Klummer nach Backslash
-        cKapitel = cwidth
+        cKapitel = Mid(cKapitel, 11)      'Klummer nach Backslash
 
         ' The heading is only cut when its trimmed length exceeds 11. The cut itself works on the
         ' untrimmed text, so leading spaces count towards the 10 dropped characters.
         If Len(Trim(cRubrik)) > 11 Then
-            cwidth = Mid(cRubrik, 11)
-            cRubrik = cwidth
+            cRubrik = Mid(cRubrik, 11)
         End If
         ' "Select" means no section was chosen; the chapter then heads the page, as in layout 1.
         If Trim(cRubrik) = "Select" Then cRubrik = cKapitel
 
-        cwidth = ""
         nCountTemp = 1
         nCount = 0
 
@@ -106,15 +91,12 @@ Partial Module Funktionen
         ' loop. For an empty file the loop body never runs: no page start or headings are written,
         ' yet the closing step after the loop and SideEnd still run.
         While rd.Peek() > -1                          ' loop legacy source file 
-            cZeile = ""
-            cFinalZeile = ""
             cFirstParrameter = ""
             cSecondParameter = ""
             cThirdParameter = ""
             cFourthParameter = ""
-            cTextblockSource = ""
 
-            strLine = rd.ReadLine().ToString
+            strLine = rd.ReadLine()
 
             ' nCount only detects the first line. The page start and both chapter headings are
             ' written once, before that line is handled, so they always come before any table.
