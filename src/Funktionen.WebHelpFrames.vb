@@ -29,7 +29,7 @@ Partial Module Funktionen
         '### Last-Modify: 20040706
         '#####################################################
 
-        Dim bFalse As Boolean 'Result variable
+        Dim bResult As Boolean 'Result variable
         Dim oFile As System.IO.FileStream
         Dim cLine1, cLine2, cLine3, cLine4, cLine5 As String
         Dim cLine6, cLine7, cLine8, cLine9, cLine10 As String
@@ -37,24 +37,24 @@ Partial Module Funktionen
         Dim cLine16 As String
 
         Dim cArrow As Char = ">" 'Char var
-        Dim cPunkt As Char = """" 'Char var
+        Dim cQuote As Char = """" 'Char var
 
-        bFalse = False 'Set preset var
+        bResult = False 'Set preset var
 
         'Set all lines
-        cLine1 = "<!DOCTYPE html PUBLIC " & cPunkt & "-//W3C//DTD HTML 4.01 Transitional//EN" & cPunkt & cArrow
+        cLine1 = "<!DOCTYPE html PUBLIC " & cQuote & "-//W3C//DTD HTML 4.01 Transitional//EN" & cQuote & cArrow
         cLine2 = "<html><head><title>" & cTitle & "</title>"
         ' This declares Windows-1252, but the writer below uses Encoding.Default, the system ANSI
         ' code page. The two match only where that code page is 1252.
-        cLine3 = "<meta http-equiv=" & cPunkt & "content-type" & cPunkt & " content=" & cPunkt & "text/html; charset=Windows-1252" & cPunkt & cArrow 'Western Europe
-        cLine4 = "<meta name=" & cPunkt & "author" & cPunkt & " content=" & cPunkt & "QuickHelp - Webhelp eBook Evrofen.example" & cPunkt & cArrow
-        cLine5 = "<meta name=" & cPunkt & "publisher" & cPunkt & " content=" & cPunkt & "QuickHelp - Webhelp eBook - Sample Publisher Ltd." & cPunkt & cArrow
-        cLine6 = "<meta name=" & cPunkt & "copyright" & cPunkt & " content=" & cPunkt & "QuickHelp - Webhelp eBook - Sample Publisher Ltd." & cPunkt & cArrow
-        cLine7 = "<meta name=" & cPunkt & "siteinfo" & cPunkt & " content=" & cPunkt & "http://www.evrofen.example/" & cPunkt & cArrow
-        cLine8 = "<script language=" & cPunkt & "javascript" & cPunkt & "src=" & cPunkt & cJavaFile & cPunkt & cArrow & "</script>"
-        cLine9 = "<link rel=" & cPunkt & "stylesheet" & cPunkt & " type=" & cPunkt & "text/css" & cPunkt & " href=" & cPunkt & cStyleCss & cPunkt & cArrow
-        cLine10 = "<base target=" & cPunkt & cBaseTarget & cPunkt & cArrow
-        cLine11 = "<style type=" & cPunkt & "text/css" & cPunkt & cArrow
+        cLine3 = "<meta http-equiv=" & cQuote & "content-type" & cQuote & " content=" & cQuote & "text/html; charset=Windows-1252" & cQuote & cArrow 'Western Europe
+        cLine4 = "<meta name=" & cQuote & "author" & cQuote & " content=" & cQuote & "QuickHelp - Webhelp eBook Evrofen.example" & cQuote & cArrow
+        cLine5 = "<meta name=" & cQuote & "publisher" & cQuote & " content=" & cQuote & "QuickHelp - Webhelp eBook - Sample Publisher Ltd." & cQuote & cArrow
+        cLine6 = "<meta name=" & cQuote & "copyright" & cQuote & " content=" & cQuote & "QuickHelp - Webhelp eBook - Sample Publisher Ltd." & cQuote & cArrow
+        cLine7 = "<meta name=" & cQuote & "siteinfo" & cQuote & " content=" & cQuote & "http://www.evrofen.example/" & cQuote & cArrow
+        cLine8 = "<script language=" & cQuote & "javascript" & cQuote & "src=" & cQuote & cJavaFile & cQuote & cArrow & "</script>"
+        cLine9 = "<link rel=" & cQuote & "stylesheet" & cQuote & " type=" & cQuote & "text/css" & cQuote & " href=" & cQuote & cStyleCss & cQuote & cArrow
+        cLine10 = "<base target=" & cQuote & cBaseTarget & cQuote & cArrow
+        cLine11 = "<style type=" & cQuote & "text/css" & cQuote & cArrow
         cLine12 = "<!--"
         cLine13 = "body { background-image: url( pic/" & cBackGroundGif & ");}"
         cLine14 = "-->"
@@ -100,13 +100,13 @@ Partial Module Funktionen
 
         oSWriter.Close()
 
-        bFalse = True
+        bResult = True
 
-        Return bFalse
+        Return bResult
 nError:
-        bFalse = False
+        bResult = False
 
-        Return bFalse
+        Return bResult
     End Function
 
     ''' <summary>
@@ -134,15 +134,15 @@ nError:
         '### Last-Modified : 20040706
         '####################################################
 
-        Dim bFalse As Boolean 'Result var
+        Dim bResult As Boolean 'Result var
         Dim oFile As System.IO.FileStream
         Dim cLine As String
         Dim cArrow As Char = ">" 'Char var
-        Dim cPunkt As Char = """" 'Char var
+        Dim cQuote As Char = """" 'Char var
 
-        bFalse = False 'Preset var
+        bResult = False 'Preset var
 
-        cLine = "<body marginheight=" & cPunkt & cMarginHeight & cPunkt & " marginwidth=" & cPunkt & cMarginWidth & cPunkt & " topmargin=" & cPunkt & cTopMargin & cPunkt & " leftmargin=" & cPunkt & cLeftMargin & cPunkt & " style=" & cPunkt & "background-color: rgb(" & cColor & ");" & cPunkt & cArrow
+        cLine = "<body marginheight=" & cQuote & cMarginHeight & cQuote & " marginwidth=" & cQuote & cMarginWidth & cQuote & " topmargin=" & cQuote & cTopMargin & cQuote & " leftmargin=" & cQuote & cLeftMargin & cQuote & " style=" & cQuote & "background-color: rgb(" & cColor & ");" & cQuote & cArrow
 
         ' FileMode.Append creates the file if it is missing, so calling this first yields a page
         ' without a head rather than an error.
@@ -154,11 +154,11 @@ nError:
         oSWriter.WriteLine(cLine)
         oSWriter.Close()
 
-        bFalse = True 'OK
-        Return bFalse
+        bResult = True 'OK
+        Return bResult
 nError:
-        bFalse = False
-        Return bFalse
+        bResult = False
+        Return bResult
     End Function
 
     ''' <summary>
@@ -179,26 +179,26 @@ nError:
         '###
         '### Last-Modified : 20040706
         '####################################################
-        Dim bFalse As Boolean 'Result var
+        Dim bResult As Boolean 'Result var
         Dim oFile As System.IO.FileStream
         Dim cLine1, cLine2, cLine3, cLine4, cLine5, cLine6, cLine7, cLine8, cLine9, cLine10 As String
         Dim cArrow As Char = ">"
-        Dim cPunkt As Char = """"
+        Dim cQuote As Char = """"
 
-        bFalse = False 'Preset var
+        bResult = False 'Preset var
 
         ' Outer split: a 34 px row for the top bar, then the rest of the window. The inner
         ' frameset splits that rest into a 250 px left menu and the main area.
-        cLine1 = "<frameset rows=" & cPunkt & "34,*" & cPunkt & " cols=" & cPunkt & "*" & cPunkt & " frameborder=" & cPunkt & "NO" & cPunkt & " border=" & cPunkt & "0" & cPunkt & " framespacing=" & cPunkt & "0" & cPunkt & cArrow
+        cLine1 = "<frameset rows=" & cQuote & "34,*" & cQuote & " cols=" & cQuote & "*" & cQuote & " frameborder=" & cQuote & "NO" & cQuote & " border=" & cQuote & "0" & cQuote & " framespacing=" & cQuote & "0" & cQuote & cArrow
         ' The names topFrame, leftFrame and mainFrame are the targets that links and the base
         ' target from HeaderFrame can name. The file names top.html and leftmenu.html are fixed
         ' here, so they must exist beside the start page.
-        cLine2 = "<frame src=" & cPunkt & "top.html" & cPunkt & " name=" & cPunkt & "topFrame" & cPunkt & " scrolling=" & cPunkt & "NO" & cPunkt & " noresize title=" & cPunkt & "topFrame" & cPunkt & cArrow
-        cLine3 = "<frameset rows=" & cPunkt & "*" & cPunkt & " cols=" & cPunkt & "250,*" & cPunkt & " frameborder=" & cPunkt & "NO" & cPunkt & " border=" & cPunkt & "0" & cPunkt & " framespacing=" & cPunkt & "0" & cPunkt & cArrow
-        cLine4 = "<frame src=" & cPunkt & "leftmenu.html" & cPunkt & " name=" & cPunkt & "leftFrame" & cPunkt & " scrolling=" & cPunkt & "NO" & cPunkt & " noresize title=" & cPunkt & "leftFrame" & cPunkt & cArrow
+        cLine2 = "<frame src=" & cQuote & "top.html" & cQuote & " name=" & cQuote & "topFrame" & cQuote & " scrolling=" & cQuote & "NO" & cQuote & " noresize title=" & cQuote & "topFrame" & cQuote & cArrow
+        cLine3 = "<frameset rows=" & cQuote & "*" & cQuote & " cols=" & cQuote & "250,*" & cQuote & " frameborder=" & cQuote & "NO" & cQuote & " border=" & cQuote & "0" & cQuote & " framespacing=" & cQuote & "0" & cQuote & cArrow
+        cLine4 = "<frame src=" & cQuote & "leftmenu.html" & cQuote & " name=" & cQuote & "leftFrame" & cQuote & " scrolling=" & cQuote & "NO" & cQuote & " noresize title=" & cQuote & "leftFrame" & cQuote & cArrow
         ' The home page is looked up in the side folder below the start page, for example
         ' "01.html" gives side/01.html.
-        cLine5 = "<frame src=" & cPunkt & "side/" & cNameHomeFile & cPunkt & " name=" & cPunkt & "mainFrame" & cPunkt & " frameborder=" & cPunkt & "YES" & cPunkt & " border=" & cPunkt & "1" & cPunkt & " scrolling=" & cPunkt & "YES" & cPunkt & " title=" & cPunkt & "mainFrame" & cPunkt & cArrow
+        cLine5 = "<frame src=" & cQuote & "side/" & cNameHomeFile & cQuote & " name=" & cQuote & "mainFrame" & cQuote & " frameborder=" & cQuote & "YES" & cQuote & " border=" & cQuote & "1" & cQuote & " scrolling=" & cQuote & "YES" & cQuote & " title=" & cQuote & "mainFrame" & cQuote & cArrow
         cLine6 = "</frameset>"
         cLine7 = "</frameset>"
         cLine8 = "<noframes><body>"
@@ -223,12 +223,12 @@ nError:
 
         oSWriter.Close()
 
-        bFalse = True
+        bResult = True
 
-        Return bFalse
+        Return bResult
 nError:
-        bFalse = False
-        Return bFalse
+        bResult = False
+        Return bResult
     End Function
 
     ''' <summary>
@@ -249,31 +249,30 @@ nError:
         '###
         '###############################################
 
-        Dim bFalse As Boolean
+        Dim bResult As Boolean
         Dim oFile As System.IO.FileStream
         Dim cLine1, cLine2, cLine3, cLine4, cLine5, cLine6, cLine7, cLine8 As String
         Dim cLine9, cLine10, cLine11, cLine12 As String
         Dim cArrow As Char = ">"
-        Dim cPunkt As Char = """"
-        Dim cAlt As String = " alt=" & cPunkt & "QuickHelp - WebHelp eBook www.evrofen.example" & cPunkt
-        Dim cBr As String = "<br>"
+        Dim cQuote As Char = """"
+        Dim cAlt As String = " alt=" & cQuote & "QuickHelp - WebHelp eBook www.evrofen.example" & cQuote
 
-        bFalse = False
+        bResult = False
 
-        cLine1 = "<table cellpadding=" & cPunkt & "0" & cPunkt & " cellspacing=" & cPunkt & "0" & cPunkt & " border=" & cPunkt & "0" & cPunkt & " style=" & cPunkt & "text-align: left; height: 42px; width: 100%;" & cPunkt & cArrow
+        cLine1 = "<table cellpadding=" & cQuote & "0" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " border=" & cQuote & "0" & cQuote & " style=" & cQuote & "text-align: left; height: 42px; width: 100%;" & cQuote & cArrow
         cLine2 = "<tbody><tr>"
         ' The table has five cells: 1 %, 32 px for the logo, 45 % for the title, 45 % for the
         ' button image, and 5 %. Pictures are taken from the pic folder and scaled to the sizes
         ' given.
-        cLine3 = "<td style=" & cPunkt & "vertical-align: top; width: 1%;" & cPunkt & cArrow
+        cLine3 = "<td style=" & cQuote & "vertical-align: top; width: 1%;" & cQuote & cArrow
         cLine4 = "<br></td>"
-        cLine5 = "<td style=" & cPunkt & "width: 32px; vertical-align: middle;" & cPunkt & cArrow
-        cLine6 = "<img src=" & cPunkt & "pic/" & cPic_1 & cPunkt & cAlt & " style=" & cPunkt & "width: 26px; height: 26px;" & cPunkt & cArrow
-        cLine7 = "<td style=" & cPunkt & "vertical-align: middle; width: 45%; text-align: left;" & cPunkt & cArrow
+        cLine5 = "<td style=" & cQuote & "width: 32px; vertical-align: middle;" & cQuote & cArrow
+        cLine6 = "<img src=" & cQuote & "pic/" & cPic_1 & cQuote & cAlt & " style=" & cQuote & "width: 26px; height: 26px;" & cQuote & cArrow
+        cLine7 = "<td style=" & cQuote & "vertical-align: middle; width: 45%; text-align: left;" & cQuote & cArrow
         cLine8 = "<b>" & cProgrammTitle & "</b>"
-        cLine9 = "<td style=" & cPunkt & "vertical-align: middle; width: 45%; text-align: right;" & cPunkt & cArrow
-        cLine10 = "<img src=" & cPunkt & "pic/" & cPic_2 & cPunkt & cAlt & " style=" & cPunkt & "width: 120px; height: 14px;" & cPunkt & cArrow
-        cLine11 = "<td style=" & cPunkt & "vertical-align: top; width: 5%;" & cPunkt & cArrow
+        cLine9 = "<td style=" & cQuote & "vertical-align: middle; width: 45%; text-align: right;" & cQuote & cArrow
+        cLine10 = "<img src=" & cQuote & "pic/" & cPic_2 & cQuote & cAlt & " style=" & cQuote & "width: 120px; height: 14px;" & cQuote & cArrow
+        cLine11 = "<td style=" & cQuote & "vertical-align: top; width: 5%;" & cQuote & cArrow
         cLine12 = "<br></td></tr></tbody></table></body></html>"
 
         oFile = New System.IO.FileStream(cFile, IO.FileMode.Append, IO.FileAccess.Write)
@@ -299,11 +298,11 @@ nError:
 
         oSWriter.Close()
 
-        bFalse = True
-        Return bFalse
+        bResult = True
+        Return bResult
 nError:
-        bFalse = False
-        Return bFalse
+        bResult = False
+        Return bResult
     End Function
 
     ''' <summary>
@@ -327,21 +326,21 @@ nError:
         '### Last-Modified: 20040706
         '###############################################
 
-        Dim bFalse As Boolean 'Result var 
+        Dim bResult As Boolean 'Result var 
         Dim oFile As System.IO.FileStream
         Dim cLine1, cLine2, cLine3, cLine4, cLine5 As String
         Dim cArrow As Char = ">"
-        Dim cPunkt As Char = """"
+        Dim cQuote As Char = """"
         Dim cA As String = "'"
 
-        bFalse = False 'Preset var
+        bResult = False 'Preset var
 
         'Write a Zeile
-        cLine1 = "<table cellpadding=" & cPunkt & "0" & cPunkt & " " & "cellspacing=" & cPunkt & "0" & cPunkt & " " & "border=" & cPunkt & "0" & cPunkt & " style=" & cPunkt & "text-align: left; height: " & cTableHeight & "px; width: 100%" & cPunkt & cArrow
-        cLine2 = "<tr><td valign=" & cPunkt & "top" & cPunkt & cArrow
-        cLine3 = ("<table cellpadding=" & cPunkt & "0" & cPunkt & " cellspacing=" & cPunkt & "0" & cPunkt & " border=" & cPunkt & "0" & cPunkt & " style=" & cPunkt) & _
-            "text-align: left; height: 100%; width: 100%" & cPunkt & " bgcolor=" & cPunkt & cBgColor & cPunkt & cArrow
-        cLine4 = "<tr><td valign=" & cPunkt & "top" & cPunkt & cArrow
+        cLine1 = "<table cellpadding=" & cQuote & "0" & cQuote & " " & "cellspacing=" & cQuote & "0" & cQuote & " " & "border=" & cQuote & "0" & cQuote & " style=" & cQuote & "text-align: left; height: " & cTableHeight & "px; width: 100%" & cQuote & cArrow
+        cLine2 = "<tr><td valign=" & cQuote & "top" & cQuote & cArrow
+        cLine3 = ("<table cellpadding=" & cQuote & "0" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " border=" & cQuote & "0" & cQuote & " style=" & cQuote) & _
+            "text-align: left; height: 100%; width: 100%" & cQuote & " bgcolor=" & cQuote & cBgColor & cQuote & cArrow
+        cLine4 = "<tr><td valign=" & cQuote & "top" & cQuote & cArrow
         ' cA is a single quote, so the id is written as id='masterdiv'.
         cLine5 = "<div id=" & cA & "masterdiv" & cA & cArrow
 
@@ -356,11 +355,11 @@ nError:
         oSWriter.WriteLine(cLine5)
         oSWriter.Close()
 
-        bFalse = True 'OK
-        Return bFalse 'Return result
+        bResult = True 'OK
+        Return bResult 'Return result
 nError:
-        bFalse = False 'Error
-        Return bFalse 'Return result
+        bResult = False 'Error
+        Return bResult 'Return result
     End Function
 
 End Module
