@@ -12,22 +12,18 @@ Partial Module Funktionen
         ' way.
         On Error GoTo HandleErr
         Dim fs As FileStream
-        Dim s As Char
-        Dim x As Char
-        Dim TextMark As String
-        x = ">"
-        s = Chr(34)
-        TextMark = "'"
+        Dim cQuote As Char
+        cQuote = Chr(34)
         BeginMenu = False
         Dim Zeile1 As String
         ' The id 'sub' & SubNo here must equal the span id written by BeginSubMenu with the same
         ' SubNo, or the onclick has no matching element.
-        Zeile1 = "<div class='menu' onclick=" & s & "SwitchMenu('sub" & SubNo & "')" & s & ">"
+        Zeile1 = "<div class='menu' onclick=" & cQuote & "SwitchMenu('sub" & SubNo & "')" & cQuote & ">"
         Dim Zeile2 As String
         ' Title, width and height go in unescaped, so a title with a double quote breaks the tag.
         ' The alt text has no separator: title "Intro" gives "IntroQuickHelp - WebHelp".
-        Zeile2 = "<img src=" & s & "pic/" & cItemPic & s & _
-        " alt=" & s & cItemTitle & "QuickHelp - WebHelp" & s & " style=" & s & "vertical-align: middle" & s & " width=" & cpW & " height=" & cpH & " border=0 hspace=3" & s & ">"
+        Zeile2 = "<img src=" & cQuote & "pic/" & cItemPic & cQuote & _
+        " alt=" & cQuote & cItemTitle & "QuickHelp - WebHelp" & cQuote & " style=" & cQuote & "vertical-align: middle" & cQuote & " width=" & cpW & " height=" & cpH & " border=0 hspace=3" & cQuote & ">"
         Dim Zeile3 As String
         Zeile3 = "<b>" & cItemTitle & "</b>"
         Dim Zeile4 As String
@@ -56,12 +52,6 @@ HandleErr:
     Public Function BeginSubMenu(ByVal cFile As String, ByVal SubNo As String) As Boolean
         On Error GoTo HandleErr
         Dim fs As FileStream
-        Dim s As Char
-        Dim x As Char
-        Dim TextMark As String
-        x = ">"
-        s = Chr(34)
-        TextMark = "'"
         BeginSubMenu = False
         Dim Zeile1 As String
         ' This span stays open until EndMasterMenu writes its closing tag. SubMenuItem calls for
@@ -86,24 +76,20 @@ HandleErr:
     ByVal cBack_color_2 As String, ByVal cpH As String, ByVal cpW As String) As Boolean
         On Error GoTo HandleErr
         Dim fs As FileStream
-        Dim s As Char
-        Dim x As Char
-        Dim TextMark As String
-        x = ">"
-        s = Chr(34)
-        TextMark = "'"
+        Dim cQuote As Char
+        cQuote = Chr(34)
         SubMenuItem = False
         Dim Zeile1 As String
         ' Both colours sit inside single quotes within a double-quoted attribute, so they must
         ' contain neither quote character.
-        Zeile1 = "<div class='option' onmouseover=" & s & "this.style.background='" & cBackColor_1 & "'" & s & _
-        " onmouseout=" & s & "this.style.background='" & cBack_color_2 & "'" & s & ">"
+        Zeile1 = "<div class='option' onmouseover=" & cQuote & "this.style.background='" & cBackColor_1 & "'" & cQuote & _
+        " onmouseout=" & cQuote & "this.style.background='" & cBack_color_2 & "'" & cQuote & ">"
         Dim Zeile2 As String
         ' The link opens in the frame named mainFrame. The link is inserted unescaped.
-        Zeile2 = "<a href=" & s & cItemLink & s & " target=" & s & "mainFrame" & s & ">"
+        Zeile2 = "<a href=" & cQuote & cItemLink & cQuote & " target=" & cQuote & "mainFrame" & cQuote & ">"
         Dim Zeile3 As String
-        Zeile3 = "<img src=" & s & "pic/" & cItemPic & s & _
-        " alt=" & s & cItemTitle & "QuickHelp - WebHelp" & s & " style=" & s & "vertical-align: middle" & s & " width=" & cpW & " height=" & cpH & " border=0 hspace=3" & s & ">"
+        Zeile3 = "<img src=" & cQuote & "pic/" & cItemPic & cQuote & _
+        " alt=" & cQuote & cItemTitle & "QuickHelp - WebHelp" & cQuote & " style=" & cQuote & "vertical-align: middle" & cQuote & " width=" & cpW & " height=" & cpH & " border=0 hspace=3" & cQuote & ">"
         Dim Zeile4 As String
         Zeile4 = cItemTitle
         Dim Zeile5 As String
@@ -154,21 +140,19 @@ HandleErr:
     ByVal cLogoLink As String) As Boolean
         On Error GoTo HandleErr
         Dim fs As FileStream
-        Dim s As Char
-        Dim x As Char
+        Dim cQuote As Char
         Dim Raum As String
-        x = ">"
-        s = Chr(34)
+        cQuote = Chr(34)
         MenuLogo = False
 
         Raum = "&nbsp;&nbsp;&nbsp;"
 
         Dim Zeile1 As String
-        Zeile1 = "<table cellpadding=" & s & "0" & s & " cellspacing=" & s & "0" & s & " border=" & s & "0" & s & " height=" & s & "15px" & s & " width=" & s & "100%" & s & ">"
+        Zeile1 = "<table cellpadding=" & cQuote & "0" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " border=" & cQuote & "0" & cQuote & " height=" & cQuote & "15px" & cQuote & " width=" & cQuote & "100%" & cQuote & ">"
         Dim Zeile2 As String
-        Zeile2 = "<tr><td align=" & s & "center" & s & " valign=" & s & "bottom" & s & ">"
+        Zeile2 = "<tr><td align=" & cQuote & "center" & cQuote & " valign=" & cQuote & "bottom" & cQuote & ">"
         Dim Zeile3 As String
-        Zeile3 = "<a href=" & s & cLogoLink & s & " target=" & s & "_blank" & s & ">"
+        Zeile3 = "<a href=" & cQuote & cLogoLink & cQuote & " target=" & cQuote & "_blank" & cQuote & ">"
         Dim Zeile4 As String
         Dim Zeile6 As String
         Zeile6 = "</td></tr></table>"
@@ -176,7 +160,7 @@ HandleErr:
         ' Whitespace-only logo names count as empty because of Trim. In that case Raum stands in
         ' for the image and the link is closed after it.
         If Trim(cPicLogo) <> "" Then
-            Zeile4 = "<img src=" & s & "pic/" & cPicLogo & s & " alt=" & s & cLogoLink & "QuickHelp - WebHelp" & s & " width=" & s & "125px" & s & " height=" & s & "13" & s & " hspace=" & s & "0" & s & " vspace=" & s & "10" & s & " border=" & s & "0" & s & ">" & "</a>"
+            Zeile4 = "<img src=" & cQuote & "pic/" & cPicLogo & cQuote & " alt=" & cQuote & cLogoLink & "QuickHelp - WebHelp" & cQuote & " width=" & cQuote & "125px" & cQuote & " height=" & cQuote & "13" & cQuote & " hspace=" & cQuote & "0" & cQuote & " vspace=" & cQuote & "10" & cQuote & " border=" & cQuote & "0" & cQuote & ">" & "</a>"
         Else
             Zeile4 = Raum & "</a>"
         End If
@@ -204,17 +188,15 @@ HandleErr:
     Public Function EndMenuDiv(ByVal cFile As String) As Boolean
         On Error GoTo HandleErr
         Dim fs As FileStream
-        Dim s As Char
-        Dim x As Char
-        x = ">"
-        s = Chr(34)
+        Dim cQuote As Char
+        cQuote = Chr(34)
         EndMenuDiv = False
         Dim Zeile1 As String
         Zeile1 = "</div>"
         Dim Zeile2 As String
         ' This row is closed by Zeile3, and Zeile4 closes one more enclosing row and table. The
         ' caller must therefore have two tables open before calling this.
-        Zeile2 = "<tr><td align=" & s & "center" & s & " valign=" & s & "bottom" & s & ">"
+        Zeile2 = "<tr><td align=" & cQuote & "center" & cQuote & " valign=" & cQuote & "bottom" & cQuote & ">"
         Dim Zeile3 As String
         Zeile3 = "</td></tr></table>"
         Dim Zeile4 As String
@@ -299,16 +281,14 @@ HandleErr:
     ByVal cToolTip As String, ByVal cPicClosed As String, ByVal cPicOpen As String) As Boolean
         On Error GoTo HandleErr
         TreeItem = False
-        Dim s As Char
-        Dim x As Char
-        x = ">"
-        s = Chr(34)
+        Dim cQuote As Char
+        cQuote = Chr(34)
         Dim Zeile1 As String
         ' A chapter node under the root, with empty link and target, so it only opens and closes.
         ' cNo is written as bare script text, so it must be a number unique in this tree and not
         ' 0. Example: cNo "3", title "Intro", icons "c.gif"/"o.gif" give
         ' d.add(3,0,"Intro","","tip","","pic/c.gif","pic/o.gif");
-        Zeile1 = "d.add(" & cNo & ",0," & s & cTitel & s & "," & s & s & "," & s & cToolTip & s & "," & s & s & "," & s & "pic/" & cPicClosed & s & "," & s & "pic/" & cPicOpen & s & ");"
+        Zeile1 = "d.add(" & cNo & ",0," & cQuote & cTitel & cQuote & "," & cQuote & cQuote & "," & cQuote & cToolTip & cQuote & "," & cQuote & cQuote & "," & cQuote & "pic/" & cPicClosed & cQuote & "," & cQuote & "pic/" & cPicOpen & cQuote & ");"
         Dim fs As FileStream
         fs = New FileStream(cFile, FileMode.Append, FileAccess.Write)
         Dim sw As StreamWriter = New StreamWriter(fs, System.Text.Encoding.Default)
@@ -327,14 +307,12 @@ HandleErr:
     ByVal cToolTip As String, ByVal cSideLink As String, ByVal cPicPage As String) As Boolean
         On Error GoTo HandleErr
         TreeItemPage = False
-        Dim s As Char
-        Dim x As Char
-        x = ">"
-        s = Chr(34)
+        Dim cQuote As Char
+        cQuote = Chr(34)
         Dim Zeile1 As String
         ' A page directly under the root that loads cSideLink into mainFrame. The open-icon
         ' argument is left empty. Titles, tooltips and links must not contain double quotes.
-        Zeile1 = "d.add(" & cNo & ",0," & s & cTitel & s & "," & s & cSideLink & s & "," & s & cToolTip & s & "," & s & "mainFrame" & s & "," & s & "pic/" & cPicPage & s & "," & s & s & ");"
+        Zeile1 = "d.add(" & cNo & ",0," & cQuote & cTitel & cQuote & "," & cQuote & cSideLink & cQuote & "," & cQuote & cToolTip & cQuote & "," & cQuote & "mainFrame" & cQuote & "," & cQuote & "pic/" & cPicPage & cQuote & "," & cQuote & cQuote & ");"
         Dim fs As FileStream
         fs = New FileStream(cFile, FileMode.Append, FileAccess.Write)
         Dim sw As StreamWriter = New StreamWriter(fs, System.Text.Encoding.Default)
@@ -355,14 +333,12 @@ HandleErr:
     ByVal cPicPage As String) As Boolean
         On Error GoTo HandleErr
         TreeSubItem = False
-        Dim s As Char
-        Dim x As Char
-        x = ">"
-        s = Chr(34)
+        Dim cQuote As Char
+        cQuote = Chr(34)
         Dim Zeile1 As String
         ' Like TreeItemPage, but cSubNo becomes the parent, so it must be the cNo of a chapter
         ' written by TreeItem. Example: cNo "7", cSubNo "3" gives d.add(7,3,...).
-        Zeile1 = "d.add(" & cNo & "," & cSubNo & "," & s & cTitel & s & "," & s & cSideLink & s & "," & s & cToolTip & s & "," & s & "mainFrame" & s & "," & s & "pic/" & cPicPage & s & "," & s & s & ");"
+        Zeile1 = "d.add(" & cNo & "," & cSubNo & "," & cQuote & cTitel & cQuote & "," & cQuote & cSideLink & cQuote & "," & cQuote & cToolTip & cQuote & "," & cQuote & "mainFrame" & cQuote & "," & cQuote & "pic/" & cPicPage & cQuote & "," & cQuote & cQuote & ");"
         Dim fs As FileStream
         fs = New FileStream(cFile, FileMode.Append, FileAccess.Write)
         Dim sw As StreamWriter = New StreamWriter(fs, System.Text.Encoding.Default)
@@ -384,10 +360,6 @@ HandleErr:
         Dim Zeile1 As String
         Dim Zeile2 As String
         Dim Zeile3 As String
-        Dim s As Char
-        Dim x As Char
-        x = ">"
-        s = Chr(34)
         EndTree = False
         ' Writes the tree after all d.add lines, then closes the script and div opened by
         ' BeginTree.
