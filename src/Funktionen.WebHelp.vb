@@ -16,14 +16,12 @@ Partial Module Funktionen
         Dim HasSRTyp As Integer
         On Error GoTo Err
         Dim Index As String
-        Dim HItem, PItem As Integer
+        Dim PItem As Integer
         Dim HasPage_Flag As Integer
         Dim Page As String
         Dim HasPage_Counter, HasItem_Counter, PId As Integer
-        Dim Page_Value As String
         Dim m_index, m_top, m_Menu_1 As String
         Dim n_index As Integer
-        Dim PicPage As String
         Dim FrameRows As String
         Dim cBGC As String
         Dim cWebPicItem, cWebPicSubItem, cWebPicLogo_1, cWebPicLogo_2 As String
@@ -49,9 +47,6 @@ Partial Module Funktionen
             m_index = InstallPfadWebHelp & "\" & "index.html"
             m_top = InstallPfadWebHelp & "\" & "top.html"
             m_Menu_1 = InstallPfadWebHelp & "\" & "leftmenu.html"
-
-            Page_Value = ProjectPfadSide & cHomeFile
-            PicPage = InstallPfadWebHelp & "\" & cHomeFile
 
             cLbl.Text = ResString("9818", Select_Language)
 
@@ -236,7 +231,7 @@ Partial Module Funktionen
                 ' n_index counts every line read, including ID 0 lines, so tree node IDs are line
                 ' numbers starting at 1.
                 n_index = n_index + 1
-                ZeilenElement = InhaltReader.ReadLine.ToString
+                ZeilenElement = InhaltReader.ReadLine()
                 ' Each structure line uses fixed columns: chars 1-2 are the item ID, 4-5 the level
                 ' and 7-9 the page ID, and the title follows the separator. A non-numeric field
                 ' makes CInt throw, which jumps to Err and returns False.
@@ -259,8 +254,6 @@ Partial Module Funktionen
                 ' line.
                 PItem = InStr(ZeilenElement, cBGC, CompareMethod.Text)
                 PItem = PItem + 1
-                HItem = InStrRev(ZeilenElement, cBGC, -1, CompareMethod.Text)
-                HItem = HItem - PItem
                 Index = Mid(ZeilenElement, PItem)
 
                 ' CInt drops leading zeros, so page "007" links to side/7.html. CopyWebHelpFile
@@ -431,13 +424,11 @@ Err:
         Dim HasPage_Counter, HasItem_Counter As Integer
 
         HasItem_Counter = 0
-        HasPage_Counter = 0
         PItem = "00"
-        HasItem_Counter = 0
         HasPage_Counter = 25
         InhaltReader.BaseStream.Seek(0, SeekOrigin.Begin)
         Do While InhaltReader.Peek() > -1
-            ZeilenElement = InhaltReader.ReadLine.ToString
+            ZeilenElement = InhaltReader.ReadLine()
             PId = Mid(ZeilenElement, 4, 2)
             If PId = PItem Then
                 HasItem_Counter = HasItem_Counter + 1
@@ -471,12 +462,12 @@ Err:
         Dim cPage, cPageAuschnitt As String
         InhaltReader.BaseStream.Seek(0, SeekOrigin.Begin)
         Do While InhaltReader.Peek() > -1
-            ZeilenElement = InhaltReader.ReadLine.ToString
+            ZeilenElement = InhaltReader.ReadLine()
             If Trim(ZeilenElement) <> "" Then
                 Dim tPage As String = Mid(ZeilenElement, 7, 3)
                 Dim PId As Integer = CInt(Val(tPage))
                 tPage = CStr(PId)
-                If CDbl(tPage) > 0 Then
+                If PId > 0 Then
                     cPageAuschnitt = cVzFile & tPage & ".html"
                     cPage = cZielVz & "\" & tPage & ".html"
 
