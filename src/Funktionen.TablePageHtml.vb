@@ -36,12 +36,12 @@ Partial Module Funktionen
         Dim fs As FileStream
         Dim rd As StreamReader
         Dim strLine As String
-        Dim cTab As String
+        Dim cTrenner As String
 
         ' Chr(149) is the field separator inside every .tbl line, and the type letter stands
         ' before the first separator. Every search below uses vbBinaryCompare, so only this exact
         ' character counts as a separator.
-        cTab = Chr(149)
+        cTrenner = Chr(149)
         cBriefkopfName = main.cCssName
         lReturn = False
         cTableSource = main.ProjectLayoutIni_tbl
@@ -352,13 +352,13 @@ Partial Module Funktionen
                 Case "T"
                     ' A line of this type without any separator gives a length of 0 - 1 = -1,
                     ' which Mid rejects with an error, so the function ends in ErrHandel1.
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare) 'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare) 'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStrRev(strLine, cTab, -1, vbBinaryCompare)  'search last separator the end of the first parameter
+                    nIndexTemp = InStrRev(strLine, cTrenner, -1, vbBinaryCompare)  'search last separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp)
 
-                    nIndex = InStrRev(strLine, cTab, -1, vbBinaryCompare)        'search last separator the start of the second parameter
+                    nIndex = InStrRev(strLine, cTrenner, -1, vbBinaryCompare)        'search last separator the start of the second parameter
                     nIndex = nIndex + 1
                     cSecondParameter = Mid(strLine, nIndex)
                     ' After this call the table counts as open. It stays open until a key change,
@@ -373,13 +373,13 @@ Partial Module Funktionen
                     lOpenTable = True
 
                 Case "B"
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)        'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)        'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStrRev(strLine, cTab, -1, vbBinaryCompare)  'search last separator the end of the first parameter
+                    nIndexTemp = InStrRev(strLine, cTrenner, -1, vbBinaryCompare)  'search last separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp)            'catch first parameter
 
-                    nIndex = InStrRev(strLine, cTab, -1, vbBinaryCompare)         'search last separator the start of the second parameter
+                    nIndex = InStrRev(strLine, cTrenner, -1, vbBinaryCompare)         'search last separator the start of the second parameter
                     nIndex = nIndex + 1
                     cSecondParameter = Mid(strLine, nIndex)                        'catch second parameter
 
@@ -394,13 +394,13 @@ Partial Module Funktionen
                     End If
 
                 Case "R"
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStrRev(strLine, cTab, -1, vbBinaryCompare)    'search last separator the end of the first parameter
+                    nIndexTemp = InStrRev(strLine, cTrenner, -1, vbBinaryCompare)    'search last separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp)        'catch firstparameter
 
-                    nIndex = InStrRev(strLine, cTab, -1, vbBinaryCompare)    'search last separator the start of the second parameter
+                    nIndex = InStrRev(strLine, cTrenner, -1, vbBinaryCompare)    'search last separator the start of the second parameter
                     nIndex = nIndex + 1
                     cSecondParameter = Mid(strLine, nIndex)                            'catch secondparameter
 
@@ -415,24 +415,24 @@ Partial Module Funktionen
                     End If
 
                 Case "A"
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the first parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp)            'catch firstparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)    'search next separator the start of the second parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)    'search next separator the start of the second parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the second parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the second parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cSecondParameter = Mid(strLine, nIndex, nIndexTemp)            'catch secondparameter
 
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)    'search next separator the start of the third parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)    'search next separator the start of the third parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the third parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the third parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cThirdParameter = Mid(strLine, nIndex, nIndexTemp)             'catch thirdparameter
 
@@ -446,9 +446,9 @@ Partial Module Funktionen
                     ' After this step nCountTemp holds the start position of the third field. That
                     ' number is what BeginTableOHeader receives as its last argument.
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)    'search next separator the start of the fourth parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)    'search next separator the start of the fourth parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)              ' search next separator the end of the fourth parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)              ' search next separator the end of the fourth parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFourthParameter = Mid(strLine, nIndex) 'catch forthparameter
 
@@ -500,24 +500,24 @@ Partial Module Funktionen
                     lOpenTable = True
 
                 Case "I"
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the first parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp)            'catch firstparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)    'search next separator the start of the second parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)    'search next separator the start of the second parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the second parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the second parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cSecondParameter = Mid(strLine, nIndex, nIndexTemp)            'catch secondparameter
 
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)    'search next separator the start of the third parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)    'search next separator the start of the third parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the third parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the third parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cThirdParameter = Mid(strLine, nIndex, nIndexTemp)             'catch thirdparameter
 
@@ -529,9 +529,9 @@ Partial Module Funktionen
                     ' As with A lines, nCountTemp now holds the start position of the third field,
                     ' which TableRowIcon receives as its last argument.
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)    'search next separator the start of the fourth parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)    'search next separator the start of the fourth parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)              ' search next separator the end of the fourth parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)              ' search next separator the end of the fourth parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFourthParameter = Mid(strLine, nIndex)                             'catch forthparameter
 
@@ -574,23 +574,23 @@ Partial Module Funktionen
                 ' further separators.
                 Case "P"
 
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the first parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp) 'catch firstparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)  'search next separator the start of the second parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)  'search next separator the start of the second parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the second parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the second parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cSecondParameter = Mid(strLine, nIndex, nIndexTemp) 'catch secondparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare) 'search next separator the start of the third parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare) 'search next separator the start of the third parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the third parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the third parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cThirdParameter = Mid(strLine, nIndex)  'catch thirdparameter
 
@@ -609,16 +609,16 @@ Partial Module Funktionen
                 ' further separators.
                 Case "M"
 
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the first parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp) 'catch firstparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)    'search next separator the start of the second parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)    'search next separator the start of the second parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the second parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the second parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cSecondParameter = Mid(strLine, nIndex)                            'catch secondparameter
 
@@ -635,23 +635,23 @@ Partial Module Funktionen
                 ' X lines have three fields. The third is the rest of the line.
                 Case "X"
 
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the first parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp) 'catch firstparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)  'search next separator the start of the second parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)  'search next separator the start of the second parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the second parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the second parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cSecondParameter = Mid(strLine, nIndex, nIndexTemp) 'catch secondparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)  'search next separator the start of the third parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)  'search next separator the start of the third parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the third parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the third parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cThirdParameter = Mid(strLine, nIndex)                             'catch thirdparameter
 
@@ -669,30 +669,30 @@ Partial Module Funktionen
                 ' C lines have four fields. The fourth is the rest of the line.
                 Case "C"
 
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the first parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp) 'catch firstparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)  'search next separator the start of the second parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)  'search next separator the start of the second parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the second parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the second parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cSecondParameter = Mid(strLine, nIndex, nIndexTemp)  'catch secondparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)  'search next separator the start of the third parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)  'search next separator the start of the third parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the third parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the third parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cThirdParameter = Mid(strLine, nIndex, nIndexTemp)         'catch thirdparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)  'search next separator the start of the fourth parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)  'search next separator the start of the fourth parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the fourth parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the fourth parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFourthParameter = Mid(strLine, nIndex)                            'catch forthparameter
 
@@ -711,16 +711,16 @@ Partial Module Funktionen
                 ' L lines have two fields. The second is the rest of the line.
                 Case "L"
 
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the first parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp) 'catch firstparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)  'search next separator the start of the second parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)  'search next separator the start of the second parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the second parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the second parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cSecondParameter = Mid(strLine, nIndex)                'catch secondparameter
 

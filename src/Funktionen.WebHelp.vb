@@ -23,7 +23,7 @@ Partial Module Funktionen
         Dim m_index, m_top, m_Menu_1 As String
         Dim n_index As Integer
         Dim FrameRows As String
-        Dim cBGC As String
+        Dim cTrenner As String
         Dim cWebPicItem, cWebPicSubItem, cWebPicLogo_1, cWebPicLogo_2 As String
         Dim InhaltStream As FileStream
         Dim InhaltReader As StreamReader
@@ -118,7 +118,7 @@ Partial Module Funktionen
             ' Chr converts codes above 127 through an ANSI code page, and the structure file is
             ' read with Encoding.Default. The separator only matches while both use the same ANSI
             ' code page.
-            cBGC = Chr(149)
+            cTrenner = Chr(149)
             HasItem_Counter = 0
             HasPage_Flag = 0
             n_index = 0
@@ -252,7 +252,7 @@ Partial Module Funktionen
                 ' example, ID "01", level "00", page "007", separator, "Intro" gives Index "Intro"
                 ' and Page "side/7.html". With no separator InStr gives 0, so Index is the whole
                 ' line.
-                PItem = InStr(ZeilenElement, cBGC, CompareMethod.Text)
+                PItem = InStr(ZeilenElement, cTrenner, CompareMethod.Text)
                 PItem = PItem + 1
                 Index = Mid(ZeilenElement, PItem)
 
