@@ -420,17 +420,17 @@ Err:
 
         Dim InhaltStream As New FileStream(cFile, FileMode.Open, FileAccess.Read)
         Dim InhaltReader As New StreamReader(InhaltStream, System.Text.Encoding.Default)
-        Dim ZeilenElement, PItem, PId As String
+        Dim ZeilenElement, cTopLevel, cLevel As String
         Dim HasPage_Counter, HasItem_Counter As Integer
 
         HasItem_Counter = 0
-        PItem = "00"
+        cTopLevel = "00"
         HasPage_Counter = 25
         InhaltReader.BaseStream.Seek(0, SeekOrigin.Begin)
         Do While InhaltReader.Peek() > -1
             ZeilenElement = InhaltReader.ReadLine()
-            PId = Mid(ZeilenElement, 4, 2)
-            If PId = PItem Then
+            cLevel = Mid(ZeilenElement, 4, 2)
+            If cLevel = cTopLevel Then
                 HasItem_Counter = HasItem_Counter + 1
             End If
 
