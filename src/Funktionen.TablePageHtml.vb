@@ -151,7 +151,7 @@ Partial Module Funktionen
             ' When a T or A line has a seven-character key different from the first table line's
             ' key, the still open table is closed first. The closer is chosen by the new line's
             ' type: SideEndTable for T, EndTableOHeader for A.
-            If cFinalTemplate = "T" Then   'Table without Header
+            If cFinalTemplate = "T" Then   'Table with Header
                 If lOpenTable = True Then
                     If cHeader1Temp <> cHeader2Temp Then
                         If SideEndTable(cTableTarget) = False Then                  'Tabellenende
@@ -166,7 +166,7 @@ Partial Module Funktionen
 
             End If
 
-            If cFinalTemplate = "A" Then    'Table with Header
+            If cFinalTemplate = "A" Then    'Table without Header
                 If lOpenTable = True Then
 
                     If cHeader1Temp <> cHeader2Temp Then
@@ -189,7 +189,7 @@ Partial Module Funktionen
 
                     'Question Block       ********************************************************
                     Select Case [cType]
-                        Case "T"    ' Table without Header
+                        Case "T"    ' Table with Header
                             If lOpenTable = True Then
                                 If SideEndTable(cTableTarget) = False Then                  'Tabellenende
                                     lReturn = False                                               ' close Table
@@ -199,7 +199,7 @@ Partial Module Funktionen
                                 End If
                                 lOpenTable = False
                             End If
-                        Case "A"    ' Table with Header
+                        Case "A"    ' Table without Header
                             If lOpenTable = True Then
                                 If EndTableOHeader(cTableTarget) = False Then
                                     lReturn = False                                                   ' close Table
@@ -215,7 +215,7 @@ Partial Module Funktionen
 
                     'PassWort Block       ********************************************************
                     Select Case [cType]
-                        Case "T"    ' Table without Header
+                        Case "T"    ' Table with Header
                             If lOpenTable = True Then
                                 If SideEndTable(cTableTarget) = False Then                  'Tabellenende
                                     lReturn = False                                               ' close Table
@@ -225,7 +225,7 @@ Partial Module Funktionen
                                 End If
                                 lOpenTable = False
                             End If
-                        Case "A"    ' Table with Header
+                        Case "A"    ' Table without Header
                             If lOpenTable = True Then
                                 If EndTableOHeader(cTableTarget) = False Then
                                     lReturn = False                                                   ' close Table
@@ -241,7 +241,7 @@ Partial Module Funktionen
 
                     'Msg Block       ********************************************************
                     Select Case [cType]
-                        Case "T"    ' Table without Header
+                        Case "T"    ' Table with Header
                             If lOpenTable = True Then
                                 If SideEndTable(cTableTarget) = False Then                  'Tabellenende
                                     lReturn = False                                               ' close Table
@@ -251,7 +251,7 @@ Partial Module Funktionen
                                 End If
                                 lOpenTable = False
                             End If
-                        Case "A"    ' Table with Header
+                        Case "A"    ' Table without Header
                             If lOpenTable = True Then
                                 If EndTableOHeader(cTableTarget) = False Then
                                     lReturn = False                                                   ' close Table
@@ -267,7 +267,7 @@ Partial Module Funktionen
 
                     'Code Block       ********************************************************
                     Select Case [cType]
-                        Case "T"    ' Table without Header
+                        Case "T"    ' Table with Header
                             If lOpenTable = True Then
                                 If SideEndTable(cTableTarget) = False Then                  'Tabellenende
                                     lReturn = False                                               ' close Table
@@ -277,7 +277,7 @@ Partial Module Funktionen
                                 End If
                                 lOpenTable = False
                             End If
-                        Case "A"    ' Table with Header
+                        Case "A"    ' Table without Header
                             If lOpenTable = True Then
                                 If EndTableOHeader(cTableTarget) = False Then
                                     lReturn = False                                                   ' close Table
@@ -293,7 +293,7 @@ Partial Module Funktionen
 
                     'Chater Block       ********************************************************
                     Select Case [cType]
-                        Case "T"    ' Table without Header
+                        Case "T"    ' Table with Header
                             If lOpenTable = True Then
                                 If SideEndTable(cTableTarget) = False Then                  'Tabellenende
                                     lReturn = False                                               ' close Table
@@ -303,7 +303,7 @@ Partial Module Funktionen
                                 End If
                                 lOpenTable = False
                             End If
-                        Case "A"    ' Table with Header
+                        Case "A"    ' Table without Header
                             If lOpenTable = True Then
                                 If EndTableOHeader(cTableTarget) = False Then
                                     lReturn = False                                                   ' close Table
@@ -319,7 +319,7 @@ Partial Module Funktionen
 
                     'see also Block       ********************************************************
                     Select Case [cType]
-                        Case "T"    ' Table without Header
+                        Case "T"    ' Table with Header
                             If lOpenTable = True Then
                                 If SideEndTable(cTableTarget) = False Then                  'Tabellenende
                                     lReturn = False                                               ' close Table
@@ -329,7 +329,7 @@ Partial Module Funktionen
                                 End If
                                 lOpenTable = False
                             End If
-                        Case "A"    ' Table with Header
+                        Case "A"    ' Table without Header
                             If lOpenTable = True Then
                                 If EndTableOHeader(cTableTarget) = False Then
                                     lReturn = False                                                   ' close Table
