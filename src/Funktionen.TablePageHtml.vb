@@ -17,24 +17,15 @@ Partial Module Funktionen
         Dim lReturn As Boolean
         Dim nCount As Integer
         Dim cFinalTemplate As String 'A for Start Header  I for Insert T for  Table     C for Column Definitions 
-        Dim cZeile As String
-        Dim cZeileTemp As String       ' this String save the Row Info
-        Dim cFinalZeile As String
-        Dim cFinalZeileTemp As String       ' this String save the Row Info
         Dim nIndex As Integer
         Dim nIndexTemp As Integer
         Dim cFirstParrameter As String
         Dim cSecondParameter As String
         Dim cThirdParameter As String
         Dim cFourthParameter As String
-        Dim cTextblockSource As String
-        Dim cTextblockTarget As String
         Dim nGraficExist As Integer
         Dim lOpenTable As Boolean
-        Dim lReturnTable As Boolean
-        Dim cTableRow As String
         Dim [cType] As String
-        Dim cYear As String
         Dim cGifExtension As String
         Dim cSourceFile As String
         Dim cTableSource As String
@@ -42,18 +33,15 @@ Partial Module Funktionen
         Dim nCountTemp As Integer
         Dim cHeader1Temp As String
         Dim cHeader2Temp As String
-        Dim cclass As String
-        Dim cwidth As String
-        Dim strName As String
         Dim fs As FileStream
         Dim rd As StreamReader
         Dim strLine As String
-        Dim cTab As String
+        Dim cTrenner As String
 
         ' Chr(149) is the field separator inside every .tbl line, and the type letter stands
         ' before the first separator. Every search below uses vbBinaryCompare, so only this exact
         ' character counts as a separator.
-        cTab = Chr(149)
+        cTrenner = Chr(149)
         cBriefkopfName = main.cCssName
         lReturn = False
         cTableSource = main.ProjectLayoutIni_tbl
@@ -66,19 +54,16 @@ Partial Module Funktionen
         cGifExtension = ".gif"
         ' Drops the first 10 characters of the chapter text, so a 15-character text keeps only
         ' characters 11 to 15. A text of 10 characters or fewer becomes empty.
-        cwidth = Mid(cKapitel, 11)      'Klummer nach Backslash
-        cKapitel = cwidth
+        cKapitel = Mid(cKapitel, 11)      'Klummer nach Backslash
 
         ' The heading is only cut when its trimmed length exceeds 11. The cut itself works on the
         ' untrimmed text, so leading spaces count towards the 10 dropped characters.
         If Len(Trim(cRubrik)) > 11 Then
-            cwidth = Mid(cRubrik, 11)
-            cRubrik = cwidth
+            cRubrik = Mid(cRubrik, 11)
         End If
         ' "Select" means no section was chosen; the chapter then heads the page, as in layout 1.
         If Trim(cRubrik) = "Select" Then cRubrik = cKapitel
 
-        cwidth = ""
         nCountTemp = 1
         nCount = 0
 
@@ -106,15 +91,12 @@ Partial Module Funktionen
         ' loop. For an empty file the loop body never runs: no page start or headings are written,
         ' yet the closing step after the loop and SideEnd still run.
         While rd.Peek() > -1                          ' loop legacy source file 
-            cZeile = ""
-            cFinalZeile = ""
             cFirstParrameter = ""
             cSecondParameter = ""
             cThirdParameter = ""
             cFourthParameter = ""
-            cTextblockSource = ""
 
-            strLine = rd.ReadLine().ToString
+            strLine = rd.ReadLine()
 
             ' nCount only detects the first line. The page start and both chapter headings are
             ' written once, before that line is handled, so they always come before any table.
@@ -169,7 +151,7 @@ Partial Module Funktionen
             ' When a T or A line has a seven-character key different from the first table line's
             ' key, the still open table is closed first. The closer is chosen by the new line's
             ' type: SideEndTable for T, EndTableOHeader for A.
-            If cFinalTemplate = "T" Then   'Table without Header
+            If cFinalTemplate = "T" Then   'Table with Header
                 If lOpenTable = True Then
                     If cHeader1Temp <> cHeader2Temp Then
                         If SideEndTable(cTableTarget) = False Then                  'Tabellenende
@@ -184,7 +166,7 @@ Partial Module Funktionen
 
             End If
 
-            If cFinalTemplate = "A" Then    'Table with Header
+            If cFinalTemplate = "A" Then    'Table without Header
                 If lOpenTable = True Then
 
                     If cHeader1Temp <> cHeader2Temp Then
@@ -207,7 +189,7 @@ Partial Module Funktionen
 
                     'Question Block       ********************************************************
                     Select Case [cType]
-                        Case "T"    ' Table without Header
+                        Case "T"    ' Table with Header
                             If lOpenTable = True Then
                                 If SideEndTable(cTableTarget) = False Then                  'Tabellenende
                                     lReturn = False                                               ' close Table
@@ -217,7 +199,7 @@ Partial Module Funktionen
                                 End If
                                 lOpenTable = False
                             End If
-                        Case "A"    ' Table with Header
+                        Case "A"    ' Table without Header
                             If lOpenTable = True Then
                                 If EndTableOHeader(cTableTarget) = False Then
                                     lReturn = False                                                   ' close Table
@@ -233,7 +215,7 @@ Partial Module Funktionen
 
                     'PassWort Block       ********************************************************
                     Select Case [cType]
-                        Case "T"    ' Table without Header
+                        Case "T"    ' Table with Header
                             If lOpenTable = True Then
                                 If SideEndTable(cTableTarget) = False Then                  'Tabellenende
                                     lReturn = False                                               ' close Table
@@ -243,7 +225,7 @@ Partial Module Funktionen
                                 End If
                                 lOpenTable = False
                             End If
-                        Case "A"    ' Table with Header
+                        Case "A"    ' Table without Header
                             If lOpenTable = True Then
                                 If EndTableOHeader(cTableTarget) = False Then
                                     lReturn = False                                                   ' close Table
@@ -259,7 +241,7 @@ Partial Module Funktionen
 
                     'Msg Block       ********************************************************
                     Select Case [cType]
-                        Case "T"    ' Table without Header
+                        Case "T"    ' Table with Header
                             If lOpenTable = True Then
                                 If SideEndTable(cTableTarget) = False Then                  'Tabellenende
                                     lReturn = False                                               ' close Table
@@ -269,7 +251,7 @@ Partial Module Funktionen
                                 End If
                                 lOpenTable = False
                             End If
-                        Case "A"    ' Table with Header
+                        Case "A"    ' Table without Header
                             If lOpenTable = True Then
                                 If EndTableOHeader(cTableTarget) = False Then
                                     lReturn = False                                                   ' close Table
@@ -285,7 +267,7 @@ Partial Module Funktionen
 
                     'Code Block       ********************************************************
                     Select Case [cType]
-                        Case "T"    ' Table without Header
+                        Case "T"    ' Table with Header
                             If lOpenTable = True Then
                                 If SideEndTable(cTableTarget) = False Then                  'Tabellenende
                                     lReturn = False                                               ' close Table
@@ -295,7 +277,7 @@ Partial Module Funktionen
                                 End If
                                 lOpenTable = False
                             End If
-                        Case "A"    ' Table with Header
+                        Case "A"    ' Table without Header
                             If lOpenTable = True Then
                                 If EndTableOHeader(cTableTarget) = False Then
                                     lReturn = False                                                   ' close Table
@@ -311,7 +293,7 @@ Partial Module Funktionen
 
                     'Chater Block       ********************************************************
                     Select Case [cType]
-                        Case "T"    ' Table without Header
+                        Case "T"    ' Table with Header
                             If lOpenTable = True Then
                                 If SideEndTable(cTableTarget) = False Then                  'Tabellenende
                                     lReturn = False                                               ' close Table
@@ -321,7 +303,7 @@ Partial Module Funktionen
                                 End If
                                 lOpenTable = False
                             End If
-                        Case "A"    ' Table with Header
+                        Case "A"    ' Table without Header
                             If lOpenTable = True Then
                                 If EndTableOHeader(cTableTarget) = False Then
                                     lReturn = False                                                   ' close Table
@@ -337,7 +319,7 @@ Partial Module Funktionen
 
                     'see also Block       ********************************************************
                     Select Case [cType]
-                        Case "T"    ' Table without Header
+                        Case "T"    ' Table with Header
                             If lOpenTable = True Then
                                 If SideEndTable(cTableTarget) = False Then                  'Tabellenende
                                     lReturn = False                                               ' close Table
@@ -347,7 +329,7 @@ Partial Module Funktionen
                                 End If
                                 lOpenTable = False
                             End If
-                        Case "A"    ' Table with Header
+                        Case "A"    ' Table without Header
                             If lOpenTable = True Then
                                 If EndTableOHeader(cTableTarget) = False Then
                                     lReturn = False                                                   ' close Table
@@ -370,13 +352,13 @@ Partial Module Funktionen
                 Case "T"
                     ' A line of this type without any separator gives a length of 0 - 1 = -1,
                     ' which Mid rejects with an error, so the function ends in ErrHandel1.
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare) 'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare) 'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStrRev(strLine, cTab, -1, vbBinaryCompare)  'search last separator the end of the first parameter
+                    nIndexTemp = InStrRev(strLine, cTrenner, -1, vbBinaryCompare)  'search last separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp)
 
-                    nIndex = InStrRev(strLine, cTab, -1, vbBinaryCompare)        'search last separator the start of the second parameter
+                    nIndex = InStrRev(strLine, cTrenner, -1, vbBinaryCompare)        'search last separator the start of the second parameter
                     nIndex = nIndex + 1
                     cSecondParameter = Mid(strLine, nIndex)
                     ' After this call the table counts as open. It stays open until a key change,
@@ -391,13 +373,13 @@ Partial Module Funktionen
                     lOpenTable = True
 
                 Case "B"
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)        'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)        'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStrRev(strLine, cTab, -1, vbBinaryCompare)  'search last separator the end of the first parameter
+                    nIndexTemp = InStrRev(strLine, cTrenner, -1, vbBinaryCompare)  'search last separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp)            'catch first parameter
 
-                    nIndex = InStrRev(strLine, cTab, -1, vbBinaryCompare)         'search last separator the start of the second parameter
+                    nIndex = InStrRev(strLine, cTrenner, -1, vbBinaryCompare)         'search last separator the start of the second parameter
                     nIndex = nIndex + 1
                     cSecondParameter = Mid(strLine, nIndex)                        'catch second parameter
 
@@ -412,13 +394,13 @@ Partial Module Funktionen
                     End If
 
                 Case "R"
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStrRev(strLine, cTab, -1, vbBinaryCompare)    'search last separator the end of the first parameter
+                    nIndexTemp = InStrRev(strLine, cTrenner, -1, vbBinaryCompare)    'search last separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp)        'catch firstparameter
 
-                    nIndex = InStrRev(strLine, cTab, -1, vbBinaryCompare)    'search last separator the start of the second parameter
+                    nIndex = InStrRev(strLine, cTrenner, -1, vbBinaryCompare)    'search last separator the start of the second parameter
                     nIndex = nIndex + 1
                     cSecondParameter = Mid(strLine, nIndex)                            'catch secondparameter
 
@@ -433,24 +415,24 @@ Partial Module Funktionen
                     End If
 
                 Case "A"
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the first parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp)            'catch firstparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)    'search next separator the start of the second parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)    'search next separator the start of the second parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the second parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the second parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cSecondParameter = Mid(strLine, nIndex, nIndexTemp)            'catch secondparameter
 
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)    'search next separator the start of the third parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)    'search next separator the start of the third parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the third parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the third parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cThirdParameter = Mid(strLine, nIndex, nIndexTemp)             'catch thirdparameter
 
@@ -464,9 +446,9 @@ Partial Module Funktionen
                     ' After this step nCountTemp holds the start position of the third field. That
                     ' number is what BeginTableOHeader receives as its last argument.
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)    'search next separator the start of the fourth parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)    'search next separator the start of the fourth parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)              ' search next separator the end of the fourth parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)              ' search next separator the end of the fourth parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFourthParameter = Mid(strLine, nIndex) 'catch forthparameter
 
@@ -518,24 +500,24 @@ Partial Module Funktionen
                     lOpenTable = True
 
                 Case "I"
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the first parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp)            'catch firstparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)    'search next separator the start of the second parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)    'search next separator the start of the second parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the second parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the second parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cSecondParameter = Mid(strLine, nIndex, nIndexTemp)            'catch secondparameter
 
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)    'search next separator the start of the third parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)    'search next separator the start of the third parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the third parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the third parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cThirdParameter = Mid(strLine, nIndex, nIndexTemp)             'catch thirdparameter
 
@@ -547,9 +529,9 @@ Partial Module Funktionen
                     ' As with A lines, nCountTemp now holds the start position of the third field,
                     ' which TableRowIcon receives as its last argument.
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)    'search next separator the start of the fourth parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)    'search next separator the start of the fourth parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)              ' search next separator the end of the fourth parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)              ' search next separator the end of the fourth parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFourthParameter = Mid(strLine, nIndex)                             'catch forthparameter
 
@@ -592,23 +574,23 @@ Partial Module Funktionen
                 ' further separators.
                 Case "P"
 
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the first parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp) 'catch firstparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)  'search next separator the start of the second parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)  'search next separator the start of the second parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the second parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the second parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cSecondParameter = Mid(strLine, nIndex, nIndexTemp) 'catch secondparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare) 'search next separator the start of the third parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare) 'search next separator the start of the third parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the third parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the third parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cThirdParameter = Mid(strLine, nIndex)  'catch thirdparameter
 
@@ -627,16 +609,16 @@ Partial Module Funktionen
                 ' further separators.
                 Case "M"
 
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the first parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp) 'catch firstparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)    'search next separator the start of the second parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)    'search next separator the start of the second parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the second parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the second parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cSecondParameter = Mid(strLine, nIndex)                            'catch secondparameter
 
@@ -653,23 +635,23 @@ Partial Module Funktionen
                 ' X lines have three fields. The third is the rest of the line.
                 Case "X"
 
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the first parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp) 'catch firstparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)  'search next separator the start of the second parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)  'search next separator the start of the second parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the second parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the second parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cSecondParameter = Mid(strLine, nIndex, nIndexTemp) 'catch secondparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)  'search next separator the start of the third parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)  'search next separator the start of the third parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the third parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the third parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cThirdParameter = Mid(strLine, nIndex)                             'catch thirdparameter
 
@@ -687,30 +669,30 @@ Partial Module Funktionen
                 ' C lines have four fields. The fourth is the rest of the line.
                 Case "C"
 
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the first parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp) 'catch firstparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)  'search next separator the start of the second parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)  'search next separator the start of the second parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the second parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the second parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cSecondParameter = Mid(strLine, nIndex, nIndexTemp)  'catch secondparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)  'search next separator the start of the third parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)  'search next separator the start of the third parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the third parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the third parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cThirdParameter = Mid(strLine, nIndex, nIndexTemp)         'catch thirdparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)  'search next separator the start of the fourth parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)  'search next separator the start of the fourth parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the fourth parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the fourth parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFourthParameter = Mid(strLine, nIndex)                            'catch forthparameter
 
@@ -729,16 +711,16 @@ Partial Module Funktionen
                 ' L lines have two fields. The second is the rest of the line.
                 Case "L"
 
-                    nIndex = InStr(strLine, cTab, vbBinaryCompare)    'search first separator the start of the first parameter
+                    nIndex = InStr(strLine, cTrenner, vbBinaryCompare)    'search first separator the start of the first parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)    'search next separator the end of the first parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)    'search next separator the end of the first parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cFirstParrameter = Mid(strLine, nIndex, nIndexTemp) 'catch firstparameter
 
                     nCountTemp = nIndex
-                    nIndex = InStr(nCountTemp, strLine, cTab, vbBinaryCompare)  'search next separator the start of the second parameter
+                    nIndex = InStr(nCountTemp, strLine, cTrenner, vbBinaryCompare)  'search next separator the start of the second parameter
                     nIndex = nIndex + 1
-                    nIndexTemp = InStr(nIndex, strLine, cTab, vbBinaryCompare)  'search next separator the end of the second parameter
+                    nIndexTemp = InStr(nIndex, strLine, cTrenner, vbBinaryCompare)  'search next separator the end of the second parameter
                     nIndexTemp = nIndexTemp - nIndex
                     cSecondParameter = Mid(strLine, nIndex)                'catch secondparameter
 

@@ -16,16 +16,14 @@ Partial Module Funktionen
         Dim HasSRTyp As Integer
         On Error GoTo Err
         Dim Index As String
-        Dim HItem, PItem As Integer
+        Dim PItem As Integer
         Dim HasPage_Flag As Integer
         Dim Page As String
         Dim HasPage_Counter, HasItem_Counter, PId As Integer
-        Dim Page_Value As String
         Dim m_index, m_top, m_Menu_1 As String
         Dim n_index As Integer
-        Dim PicPage As String
         Dim FrameRows As String
-        Dim cBGC As String
+        Dim cTrenner As String
         Dim cWebPicItem, cWebPicSubItem, cWebPicLogo_1, cWebPicLogo_2 As String
         Dim InhaltStream As FileStream
         Dim InhaltReader As StreamReader
@@ -49,9 +47,6 @@ Partial Module Funktionen
             m_index = InstallPfadWebHelp & "\" & "index.html"
             m_top = InstallPfadWebHelp & "\" & "top.html"
             m_Menu_1 = InstallPfadWebHelp & "\" & "leftmenu.html"
-
-            Page_Value = ProjectPfadSide & cHomeFile
-            PicPage = InstallPfadWebHelp & "\" & cHomeFile
 
             cLbl.Text = ResString("9818", Select_Language)
 
@@ -123,7 +118,7 @@ Partial Module Funktionen
             ' Chr converts codes above 127 through an ANSI code page, and the structure file is
             ' read with Encoding.Default. The separator only matches while both use the same ANSI
             ' code page.
-            cBGC = Chr(149)
+            cTrenner = Chr(149)
             HasItem_Counter = 0
             HasPage_Flag = 0
             n_index = 0
@@ -236,7 +231,7 @@ Partial Module Funktionen
                 ' n_index counts every line read, including ID 0 lines, so tree node IDs are line
                 ' numbers starting at 1.
                 n_index = n_index + 1
-                ZeilenElement = InhaltReader.ReadLine.ToString
+                ZeilenElement = InhaltReader.ReadLine()
                 ' Each structure line uses fixed columns: chars 1-2 are the item ID, 4-5 the level
                 ' and 7-9 the page ID, and the title follows the separator. A non-numeric field
                 ' makes CInt throw, which jumps to Err and returns False.
@@ -257,10 +252,8 @@ Partial Module Funktionen
                 ' example, ID "01", level "00", page "007", separator, "Intro" gives Index "Intro"
                 ' and Page "side/7.html". With no separator InStr gives 0, so Index is the whole
                 ' line.
-                PItem = InStr(ZeilenElement, cBGC, CompareMethod.Text)
+                PItem = InStr(ZeilenElement, cTrenner, CompareMethod.Text)
                 PItem = PItem + 1
-                HItem = InStrRev(ZeilenElement, cBGC, -1, CompareMethod.Text)
-                HItem = HItem - PItem
                 Index = Mid(ZeilenElement, PItem)
 
                 ' CInt drops leading zeros, so page "007" links to side/7.html. CopyWebHelpFile
@@ -427,19 +420,17 @@ Err:
 
         Dim InhaltStream As New FileStream(cFile, FileMode.Open, FileAccess.Read)
         Dim InhaltReader As New StreamReader(InhaltStream, System.Text.Encoding.Default)
-        Dim ZeilenElement, PItem, PId As String
+        Dim ZeilenElement, cTopLevel, cLevel As String
         Dim HasPage_Counter, HasItem_Counter As Integer
 
         HasItem_Counter = 0
-        HasPage_Counter = 0
-        PItem = "00"
-        HasItem_Counter = 0
+        cTopLevel = "00"
         HasPage_Counter = 25
         InhaltReader.BaseStream.Seek(0, SeekOrigin.Begin)
         Do While InhaltReader.Peek() > -1
-            ZeilenElement = InhaltReader.ReadLine.ToString
-            PId = Mid(ZeilenElement, 4, 2)
-            If PId = PItem Then
+            ZeilenElement = InhaltReader.ReadLine()
+            cLevel = Mid(ZeilenElement, 4, 2)
+            If cLevel = cTopLevel Then
                 HasItem_Counter = HasItem_Counter + 1
             End If
 
@@ -471,12 +462,12 @@ Err:
         Dim cPage, cPageAuschnitt As String
         InhaltReader.BaseStream.Seek(0, SeekOrigin.Begin)
         Do While InhaltReader.Peek() > -1
-            ZeilenElement = InhaltReader.ReadLine.ToString
+            ZeilenElement = InhaltReader.ReadLine()
             If Trim(ZeilenElement) <> "" Then
                 Dim tPage As String = Mid(ZeilenElement, 7, 3)
                 Dim PId As Integer = CInt(Val(tPage))
                 tPage = CStr(PId)
-                If CDbl(tPage) > 0 Then
+                If PId > 0 Then
                     cPageAuschnitt = cVzFile & tPage & ".html"
                     cPage = cZielVz & "\" & tPage & ".html"
 

@@ -79,9 +79,8 @@ Public Class ptToolTipBalloon
     ' A utility routine to set the tool tip caption.
     Private Sub SetToolTipCaption(ByVal tip As NativeWindow, _
             ByVal Caption As String)
-        ' wParam 1 selects the info icon, the same value as TTI_INFO.
         Win32.SendMessage(tip.Handle(), _
-            CInt(ToolTipStyle.TTM_SETTITLE), 1, Caption)
+            CInt(ToolTipStyle.TTM_SETTITLE), CInt(ToolTipIcon.TTI_INFO), Caption)
     End Sub
 
     ' A utility routine to set the back color.
@@ -91,7 +90,7 @@ Public Class ptToolTipBalloon
         ' GhostWhite (248, 248, 255) becomes &HFFF8F8.
         Dim color1 As Integer = _
             ColorTranslator.ToWin32(Color.FromArgb _
-                (Convert.ToInt32(c.R), Convert.ToInt32(c.G), Convert.ToInt32(c.B)))
+                (c.R, c.G, c.B))
         Win32.SetToolColors(tip.Handle(), _
             CInt(ToolTipStyle.TTM_SETTIPBKCOLOR), color1, 0)
     End Sub
@@ -102,7 +101,7 @@ Public Class ptToolTipBalloon
         ' Same packing for the text colour: OliveDrab (107, 142, 35) becomes &H238E6B.
         Dim color1 As Integer = _
             ColorTranslator.ToWin32(Color.FromArgb _
-                (Convert.ToInt32(c.R), Convert.ToInt32(c.G), Convert.ToInt32(c.B)))
+                (c.R, c.G, c.B))
         Win32.SetToolColors(tip.Handle(), _
             CInt(ToolTipStyle.TTM_SETTIPTEXTCOLOR), color1, 0)
     End Sub
