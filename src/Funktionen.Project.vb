@@ -12,16 +12,12 @@ Partial Module Funktionen
     ''' </summary>
     Function IniProjectCompany(ByVal sProName As String)
         On Error GoTo Label1
-        Dim eAdress As Integer
         Dim vText As String
         Dim vKenner As String
-        Dim vAllverz As String = ProjectPfad & sProName & "\outfit\"
         Dim vZeile As Integer
         Dim vLaenge As Integer
-        Dim vErg As String
         Dim vVal As String
         Dim vPfadName As String = ProjectPfad & sProName & "\" & sProName & ".ini"
-        Dim vStart As Integer
         Dim fsCheck As FileStream
         Dim VtCheck As StreamReader
         If File.Exists(vPfadName) Then
@@ -90,8 +86,6 @@ Label1:
         ofd.RestoreDirectory = True
         ofd.Title = ResString("1062", Select_Language)
         Dim PicSaveOut As String
-        Dim Pfad1 As String
-        Dim neu As String
         Dim NeuBild As System.Drawing.Bitmap
         Dim AktNeu As String
         PicSaveOut = ofd.FileName
@@ -99,7 +93,6 @@ Label1:
             PicSaveOut = ofd.FileName
             Dim Dateiname As System.IO.FileInfo = New System.IO.FileInfo(PicSaveOut)
             AktNeu = Dateiname.Name
-            Pfad1 = ProjectPfadOutFit & AktNeu
             ' A copy of the bitmap read from the file, for under Mono a bitmap read from a file or
             ' stream is not drawn on screen in a box of its size or larger.
             Dim PicStream As FileStream = File.OpenRead(PicSaveOut)
@@ -167,18 +160,13 @@ Label1:
         Dim cCopyYes As Boolean
         cCopyYes = False
         Dim cVari As String = sPic.Tag
-        Dim cSeitenVZ As String
         Dim pZahl As Char = Chr(149)
         Dim CopySource As String
         Dim CopyTarget As String
         Dim CopySourceMini As String
         Dim CopyTargetMini As String
-        Dim cPicNameMini As String
         Dim cPicNameAktSm As String
-        Dim cPicNameOrgSm As String
         Dim cActVz As String
-        Dim cPicNameAkt As String
-        Dim cPicNameOrg As String
         Dim cFound As Integer
         If (Trim(cVari) = "") = False Then
             cFound = 1
@@ -506,7 +494,6 @@ Label1:
 
         Dim myStream As FileStream
         Dim myStreamFromFile As StreamWriter
-        Dim bFirstRecord As Short
         Dim strFirstName As String
         If System.IO.File.Exists(ProjektSeitenNummerDatei) Then
             System.IO.File.Delete(ProjektSeitenNummerDatei)
