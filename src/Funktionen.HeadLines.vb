@@ -16,11 +16,7 @@ Partial Module Funktionen
         ' Any runtime error yields an empty string instead of an exception.
         On Error GoTo GetError
         Dim returnValue As String = ""
-        Dim cgo As Char = "<"
-        Dim cgs As Char = ">"
-        Dim cas As Char = "!"
         Dim cap As Char = """"
-        Dim cgl As Char = "="
         Dim s0, s1, s2, s3, s4, s5, s6, s7, s8, s9, s10, s11 As String
 
         s1 = "<!DOCTYPE" & " html PUBLIC " & cap & "-//W3C//DTD HTML 4.01 Transitional //EN" & cap & ">"
@@ -66,7 +62,7 @@ GetError:
         Dim PicSize, sWidth, sHigh As String
         Dim iWidth, iPercent As Integer
 
-        Dim cgo As Char = "<" : Dim cgs As Char = ">"
+        Dim cgs As Char = ">"
         Dim cap As Char = """" : Dim csp As Char = "'"
         Dim s1, s2, s3, s4, s5, s6, s7, s8, s9, s10, s11, s12, s13, s14 As String
         HeadJava = ""
@@ -156,11 +152,8 @@ GetError:
 
         ' Any error returns False and leaves the stream as it was.
         On Error GoTo GetError
-        Dim cgo As Char = "<"
         Dim cgs As Char = ">"
-        Dim cas As Char = "!"
         Dim cap As Char = """"
-        Dim cgl As Char = "="
         Dim s1, s2, s3, s4, s5, s6, s7, s8, s9, s10, s11, s12, s13, s14, s15, s16, s17, s18, s19, s20 As String
         Dim sBreak, sFile, sPopUpFile As String, WriteToFile As System.IO.StreamWriter
         Dim eFile As Integer, FileNameStream As FileStream, PicKenngroesse, sPicKenngroesse, sScreenPic As String
