@@ -68,13 +68,9 @@ Partial Module Funktionen
 
         Dim sImageBR As String
         Dim sImageNS As String
-        Dim sImageDiv As String
 
-        Dim sImageAlt As String
         Dim sComma As Char
-        Dim sLess As Char
         Dim sGreater As Char
-        Dim sExclam As Char
 
         ' ************************************************************
 
@@ -87,23 +83,16 @@ Partial Module Funktionen
         ' variable definitions
         '  ******************************************************
 
-        sLess = Chr(60)
         sGreater = Chr(62)
-        sExclam = Chr(33)
 
         ' Chr(34) is the double quote that wraps every attribute value built below.
         sComma = Chr(34)
-        Dim sEqual As Char
-
-        sEqual = Chr(61)
 
         Dim sPar38001 As String
-        Dim sPar38002 As String
 
         sImageNS = "&nbsp;&nbsp;&nbsp;"
 
         sImageBR = "<br>"
-        sImageDiv = "<br>~<br> "
 
         sOM1 = "<h1>"
         sOM2 = "</h1>"
@@ -119,14 +108,10 @@ Partial Module Funktionen
         sOM12 = "</h6>"
 
 
-        sImageAlt = " alt=" & sComma & "eBook www.ebooksite.example" & sComma
-
-
         '*******************************************************************
         ' set the content text, the copyright line and the titles
         '******************************************************************
         sPar38001 = Replace(s8, vbCrLf, sImageBR)
-        sPar38002 = "center"
         sCreator = "&copy; " & cCompName & ". " & ResString("904", Select_Language) & "."
         Dim sTitName As String
         ' "Select" means nothing was chosen, so s4 counts as empty.
