@@ -21,37 +21,18 @@ Partial Module Funktionen
         Dim ihdre As String
         Dim idiv As String
         Dim Replace1 As String
-        Dim Replace2 As String
         Dim cLineBrut As String
         Dim caption As String
 
         Dim lenc As Integer
 
-        Dim [cChar] As Char
-        Dim cChar1 As Char
         Dim cChar2 As Char
-        Dim cChar3 As Char
-        Dim cChar4 As Char
         Dim f As System.IO.FileStream
         Dim sw As System.IO.StreamWriter
 
-        Dim win2k As String
-        Dim win7 As String
-
-        Dim headline As String
         Dim caption2 As String
 
-        Dim Text1 As String
-        Dim Text2 As String
-        Dim Text3 As String
-        Dim Text4 As String
-        Dim Text5 As String
-        Dim Text6 As String
-
-        Dim Text9 As String
-
         Dim ftextulo As String
-        Dim fTexttbody As String
 
         Dim ftableu As String
 
@@ -101,33 +82,10 @@ Partial Module Funktionen
 
         fPfad = ProjectPfadSide & Trim(s2) & ".html"
 
-        ' Character codes 60, 62, 33, 34 and 61 are <, >, !, " and =. cChar2 closes the tags built
-        ' below.
-        cChar1 = Chr(60)
+        ' Character code 62 is >. cChar2 closes the tags built below.
         cChar2 = Chr(62)
-        cChar4 = Chr(33)
-        cChar3 = Chr(34)
-        [cChar] = Chr(61)
 
         Replace1 = "<br>"
-        Replace2 = "<br>~<br> "
-        caption = "<h1>"
-        caption2 = "</h1>"
-
-        headline = "<h2>"
-        Text9 = "</h2>"
-
-        Text1 = "<h3>"
-        Text2 = "</h3>"
-
-        Text3 = "<h4>"
-        Text4 = "</h4>"
-
-        Text5 = "<h5>"
-        Text6 = "</h5>"
-
-        win2k = "<h6>"
-        win7 = "</h6>"
 
         piclink = " alt=" & Chr(34) & "eBook www.helpbooks.example" & Chr(34)
 
@@ -158,8 +116,6 @@ Partial Module Funktionen
             caption2 = caption
         End If
 
-
-        fTexttbody = "center"
 
         ' These non-breaking spaces serve as an indent and keep the spacer paragraphs from
         ' collapsing.
@@ -361,13 +317,11 @@ err_CreateLayout_18_Html_2:
 
         Dim s9 As String
 
-        Dim [cChar] As Char
         Dim cChar2 As Char
         '-------------------------------------------
         SideBegin = False
 
         cChar2 = Chr(62)
-        [cChar] = Chr(34)
 
         'Kopfdatei und Seitendatei erstellen
 
@@ -436,9 +390,6 @@ Err_SideBegin:
         Dim Jahr As String
         Dim Jahr_intZs As Integer
 
-        Dim Anfuehrung As Char
-        Dim kleinzeichen As Char
-
         Dim f As System.IO.FileStream
         Dim sw As System.IO.StreamWriter
 
@@ -446,9 +397,6 @@ Err_SideBegin:
         Jahr_intZs = Date.Today.Year
         Jahr = Jahr_intZs.ToString
         SideEnd = False
-
-        kleinzeichen = Chr(62)
-        Anfuehrung = Chr(34)
 
         S1 = "<p>"
         S2 = "<br>"
