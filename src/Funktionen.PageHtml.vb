@@ -10,70 +10,70 @@ Partial Module Funktionen
         On Error GoTo err_CreateLayout_18_Html_2
         '-------------------------------------------------------------------------------------------------------------------------------
         Dim cStyle As String = "quickhelp.css"
-        Dim ibody As String
-        Dim ibanner As String
-        Dim inbanner As String
-        Dim ihdr As String
-        Dim itd As String
-        Dim itdu As String
-        Dim itdh As String
-        Dim itdp As String
-        Dim ihdre As String
-        Dim idiv As String
-        Dim Replace1 As String
-        Dim cLineBrut As String
+        Dim sHeadTitle As String
+        Dim sMetaContentType As String
+        Dim sMetaAuthor As String
+        Dim sMetaPublisher As String
+        Dim sStyleLink As String
+        Dim sHeadEnd As String
+        Dim sBody As String
+        Dim sIndent As String
+        Dim sMetaSiteinfo As String
+        Dim sMetaCopyright As String
+        Dim sBreak As String
+        Dim sBodyText As String
         Dim caption As String
 
         Dim lenc As Integer
 
-        Dim cChar2 As Char
+        Dim sGreater As Char
         Dim f As System.IO.FileStream
         Dim sw As System.IO.StreamWriter
 
         Dim caption2 As String
 
-        Dim ftextulo As String
+        Dim sBanner As String
 
-        Dim ftableu As String
+        Dim sContentTable As String
 
-        Dim ftd As String
-        Dim ftdu As String
-        Dim ftdo As String
-        Dim ftdo2 As String
-        Dim ftds As String
-        Dim ftot As String
-        Dim ttableo As String
+        Dim sBannerRow As String
+        Dim sTd As String
+        Dim sRunningHead As String
+        Dim sProduct As String
+        Dim sTableEnd As String
+        Dim sHeaderRow As String
+        Dim sBannerTable As String
 
-        Dim ftheado As String
+        Dim sTHead As String
 
-        Dim ftdbo As String
-        Dim piclink As String
+        Dim sDivEnd As String
+        Dim sImageAlt As String
 
-        Dim ftextude As String
-        Dim ftextc As String
-        Dim ftextude2 As String
-        Dim ftextpara As String
-        Dim fTDHu As String
-        Dim ftdh As String
-        Dim ftextd As String
-        Dim fthead As String
-        Dim ftodyo As String
-        Dim ftrh As String
-        Dim ftextrichtig As String
+        Dim sTitleRow As String
+        Dim sTitleH1 As String
+        Dim sTextDiv As String
+        Dim sSpacer As String
+        Dim sTHeadRow As String
+        Dim sTh As String
+        Dim sThText As String
+        Dim sTHeadEnd As String
+        Dim sTBody As String
+        Dim sRow As String
+        Dim sContent As String
         Dim fleerzeile As String
         Dim ftdclose As String
-        Dim ftextueberbg As String
-        Dim ftextteilo As String
-        Dim ftextteil As String
-        Dim ftextteilu As String
-        Dim ftextuzbg As String
+        Dim sPicSpacer As String
+        Dim sPicTable As String
+        Dim sPicHeader As String
+        Dim sPicTHeadEnd As String
+        Dim sPicTd As String
         Dim Bild1 As String
-        Dim ftextulu As String
-        Dim ftextuds As String
+        Dim sFooter As String
+        Dim sEnd As String
 
         Dim fPfad As String
         Dim fCopyr As String
-        Dim in1 As String
+        Dim sDoctype As String
 
 
         '-------------------------------------------------------------------------------------------------------------------------------
@@ -82,16 +82,16 @@ Partial Module Funktionen
 
         fPfad = ProjectPfadSide & Trim(s2) & ".html"
 
-        ' Character code 62 is >. cChar2 closes the tags built below.
-        cChar2 = Chr(62)
+        ' Character code 62 is >. sGreater closes the tags built below.
+        sGreater = Chr(62)
 
-        Replace1 = "<br>"
+        sBreak = "<br>"
 
-        piclink = " alt=" & Chr(34) & "eBook www.helpbooks.example" & Chr(34)
+        sImageAlt = " alt=" & Chr(34) & "eBook www.helpbooks.example" & Chr(34)
 
         ' Every CRLF in s8 becomes a <br>, so the text keeps its line breaks inside the single
         ' paragraph written later.
-        cLineBrut = Replace(s8, vbCrLf, Replace1, 1, -1)
+        sBodyText = Replace(s8, vbCrLf, sBreak, 1, -1)
 
         ' "Select" counts as no choice, so caption2 falls back to caption below.
         If Trim(s4) = "Select" Then
@@ -119,78 +119,78 @@ Partial Module Funktionen
 
         ' These non-breaking spaces serve as an indent and keep the spacer paragraphs from
         ' collapsing.
-        itdp = "&nbsp;&nbsp;&nbsp;" 'kann als Einzug verwendet werden
+        sIndent = "&nbsp;&nbsp;&nbsp;" 'kann als Einzug verwendet werden
 
         ' Unlike SideEnd, this footer has no year. cCompName here is the module value, not a
         ' parameter.
         fCopyr = "&copy; " & cCompName & ". " & ResString("904", Select_Language) & "."
 
-        in1 = "<!DOCTYPE html PUBLIC " & Chr(34) & "-//W3C//DTD HTML 4.01 Transitional//EN" & Chr(34) & ">"
-        ibody = "<html><head><title>" & caption2 & "</title>"
-        ibanner = "<meta http-equiv=" & Chr(34) & "content-type" & Chr(34) & " content=" & Chr(34) & "text/html; charset=Windows-1252" & Chr(34) & ">"
-        inbanner = "<meta name=" & Chr(34) & "author" & Chr(34) & " content=" & Chr(34) & "QuickHelp - eBook Helpbooks.example" & Chr(34) & ">"
-        ihdr = "<meta name=" & Chr(34) & "publisher" & Chr(34) & " content=" & Chr(34) & "QuickHelp - eBook - Sample Publishing Ltd." & Chr(34) & ">"
-        idiv = "<meta name=" & Chr(34) & "copyright" & Chr(34) & " content=" & Chr(34) & "QuickHelp - eBook - Sample Publishing Ltd." & Chr(34) & ">"
-        ihdre = "<meta name=" & Chr(34) & "siteinfo" & Chr(34) & " content=" & Chr(34) & "http://www.helpbooks.example/" & Chr(34) & ">"
-        itd = "<link rel=" & Chr(34) & "stylesheet" & Chr(34) & " type=" & Chr(34) & "text/css" & Chr(34) & " href=" & Chr(34) & cStyle & Chr(34) & ">"
-        itdu = "</head>"
-        itdh = "<body id=" & Chr(34) & "bodyID" & Chr(34) & " class=" & Chr(34) & "dtBODY" & Chr(34) & cChar2
+        sDoctype = "<!DOCTYPE html PUBLIC " & Chr(34) & "-//W3C//DTD HTML 4.01 Transitional//EN" & Chr(34) & ">"
+        sHeadTitle = "<html><head><title>" & caption2 & "</title>"
+        sMetaContentType = "<meta http-equiv=" & Chr(34) & "content-type" & Chr(34) & " content=" & Chr(34) & "text/html; charset=Windows-1252" & Chr(34) & ">"
+        sMetaAuthor = "<meta name=" & Chr(34) & "author" & Chr(34) & " content=" & Chr(34) & "QuickHelp - eBook Helpbooks.example" & Chr(34) & ">"
+        sMetaPublisher = "<meta name=" & Chr(34) & "publisher" & Chr(34) & " content=" & Chr(34) & "QuickHelp - eBook - Sample Publishing Ltd." & Chr(34) & ">"
+        sMetaCopyright = "<meta name=" & Chr(34) & "copyright" & Chr(34) & " content=" & Chr(34) & "QuickHelp - eBook - Sample Publishing Ltd." & Chr(34) & ">"
+        sMetaSiteinfo = "<meta name=" & Chr(34) & "siteinfo" & Chr(34) & " content=" & Chr(34) & "http://www.helpbooks.example/" & Chr(34) & ">"
+        sStyleLink = "<link rel=" & Chr(34) & "stylesheet" & Chr(34) & " type=" & Chr(34) & "text/css" & Chr(34) & " href=" & Chr(34) & cStyle & Chr(34) & ">"
+        sHeadEnd = "</head>"
+        sBody = "<body id=" & Chr(34) & "bodyID" & Chr(34) & " class=" & Chr(34) & "dtBODY" & Chr(34) & sGreater
 
-        ftextulo = "<div id=" & Chr(34) & "nsbanner" & Chr(34) & cChar2
+        sBanner = "<div id=" & Chr(34) & "nsbanner" & Chr(34) & sGreater
 
-        ftd = "<div id=" & Chr(34) & "bannerrow1" & Chr(34) & cChar2
-        ttableo = "<table class=" & Chr(34) & "bannerparthead" & Chr(34) & " cellspacing=" & Chr(34) & "0" & Chr(34) & " id=" & Chr(34) & "Table1" & Chr(34) & cChar2
-        ftot = "<tr id=" & Chr(34) & "hdr" & Chr(34) & cChar2
-        ftdo = "<td class=" & Chr(34) & "runninghead" & Chr(34) & cChar2 & s1 & "</td>"
-        ftdo2 = "<td class=" & Chr(34) & "product" & Chr(34) & cChar2 & "</td>"
-        ftds = "</tr></table>"
-        ftdbo = "</div>"
+        sBannerRow = "<div id=" & Chr(34) & "bannerrow1" & Chr(34) & sGreater
+        sBannerTable = "<table class=" & Chr(34) & "bannerparthead" & Chr(34) & " cellspacing=" & Chr(34) & "0" & Chr(34) & " id=" & Chr(34) & "Table1" & Chr(34) & sGreater
+        sHeaderRow = "<tr id=" & Chr(34) & "hdr" & Chr(34) & sGreater
+        sRunningHead = "<td class=" & Chr(34) & "runninghead" & Chr(34) & sGreater & s1 & "</td>"
+        sProduct = "<td class=" & Chr(34) & "product" & Chr(34) & sGreater & "</td>"
+        sTableEnd = "</tr></table>"
+        sDivEnd = "</div>"
 
         'Überschrift
 
-        ftextude = "<div id=" & Chr(34) & "TitleRow" & Chr(34) & cChar2
-        ftextc = "<h1 class=" & Chr(34) & "dtH1" & Chr(34) & cChar2 & caption & "</h1>"
-        ftextude2 = "<div id=" & Chr(34) & "nstext" & Chr(34) & cChar2
+        sTitleRow = "<div id=" & Chr(34) & "TitleRow" & Chr(34) & sGreater
+        sTitleH1 = "<h1 class=" & Chr(34) & "dtH1" & Chr(34) & sGreater & caption & "</h1>"
+        sTextDiv = "<div id=" & Chr(34) & "nstext" & Chr(34) & sGreater
 
 
-        ftextpara = "<p>" & itdp & "</p>"
+        sSpacer = "<p>" & sIndent & "</p>"
 
-        ftableu = "<table class=" & Chr(34) & "dtTABLE" & Chr(34) & " cellspacing=" & Chr(34) & "0" & Chr(34) & " style=" & Chr(34) & "WIDTH: 94%" & Chr(34) & " ID=" & Chr(34) & "Table2" & Chr(34) & cChar2
+        sContentTable = "<table class=" & Chr(34) & "dtTABLE" & Chr(34) & " cellspacing=" & Chr(34) & "0" & Chr(34) & " style=" & Chr(34) & "WIDTH: 94%" & Chr(34) & " ID=" & Chr(34) & "Table2" & Chr(34) & sGreater
 
-        ftheado = "<thead>"
+        sTHead = "<thead>"
 
-        fTDHu = "<tr vAlign=" & Chr(34) & "top" & Chr(34) & cChar2
-        ftdh = "<th width=" & Chr(34) & "94%" & Chr(34) & cChar2
+        sTHeadRow = "<tr vAlign=" & Chr(34) & "top" & Chr(34) & sGreater
+        sTh = "<th width=" & Chr(34) & "94%" & Chr(34) & sGreater
 
         'Text
-        ftextd = caption2
+        sThText = caption2
 
-        fthead = "</th></tr></thead>"
+        sTHeadEnd = "</th></tr></thead>"
 
-        ftodyo = "<tbody>"
+        sTBody = "<tbody>"
 
 
-        ftrh = "<tr vAlign=" & Chr(34) & "top" & Chr(34) & cChar2
+        sRow = "<tr vAlign=" & Chr(34) & "top" & Chr(34) & sGreater
 
-        ftdu = "<td>"
+        sTd = "<td>"
 
-        ftextrichtig = "<p>" & cLineBrut & "</p>"
+        sContent = "<p>" & sBodyText & "</p>"
         fleerzeile = "<P></P>"
         ftdclose = "</td></tr></tbody></table>"
 
-        ftextueberbg = "<p>" & itdp & "</p>"
-        ftextteilo = "<table class=" & Chr(34) & "dtTABLE" & Chr(34) & " cellspacing=" & Chr(34) & "0" & Chr(34) & " style=" & Chr(34) & "WIDTH: 94%" & Chr(34) & cChar2
-        ftextteil = s6
-        ftextteilu = "</th></tr></thead><tbody>"
-        ftextuzbg = "<td style=" & Chr(34) & "text-align: center;" & Chr(34) & cChar2
+        sPicSpacer = "<p>" & sIndent & "</p>"
+        sPicTable = "<table class=" & Chr(34) & "dtTABLE" & Chr(34) & " cellspacing=" & Chr(34) & "0" & Chr(34) & " style=" & Chr(34) & "WIDTH: 94%" & Chr(34) & sGreater
+        sPicHeader = s6
+        sPicTHeadEnd = "</th></tr></thead><tbody>"
+        sPicTd = "<td style=" & Chr(34) & "text-align: center;" & Chr(34) & sGreater
 
         ' The picture is referenced relative to the page, so it must lie in a pic folder beside
         ' the html file.
-        Bild1 = "<img src=" & Chr(34) & "pic/" & s5 & Chr(34) & piclink & cChar2 & Replace1
+        Bild1 = "<img src=" & Chr(34) & "pic/" & s5 & Chr(34) & sImageAlt & sGreater & sBreak
 
-        ftextulu = "<p>" & Replace1 & Replace1 & fCopyr & "</p> " & Replace1 & Replace1
+        sFooter = "<p>" & sBreak & sBreak & fCopyr & "</p> " & sBreak & sBreak
 
-        ftextuds = "</td></tr></tbody></table>" & ftextulu & "</div></body></html>"
+        sEnd = "</td></tr></tbody></table>" & sFooter & "</div></body></html>"
 
 
         ' The stylesheet is copied before the page is touched. If the copy fails, an existing page
@@ -214,71 +214,71 @@ Partial Module Funktionen
         sw.BaseStream.Seek(0, IO.SeekOrigin.Begin)
 
         'nicht offen im Browser erkennbar
-        sw.WriteLine(in1)
-        sw.WriteLine(ibody)
+        sw.WriteLine(sDoctype)
+        sw.WriteLine(sHeadTitle)
 
-        sw.WriteLine(ibanner)
-        sw.WriteLine(inbanner)
-        sw.WriteLine(ihdr)
-        sw.WriteLine(idiv)
-        sw.WriteLine(ihdre)
-        sw.WriteLine(itd)
+        sw.WriteLine(sMetaContentType)
+        sw.WriteLine(sMetaAuthor)
+        sw.WriteLine(sMetaPublisher)
+        sw.WriteLine(sMetaCopyright)
+        sw.WriteLine(sMetaSiteinfo)
+        sw.WriteLine(sStyleLink)
 
-        sw.WriteLine(itdu)
+        sw.WriteLine(sHeadEnd)
 
-        sw.WriteLine(itdh)
-        sw.WriteLine(ftextulo)
-        sw.WriteLine(ftd)
+        sw.WriteLine(sBody)
+        sw.WriteLine(sBanner)
+        sw.WriteLine(sBannerRow)
 
-        sw.WriteLine(ttableo)
-        sw.WriteLine(ftot)
-        sw.WriteLine(ftdo)
-        sw.WriteLine(ftdo2)
-        sw.WriteLine(ftds)
-        sw.WriteLine(ftdbo)
+        sw.WriteLine(sBannerTable)
+        sw.WriteLine(sHeaderRow)
+        sw.WriteLine(sRunningHead)
+        sw.WriteLine(sProduct)
+        sw.WriteLine(sTableEnd)
+        sw.WriteLine(sDivEnd)
 
         'Überschrift
-        sw.WriteLine(ftextude)
-        sw.WriteLine(ftextc)
+        sw.WriteLine(sTitleRow)
+        sw.WriteLine(sTitleH1)
         ' The first </div> closes TitleRow and the second closes nsbanner. bannerrow1 was already
         ' closed after the banner table.
-        sw.WriteLine(ftdbo)
-        sw.WriteLine(ftdbo)
+        sw.WriteLine(sDivEnd)
+        sw.WriteLine(sDivEnd)
 
-        sw.WriteLine(ftextude2)
-        sw.WriteLine(ftextpara)
+        sw.WriteLine(sTextDiv)
+        sw.WriteLine(sSpacer)
 
-        sw.WriteLine(ftableu)
-        sw.WriteLine(ftheado)
-        sw.WriteLine(fTDHu)
-        sw.WriteLine(ftdh)
-        sw.WriteLine(ftextd)
-        sw.WriteLine(fthead)
-        sw.WriteLine(ftodyo)
+        sw.WriteLine(sContentTable)
+        sw.WriteLine(sTHead)
+        sw.WriteLine(sTHeadRow)
+        sw.WriteLine(sTh)
+        sw.WriteLine(sThText)
+        sw.WriteLine(sTHeadEnd)
+        sw.WriteLine(sTBody)
 
-        sw.WriteLine(ftrh)
-        sw.WriteLine(ftdu)
+        sw.WriteLine(sRow)
+        sw.WriteLine(sTd)
 
         'Text wird eingefügt
-        sw.WriteLine(ftextrichtig)
+        sw.WriteLine(sContent)
 
         sw.WriteLine(fleerzeile)
 
         'Footer
         sw.WriteLine(ftdclose)
-        sw.WriteLine(ftextueberbg)
+        sw.WriteLine(sPicSpacer)
 
-        sw.WriteLine(ftextteilo)
-        sw.WriteLine(ftheado)
-        sw.WriteLine(ftrh)
-        sw.WriteLine(ftdh)
-        sw.WriteLine(ftextteil)
-        sw.WriteLine(ftextteilu)
+        sw.WriteLine(sPicTable)
+        sw.WriteLine(sTHead)
+        sw.WriteLine(sRow)
+        sw.WriteLine(sTh)
+        sw.WriteLine(sPicHeader)
+        sw.WriteLine(sPicTHeadEnd)
 
-        sw.WriteLine(ftrh)
-        sw.WriteLine(ftextuzbg)
+        sw.WriteLine(sRow)
+        sw.WriteLine(sPicTd)
         sw.WriteLine(Bild1)
-        sw.WriteLine(ftextuds)
+        sw.WriteLine(sEnd)
 
 
         ' Close flushes the buffered text. Until this runs, the file may be incomplete on disk.
@@ -317,11 +317,11 @@ err_CreateLayout_18_Html_2:
 
         Dim s9 As String
 
-        Dim cChar2 As Char
+        Dim sGreater As Char
         '-------------------------------------------
         SideBegin = False
 
-        cChar2 = Chr(62)
+        sGreater = Chr(62)
 
         'Kopfdatei und Seitendatei erstellen
 
@@ -336,7 +336,7 @@ err_CreateLayout_18_Html_2:
         s6 = "<meta name=" & Chr(34) & "siteinfo" & Chr(34) & " content=" & Chr(34) & "http://www.helpbooks.example/" & Chr(34) & ">"
         s7 = "<link rel=" & Chr(34) & "stylesheet" & Chr(34) & " type=" & Chr(34) & "text/css" & Chr(34) & " href=" & Chr(34) & cStyle & Chr(34) & ">"
         s8 = "</head>"
-        s9 = "<body id=" & Chr(34) & "bodyID" & Chr(34) & " class=" & Chr(34) & "dtBODY" & Chr(34) & cChar2
+        s9 = "<body id=" & Chr(34) & "bodyID" & Chr(34) & " class=" & Chr(34) & "dtBODY" & Chr(34) & sGreater
 
         If System.IO.File.Exists(cFile) Then
             System.IO.File.Delete(cFile)
