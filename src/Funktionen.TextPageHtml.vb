@@ -69,7 +69,7 @@ Partial Module Funktionen
         Dim sImageBR As String
         Dim sImageNS As String
 
-        Dim sComma As Char
+        Dim sQuote As Char
         Dim sGreater As Char
 
         ' ************************************************************
@@ -86,9 +86,9 @@ Partial Module Funktionen
         sGreater = Chr(62)
 
         ' Chr(34) is the double quote that wraps every attribute value built below.
-        sComma = Chr(34)
+        sQuote = Chr(34)
 
-        Dim sPar38001 As String
+        Dim sBodyText As String
 
         sImageNS = "&nbsp;&nbsp;&nbsp;"
 
@@ -111,7 +111,7 @@ Partial Module Funktionen
         '*******************************************************************
         ' set the content text, the copyright line and the titles
         '******************************************************************
-        sPar38001 = Replace(s8, vbCrLf, sImageBR)
+        sBodyText = Replace(s8, vbCrLf, sImageBR)
         sCreator = "&copy; " & cCompName & ". " & ResString("904", Select_Language) & "."
         Dim sTitName As String
         ' "Select" means nothing was chosen, so s4 counts as empty.
@@ -137,42 +137,42 @@ Partial Module Funktionen
 
         ' From here sOM1 to sOM9 hold the head section, written in this order. The heading tags
         ' assigned above are replaced before any write.
-        sOM1 = "<!DOCTYPE html PUBLIC " & sComma & "-//W3C//DTD HTML 4.01 Transitional//EN" & sComma & ">"
+        sOM1 = "<!DOCTYPE html PUBLIC " & sQuote & "-//W3C//DTD HTML 4.01 Transitional//EN" & sQuote & ">"
         sOM2 = "<html><head><title>" & sScript & "</title>"
-        sOM3 = "<meta http-equiv=" & sComma & "content-type" & sComma & " content=" & sComma & "text/html; charset=Windows-1252" & sComma & ">"
-        sOM4 = "<meta name=" & sComma & "author" & sComma & " content=" & sComma & "QuickHelp - eBook Ebooksite.Example" & sComma & ">"
-        sOM5 = "<meta name=" & sComma & "publisher" & sComma & " content=" & sComma & "QuickHelp - eBook - Example Publishing Co." & sComma & ">"
-        sOM6 = "<meta name=" & sComma & "copyright" & sComma & " content=" & sComma & "QuickHelp - eBook - Example Publishing Co." & sComma & ">"
-        sOM7 = "<meta name=" & sComma & "siteinfo" & sComma & " content=" & sComma & "http://www.ebooksite.example/" & sComma & ">"
-        sOM8 = "<link rel=" & sComma & "stylesheet" & sComma & " type=" & sComma & "text/css" & sComma & " href=" & sComma & sCssFile & sComma & ">"
+        sOM3 = "<meta http-equiv=" & sQuote & "content-type" & sQuote & " content=" & sQuote & "text/html; charset=Windows-1252" & sQuote & ">"
+        sOM4 = "<meta name=" & sQuote & "author" & sQuote & " content=" & sQuote & "QuickHelp - eBook Ebooksite.Example" & sQuote & ">"
+        sOM5 = "<meta name=" & sQuote & "publisher" & sQuote & " content=" & sQuote & "QuickHelp - eBook - Example Publishing Co." & sQuote & ">"
+        sOM6 = "<meta name=" & sQuote & "copyright" & sQuote & " content=" & sQuote & "QuickHelp - eBook - Example Publishing Co." & sQuote & ">"
+        sOM7 = "<meta name=" & sQuote & "siteinfo" & sQuote & " content=" & sQuote & "http://www.ebooksite.example/" & sQuote & ">"
+        sOM8 = "<link rel=" & sQuote & "stylesheet" & sQuote & " type=" & sQuote & "text/css" & sQuote & " href=" & sQuote & sCssFile & sQuote & ">"
         sOM9 = "</head>"
-        sBody = "<body id=" & sComma & "bodyID" & sComma & " class=" & sComma & "dtBODY" & sComma & sGreater
-        sBanner = "<div id=" & sComma & "nsbanner" & sComma & sGreater
-        sBannerRow = "<div id=" & sComma & "bannerrow1" & sComma & sGreater
-        sBannerTable = "<table class=" & sComma & "bannerparthead" & sComma & " cellspacing=" & sComma & "0" & sComma & " id=" & sComma & "Table1" & sComma & sGreater
-        sHeaderRow = "<tr id=" & sComma & "hdr" & sComma & sGreater
+        sBody = "<body id=" & sQuote & "bodyID" & sQuote & " class=" & sQuote & "dtBODY" & sQuote & sGreater
+        sBanner = "<div id=" & sQuote & "nsbanner" & sQuote & sGreater
+        sBannerRow = "<div id=" & sQuote & "bannerrow1" & sQuote & sGreater
+        sBannerTable = "<table class=" & sQuote & "bannerparthead" & sQuote & " cellspacing=" & sQuote & "0" & sQuote & " id=" & sQuote & "Table1" & sQuote & sGreater
+        sHeaderRow = "<tr id=" & sQuote & "hdr" & sQuote & sGreater
         ' s1 is inserted as it stands, so any markup in it is rendered in the banner.
-        sRunningHead = "<td class=" & sComma & "runninghead" & sComma & sGreater & s1 & "</td>"
-        sProduct = "<td class=" & sComma & "product" & sComma & sGreater & "</td>"
+        sRunningHead = "<td class=" & sQuote & "runninghead" & sQuote & sGreater & s1 & "</td>"
+        sProduct = "<td class=" & sQuote & "product" & sQuote & sGreater & "</td>"
         sTableEnd = "</tr></table>"
         sDivEnd = "</div>"
 
-        sTitleRow = "<div id=" & sComma & "TitleRow" & sComma & sGreater
-        sTitleH1 = "<h1 class=" & sComma & "dtH1" & sComma & sGreater & sTitName & "</h1>"
-        sTextDiv = "<div id=" & sComma & "nstext" & sComma & sGreater
+        sTitleRow = "<div id=" & sQuote & "TitleRow" & sQuote & sGreater
+        sTitleH1 = "<h1 class=" & sQuote & "dtH1" & sQuote & sGreater & sTitName & "</h1>"
+        sTextDiv = "<div id=" & sQuote & "nstext" & sQuote & sGreater
         sSpacer = "<p>" & sImageNS & "</p>"
-        sContentTable = "<table class=" & sComma & "dtTABLE" & sComma & " cellspacing=" & sComma & "0" & sComma & " style=" & sComma & "WIDTH: 94%" & sComma & " ID=" & sComma & "Table2" & sComma & sGreater
+        sContentTable = "<table class=" & sQuote & "dtTABLE" & sQuote & " cellspacing=" & sQuote & "0" & sQuote & " style=" & sQuote & "WIDTH: 94%" & sQuote & " ID=" & sQuote & "Table2" & sQuote & sGreater
         sTHead = "<thead>"
-        sTHeadRow = "<tr vAlign=" & sComma & "top" & sComma & sGreater
-        sTh = "<th width=" & sComma & "94%" & sComma & sGreater
+        sTHeadRow = "<tr vAlign=" & sQuote & "top" & sQuote & sGreater
+        sTh = "<th width=" & sQuote & "94%" & sQuote & sGreater
         sThText = sScript
         sTHeadEnd = "</th></tr></thead>"
         sTBody = "<tbody>"
-        sTBodyRow = "<tr vAlign=" & sComma & "top" & sComma & sGreater
+        sTBodyRow = "<tr vAlign=" & sQuote & "top" & sQuote & sGreater
         sTd = "<td>"
 
         ' Line breaks in s8 become <br> tags so the body keeps its line structure in the browser.
-        sContent = "<p>" & sPar38001 & "</p>"
+        sContent = "<p>" & sBodyText & "</p>"
 
         sFooter = "<p>" & sImageBR & sImageBR & sCreator & "</p> " & sImageBR & sImageBR
         sEnd = "</td></tr></tbody></table>" & sFooter & "</div></body></html>"
