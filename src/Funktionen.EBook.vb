@@ -10,13 +10,13 @@ Partial Module Funktionen
         ' made before the failure are left in place.
         On Error GoTo ErrExit
 
-        Dim hhkPro As String = InstallPfadHelpeBook & "\ebook.ini"
-        Dim hhkProen As String = InstallPfadHelpeBook & "\ebooken.ini"
-        Dim hhkProfr As String = InstallPfadHelpeBook & "\ebookfr.ini"
-        Dim hhkProsp As String = InstallPfadHelpeBook & "\ebooksp.ini"
+        Dim ebookIni As String = InstallPfadHelpeBook & "\ebook.ini"
+        Dim ebookIniEn As String = InstallPfadHelpeBook & "\ebooken.ini"
+        Dim ebookIniFr As String = InstallPfadHelpeBook & "\ebookfr.ini"
+        Dim ebookIniSp As String = InstallPfadHelpeBook & "\ebooksp.ini"
 
-        Dim hhktStyle As String = ProjectPfadSide & "quickhelp.css"
-        Dim hhktStyleZiel As String = InstallPfadHelpeBookSide & "\quickhelp.css"
+        Dim styleFile As String = ProjectPfadSide & "quickhelp.css"
+        Dim styleFileZiel As String = InstallPfadHelpeBookSide & "\quickhelp.css"
 
         Dim errorFileZiel As String = InstallPfadHelpeBook & "\error.html"
 
@@ -88,30 +88,30 @@ Partial Module Funktionen
             cMsg.Text = ResString("9830", Select_Language)
             ' The same project settings file is written under four names, one per viewer language.
             If File.Exists(ProjectIni) Then
-                File.Copy(ProjectIni, hhkPro, True)
+                File.Copy(ProjectIni, ebookIni, True)
             Else
                 Return False
             End If
             If File.Exists(ProjectIni) Then
-                File.Copy(ProjectIni, hhkProen, True)
+                File.Copy(ProjectIni, ebookIniEn, True)
             Else
                 Return False
             End If
             If File.Exists(ProjectIni) Then
-                File.Copy(ProjectIni, hhkProfr, True)
+                File.Copy(ProjectIni, ebookIniFr, True)
             Else
                 Return False
             End If
             If File.Exists(ProjectIni) Then
-                File.Copy(ProjectIni, hhkProsp, True)
+                File.Copy(ProjectIni, ebookIniSp, True)
             Else
                 Return False
             End If
 
             cMsg.Text = ResString("9831", Select_Language)
             ' ProjectPfadSide is joined without a separator, so it must already end with one.
-            If File.Exists(hhktStyle) Then
-                File.Copy(hhktStyle, hhktStyleZiel, True)
+            If File.Exists(styleFile) Then
+                File.Copy(styleFile, styleFileZiel, True)
             Else
                 Return False
             End If
@@ -176,9 +176,9 @@ ErrExit:
 
         Dim cStrVal As String = ""
         Dim cLen As Integer
-        Dim cCells As String
-        Dim cFromVz As String
-        Dim cToVz As String
+        Dim cKey As String
+        Dim cFromFile As String
+        Dim cToFile As String
 
         Dim fs As New FileStream(ProjectIni, FileMode.Open, FileAccess.Read)
         Dim s As New StreamReader(fs, System.Text.Encoding.Default)
@@ -187,8 +187,8 @@ ErrExit:
             Dim tStr As String = s.ReadLine().ToString
             If Not Trim(tStr) = "" Then
 
-                cCells = Mid(tStr, 1, 5)
-                Select Case cCells
+                cKey = Mid(tStr, 1, 5)
+                Select Case cKey
 
                     Case "pro04"
                         cLen = Len(tStr)
@@ -219,11 +219,11 @@ ErrExit:
                 ' An empty value or "0" means no icon is set for that entry.
                 If Not cStrVal = "" AndAlso Not cStrVal = "0" Then
 
-                    cFromVz = cVzFile & cStrVal
-                    cToVz = cZielVz & "\" & cStrVal
+                    cFromFile = cVzFile & cStrVal
+                    cToFile = cZielVz & "\" & cStrVal
 
-                    If File.Exists(cFromVz) Then
-                        File.Copy(cFromVz, cToVz, True)
+                    If File.Exists(cFromFile) Then
+                        File.Copy(cFromFile, cToFile, True)
                     Else
                         s.Close()
                         Return False
