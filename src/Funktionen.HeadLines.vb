@@ -59,7 +59,7 @@ GetError:
         On Error GoTo GetError
         Dim eFile As Integer = Len(sPicFile)
         Dim iPic As Integer = ZweiDrittelPic(sPicFile)
-        Dim PicSize, sWidth, sHigh As String
+        Dim sFile, sWidth, sHigh As String
         Dim iWidth, iPercent As Integer
 
         Dim cgs As Char = ">"
@@ -73,7 +73,7 @@ GetError:
             ' ("bild.jpg" gives "bild"). The function name "p" + base and the URL "p" + base +
             ' ".html" must match the file that PopUpFile writes.
             eFile = eFile - 4
-            PicSize = Mid(sPicFile, 1, eFile)
+            sFile = Mid(sPicFile, 1, eFile)
         Else
             HeadJava = ""
             Return HeadJava
@@ -105,13 +105,13 @@ GetError:
             sHigh = "0"
         End If
         s1 = "<script language=" & cap & "JavaScript" & cap & cgs   'auf Grund der Javasyntax ist es so
-        s2 = "function p" & PicSize & "()"             'PopUPFunktion wird erzeugt
+        s2 = "function p" & sFile & "()"             'PopUPFunktion wird erzeugt
         s3 = "{"                                        'Beginn der Funktion
         s4 = " var breite=" & sWidth & ";"              'berechnen der Bildbreite
         s5 = " var hoehe=" & sHigh & ";"                'berechnen der Bildhoehe
         s6 = " var positionX=((screen.availWidth / 2) - breite / 2);"   'Einschränkung der PositionX
         s7 = " var positionY=((screen.availHeight / 2) - hoehe / 2);"   'Einschränkung der PositionY
-        s8 = " var url=" & csp & "p" & PicSize & ".html" & csp & ";"    'Einbau der PicureUrl
+        s8 = " var url=" & csp & "p" & sFile & ".html" & csp & ";"    'Einbau der PicureUrl
         ' The window opens empty at top=10000,left=10000 and is only then resized, centred and
         ' given its URL, so the picture page loads after the window is in place.
         s9 = " pop=window.open(" & csp & csp & "," & csp & csp & "," & csp & "toolbar=0,location=0,directories=0,status=0,menubar=0,scrollbars=0,resizable=0,fullscreen=0,width=" & csp & "+breite+" & csp & ",height=" & csp & "+hoehe+" & csp & ",top=10000,left=10000" & csp & ");"
@@ -156,13 +156,13 @@ GetError:
         Dim cap As Char = """"
         Dim s1, s2, s3, s4, s5, s6, s7, s8, s9, s10, s11, s12, s13, s14, s15, s16, s17, s18, s19, s20 As String
         Dim sBreak, sFile, sPopUpFile As String, WriteToFile As System.IO.StreamWriter
-        Dim eFile As Integer, FileNameStream As FileStream, PicKenngroesse, sPicKenngroesse, sScreenPic As String
+        Dim eFile As Integer, FileNameStream As FileStream, sImageAlt, sPicKenngroesse, sScreenPic As String
         Dim iPicKenngroesse As Integer, iPic As Integer
 
         PopUpFile = False
         sBreak = "<br>"
         iPic = ZweiDrittelPic(sPicFile)      'Ermitteln zwei drittel Grafik
-        PicKenngroesse = " alt=" & cap & "eBook www.ebook-help.example" & cap
+        sImageAlt = " alt=" & cap & "eBook www.ebook-help.example" & cap
 
         eFile = Len(sPicFile)
         If eFile > 0 Then
@@ -213,7 +213,7 @@ GetError:
         s18 = "</td></tr><tr>"
         ' The path is relative, so the popup file must sit directly above the "pic" folder. The
         ' width comes from iPic and the height from ScreenPictureSize.
-        s19 = "<img src=" & cap & "pic/" & sPicFile & cap & PicKenngroesse & " style=" & cap & "width: " & sScreenPic & "px;  height: " & sPicKenngroesse & "px;" & cap & cgs & sBreak
+        s19 = "<img src=" & cap & "pic/" & sPicFile & cap & sImageAlt & " style=" & cap & "width: " & sScreenPic & "px;  height: " & sPicKenngroesse & "px;" & cap & cgs & sBreak
         s20 = "</div></td></tr></tbody></table></body></html>"
 
         '------------------------------------------------------------------------------------------
