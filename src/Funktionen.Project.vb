@@ -100,8 +100,7 @@ Label1:
             NeuBild = New Bitmap(FileBild)
             FileBild.Dispose()
             PicStream.Close()
-            Dim BildW As Integer = sPic.Width
-            Select Case BildW
+            Select Case sPic.Width
                 Case 20
                     sPic.SizeMode = PictureBoxSizeMode.CenterImage
                     sPic.Image = NeuBild
@@ -494,7 +493,6 @@ Label1:
 
         Dim myStream As FileStream
         Dim myStreamFromFile As StreamWriter
-        Dim strFirstName As String
         If System.IO.File.Exists(ProjektSeitenNummerDatei) Then
             System.IO.File.Delete(ProjektSeitenNummerDatei)
         End If
@@ -502,8 +500,7 @@ Label1:
             myStream = New FileStream(ProjektSeitenNummerDatei, FileMode.Create, FileAccess.Write)
             myStreamFromFile = New StreamWriter(myStream, System.Text.Encoding.Default)
             myStreamFromFile.BaseStream.Seek(0, SeekOrigin.Begin)
-            strFirstName = cStartNo
-            myStreamFromFile.WriteLine(strFirstName)
+            myStreamFromFile.WriteLine(cStartNo)
         End With
         myStreamFromFile.Close()
         Exit Function
