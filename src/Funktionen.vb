@@ -71,7 +71,7 @@ ende:
 
     Sub dc_help()
         If File.Exists(datei_help) Then
-            Dim returnvalue1 As Integer = Shell(datei_help, AppWinStyle.NormalFocus)
+            Shell(datei_help, AppWinStyle.NormalFocus)
         End If
     End Sub
 
@@ -304,9 +304,9 @@ ende:
 
     Sub Language_Ini()
         On Error GoTo Weiter
-        Dim myCudation As CultureInfo
-        myCudation = System.Globalization.CultureInfo.CurrentCulture
-        Dim cvar As String = Trim(myCudation.ToString())
+        Dim myCulture As CultureInfo
+        myCulture = System.Globalization.CultureInfo.CurrentCulture
+        Dim cvar As String = Trim(myCulture.ToString())
         ' Only German output goes to the \de folder; French, Spanish and every other culture write
         ' to \en.
         Select Case cvar
@@ -413,30 +413,30 @@ Weiter:
     ''' </summary>
     Function ProjectIniRead(ByVal sProName As String) As Boolean
         On Error GoTo enda
-        Dim maus_ As String
+        Dim sLine As String
         Dim caus As String
         Dim ckey As String
         Dim ip As Integer
-        Dim tks As Boolean
+        Dim bRead As Boolean
         Dim inStream As StreamReader
-        Dim il As String = ProjectPfad & sProName & "\" & sProName & ".ini"
+        Dim sIniDatei As String = ProjectPfad & sProName & "\" & sProName & ".ini"
 
-        If File.Exists(il) Then
+        If File.Exists(sIniDatei) Then
             ClearVariProject()
-            Dim fstStream As New FileStream(il, FileMode.Open, FileAccess.ReadWrite)
+            Dim fstStream As New FileStream(sIniDatei, FileMode.Open, FileAccess.ReadWrite)
             inStream = New StreamReader(fstStream, System.Text.Encoding.Default)
-            maus_ = ""
+            sLine = ""
             inStream.BaseStream.Seek(0, SeekOrigin.Begin)
             Do While (inStream.Peek() > -1)
-                maus_ = inStream.ReadLine().ToString()
-                ckey = Mid(maus_, 1, 5)
+                sLine = inStream.ReadLine().ToString()
+                ckey = Mid(sLine, 1, 5)
                 ip = 7
-                ip = Len(maus_) - ip
+                ip = Len(sLine) - ip
                 ip = ip + 1
                 ' The line layout is a five-character key, one separator character, then the value
                 ' from column 7. For "pro21=abcd" (length 10), ip is 10 - 7 + 1 = 4, so caus is
                 ' "abcd". A line of 6 characters or fewer gives an empty value.
-                caus = Mid(maus_, 7, Math.Max(ip, 0))
+                caus = Mid(sLine, 7, Math.Max(ip, 0))
                 Select Case ckey
                     Case "pro18"
                         vPro_18 = caus
@@ -465,15 +465,15 @@ Weiter:
                 End Select
             Loop
             inStream.Close()
-            tks = True
+            bRead = True
         Else
-            tks = False
+            bRead = False
         End If
 
-        Return tks
+        Return bRead
 enda:
         If Not inStream Is Nothing Then inStream.Close()
-        Return tks
+        Return bRead
     End Function
 
     Function Anz_Date() As String
@@ -723,14 +723,12 @@ ein:
         CopyAllFiles = False
         Dim d As New DirectoryInfo(FromDir)
         Dim FI As FileInfo
-        Dim zn As String
         Dim fis() As FileInfo = d.GetFiles(cExt)
         For Each FI In fis
-            zn = FI.Name
             ' ToDir must end with a backslash, since the file name is appended directly: "C:\out\"
             ' with "a.gif" gives "C:\out\a.gif". Files already present at the target are replaced,
             ' so a source edited since the last export is copied again.
-            FI.CopyTo(ToDir & zn, True)
+            FI.CopyTo(ToDir & FI.Name, True)
         Next
         Return True
 ein:
