@@ -13,9 +13,6 @@ Partial Public Class FrmAuthor
         Dim sTagInhalt As String
         Dim sTVkennung As String
         Dim Trv_Help_Node As System.Windows.Forms.TreeNode
-        Dim hTextFile As Timer
-        Dim TextLine As String
-        Dim Help_2_sKurzBeschr As String
         Dim Help_2_sCrLf As Char
         Dim Help_2_sIcon As String
         Dim Help_2_sHref As String
@@ -23,7 +20,6 @@ Partial Public Class FrmAuthor
         Dim Help_2_sPic As String
         Dim Help_2_sBorder As String
         Dim Help_2_nColon As Integer
-        Dim sLineCount As Integer
         Dim sCheck As Boolean
         Dim sCaptionText As String
         sCheck = False
@@ -35,13 +31,10 @@ Partial Public Class FrmAuthor
         ' The tree is re-enabled before validation, so it stays usable even when this save is
         ' rejected.
         Trv_Help_2.Enabled = True
-        sLineCount = Trv_Help_2.GetNodeCount(True)
 
         ' Chr(149) separates fields in the Tag, while the displayed text uses " | ". Both strings
         ' must list the fields in the same order.
         Help_2_sCrLf = Chr(149)
-        Help_2_sKurzBeschr = Chr(124)                   '|
-        TextLine = Chr(149)                             'CR/LF binary code for Tag member of the TreeNode
 
         Select Case cHelpModus
             Case 1      'Mode Table
@@ -333,7 +326,6 @@ Help_2_EditSave_Err:
         Dim sNodeCount As Integer
         Dim nSubNodeCount As Integer
         Dim sExportLine As String
-        Dim sChrCrLf As Char = Chr(149)
 
         On Error GoTo CreateTblFile_err
 

@@ -320,7 +320,6 @@ Partial Public Class FrmAuthor
         Dim positionStr As Integer
         Dim stripSlash As String = Path.DirectorySeparatorChar
         Dim laenge As Integer
-        Dim laengeGenommen As Integer
         Dim wertIndex As Integer
         Dim stringName As String
         Dim gifpic As Image
@@ -328,7 +327,6 @@ Partial Public Class FrmAuthor
         ' whatever an earlier load put there; a combo never filled gets "None Icon" alone.
         If System.IO.Directory.Exists(ProjectHtmlGif) Then
             laenge = 0
-            laengeGenommen = 0
             wertIndex = 0
             stringName = ""
             positionLen = 0      'Position of the gif in the name

@@ -29,7 +29,6 @@ Partial Public Class FrmAuthor
                 Dim vCount As Integer
                 Dim vBuf_Int_7 As String
                 Dim vBuf_Int_8 As String
-                Dim vID As String
                 Dim vBuf_Int_9 As String
                 Dim xString As String
 
@@ -96,7 +95,6 @@ Partial Public Class FrmAuthor
                             Tx_Help_2_Text.Enabled = True
                             Tx_Help_2_Text.Text = vBuf_Int_8
                             Tx_Help_2_Text.Enabled = False
-                            vID = Mid(Switch_Value, 1, 7) ' TAbellen-ID
                             Cb_Help_2_Table_Select.Enabled = True
                             ' The ID of the table node the row sits under.
                             If Not sTrventry.Parent Is Nothing Then Help_2_TableSelect = Mid(sTrventry.Parent.Text, 1, 7)
@@ -177,7 +175,6 @@ Partial Public Class FrmAuthor
                             ' Same field order as the A case: icon, link text, link, then the text
                             ' to the end.
                             Call Help_2_Modus_6()
-                            vID = Mid(Switch_Value, 1, 7) ' TAbellen-ID
                             Cb_Help_2_Table_Select.Enabled = True
                             If Not sTrventry.Parent Is Nothing Then Help_2_TableSelect = Mid(sTrventry.Parent.Text, 1, 7)
                             Cb_Help_2_Table_Select.Text = Help_2_TableSelect
@@ -432,7 +429,6 @@ Err_Help_WF23:
     Private Sub Help_2_NewNo()
         Dim w_1, w_2 As Integer
         Dim s_kennung_1, s_kennung_2, s_punkt_1, s_punkt_2, s_kennung_save_2, kennung As String
-        Dim i_kennung As Integer
         Dim vZeichen As String
         Dim vCountAll As Integer
         Dim vBuf_Int_8 As String
@@ -450,7 +446,6 @@ Err_Help_WF23:
 
 
         For w_1 = 0 To vCountAll - 1
-            i_kennung = 0
 
             s_punkt_1 = Mid(Trv_Help_2.Nodes.Item(w_1).Text, 1, 1) & "."
             vBuf_Int_9 = Len(Trv_Help_2.Nodes.Item(w_1).Text)
@@ -464,12 +459,10 @@ Err_Help_WF23:
             ' "T.03.00 Title | Text".
             Select Case Len(s_kennung_2)
                 Case 1
-                    i_kennung = w_1 + 1
                     s_kennung_1 = "0" & Trim(Str(w_1 + 1))
                     s_kennung_2 = s_punkt_1 & s_kennung_1 & ".00" & " " & vBuf_Int_8
                     s_kennung_save_2 = s_punkt_1 & s_kennung_1 & ".00" & vZeichen & vBuf_Int_8
                 Case 2
-                    i_kennung = w_1 + 1
                     s_kennung_1 = Trim(Str(w_1 + 1))
                     s_kennung_2 = s_punkt_1 & s_kennung_1 & ".00" & " " & vBuf_Int_8
                     s_kennung_save_2 = s_punkt_1 & s_kennung_1 & ".00" & vZeichen & vBuf_Int_8
@@ -489,7 +482,6 @@ Err_Help_WF23:
             If i_count_Sub > 0 Then
 
                 For w_2 = 0 To i_count_Sub - 1
-                    i_kennung = 0
 
                     ' Each node keeps its letter; only the digits change.
                     s_punkt_2 = Mid(Trv_Help_2.Nodes.Item(w_1).Nodes.Item(w_2).Text, 1, 1) & "."
@@ -501,7 +493,6 @@ Err_Help_WF23:
 
                     Select Case Len(s_kennung_2)
                         Case 1
-                            i_kennung = w_2 + 1
                             kennung = "0" & Trim(Str(w_2 + 1))
                             ' Children take the parent's new number from s_kennung_1 and their own
                             ' position as the last part. For example, the second child of the
@@ -509,7 +500,6 @@ Err_Help_WF23:
                             s_kennung_2 = s_punkt_2 & s_kennung_1 & "." & kennung & " " & vBuf_Int_8
                             s_kennung_save_2 = s_punkt_2 & s_kennung_1 & "." & kennung & vZeichen & vBuf_Int_8
                         Case 2
-                            i_kennung = w_2 + 1
                             kennung = Trim(Str(w_2 + 1))
                             s_kennung_2 = s_punkt_2 & s_kennung_1 & "." & kennung & " " & vBuf_Int_8
                             s_kennung_save_2 = s_punkt_2 & s_kennung_1 & "." & kennung & vZeichen & vBuf_Int_8
