@@ -64,7 +64,7 @@ Partial Public Class FrmAuthor
                     Tx_Help_2_Text.Focus()
                     Exit Function
                 End If
-                Help_2_sIcon = Cb_Help_2_Icon_Select.Text.ToString()
+                Help_2_sIcon = Cb_Help_2_Icon_Select.Text
                 ' "None Icon" and an empty link are stored as "0". This keeps the link entry at
                 ' four fields either way.
                 If Help_2_sIcon = "None Icon" Then Help_2_sIcon = "0"
@@ -103,7 +103,7 @@ Partial Public Class FrmAuthor
                     Tx_Help_2_Text.Focus()
                     Exit Function
                 End If
-                Help_2_sIcon = Cb_Help_2_Icon_Select.Text.ToString()
+                Help_2_sIcon = Cb_Help_2_Icon_Select.Text
                 If Help_2_sIcon = "None Icon" Then Help_2_sIcon = "0"
                 If Trim$(Tx_Help_2_Link.Text) <> "" Then
                     Help_2_sHref = Trim$(Tx_Help_2_Link.Text)
@@ -291,7 +291,7 @@ Partial Public Class FrmAuthor
         Trv_Help_Node = Trv_Help_2.SelectedNode
 
         'Read Treenode-Kennung and save Tagged text
-        sTVkennung = Mid(Trv_Help_Node.Text.ToString, 1, 7)
+        sTVkennung = Mid(Trv_Help_Node.Text, 1, 7)
         ' The first seven characters of the current node text are kept as the entry identifier and
         ' prefixed to both the new text and the Tag. A shorter text is kept whole. For example,
         ' "1234567 old" saved in table mode with titles "A" and "B" becomes the text "1234567 A |

@@ -58,7 +58,7 @@ Partial Public Class FrmAuthor
 					Tx_Help_2_Text.Focus()
 					Exit Function
 				End If
-				IconNo = Cb_Help_2_Icon_Select.Text.ToString
+				IconNo = Cb_Help_2_Icon_Select.Text
 				' The "None Icon" entry is stored as "0" rather than as its display text.
 				If IconNo = "None Icon" Then IconNo = "0"
 				If Trim(Tx_Help_2_Link.Text) <> "" Then
@@ -310,7 +310,7 @@ Help_2_Add_HGroup_Error:
 					Tx_Help_2_Link_Text.Focus()
 					Exit Function
 				End If
-				IconNo = Cb_Help_2_Icon_Select.Text.ToString
+				IconNo = Cb_Help_2_Icon_Select.Text
 				If IconNo = "None Icon" Then IconNo = "0"
 				If Trim(Tx_Help_2_Link.Text) <> "" Then
 					Pic2 = Trim(Tx_Help_2_Link.Text)

@@ -340,7 +340,7 @@ Partial Public Class FrmAuthor
             'For Each in all gif
             Try
                 For Each fileName In files
-                    stringName = fileName.ToString
+                    stringName = fileName
                     laenge = Len(stringName)
                     positionStr = InStrRev(stringName, stripSlash)
                     If positionStr > 0 Then

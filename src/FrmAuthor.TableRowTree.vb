@@ -36,7 +36,7 @@ Partial Public Class FrmAuthor
                 vZeichen = "|" ' Vertikaler Strich
 
                 sTrventry = Trv_Help_2.SelectedNode
-                Switch_Value = sTrventry.Text.ToString
+                Switch_Value = sTrventry.Text
 
                 Dim sValue As String
 
