@@ -28,7 +28,7 @@ Partial Public Class FrmAuthor
         XpBox2_Help_2.SuspendLayout()
         ' This runs before any placement, so the Location and Visible settings after it are what
         ' the mode ends with.
-        AllControllsVisible()
+        HideAllControls()
 
         ' Labels sit at x 10 and their fields at x 230, two pixels higher so the text lines up.
         ' Rows are about 25 pixels apart.
@@ -62,7 +62,7 @@ Partial Public Class FrmAuthor
     Private Sub Help_2_Modus_2()
 
         XpBox2_Help_2.SuspendLayout()
-        AllControllsVisible()
+        HideAllControls()
 
         Lbl_Help_2_Table_Select.Location = New System.Drawing.Point(10, 82)
         Cb_Help_2_Table_Select.Location = New System.Drawing.Point(230, 80)
@@ -105,7 +105,7 @@ Partial Public Class FrmAuthor
     Private Sub Help_2_Modus_3()
 
         XpBox2_Help_2.SuspendLayout()
-        AllControllsVisible()
+        HideAllControls()
 
         Lbl_Help_2_Text_Titel.Location = New System.Drawing.Point(10, 82)
         Tx_Help_2_Text_Titel.Location = New System.Drawing.Point(230, 80)
@@ -140,7 +140,7 @@ Partial Public Class FrmAuthor
     Private Sub Help_2_Modus_4()
 
         XpBox2_Help_2.SuspendLayout()
-        AllControllsVisible()
+        HideAllControls()
 
         Lbl_Help_2_Icon_Select.Location = New System.Drawing.Point(10, 82)
         Lbl_Help_2_Icon_Select.Visible = True
@@ -227,7 +227,7 @@ Partial Public Class FrmAuthor
 #Region "Help_2_Modus_6"
     Private Sub Help_2_Modus_6()
         XpBox2_Help_2.SuspendLayout()
-        AllControllsVisible()
+        HideAllControls()
 
         Lbl_Help_2_Table_Select.Location = New System.Drawing.Point(10, 82)
         Lbl_Help_2_Table_Select.Visible = True
@@ -476,7 +476,7 @@ Partial Public Class FrmAuthor
     Private Sub Help_2_Modus_10()
 
         XpBox2_Help_2.SuspendLayout()
-        AllControllsVisible()
+        HideAllControls()
 
         Lbl_Help_2_Border.Location = New System.Drawing.Point(10, 80)
         Lbl_Help_2_Border.Visible = True
@@ -549,7 +549,7 @@ Partial Public Class FrmAuthor
     Private Sub Help_2_Modus_11()
 
         XpBox2_Help_2.SuspendLayout()
-        AllControllsVisible()
+        HideAllControls()
 
         Lbl_Help_2_Row_Titel.Location = New System.Drawing.Point(10, 82)
         Lbl_Help_2_Row_Titel.Visible = True

@@ -39,7 +39,7 @@ Partial Public Class FrmAuthor
         ' Layout is suspended while the fields are hidden, moved and resized, so the box lays out
         ' only once, at ResumeLayout.
         XpBox2_Help_2.SuspendLayout()
-        Call AllControllsVisible()
+        Call HideAllControls()
         nX = 10 : nY = 81 + 1
         Lbl_Help_2_Row_Titel.Location = New System.Drawing.Point(nX, nY)
         Lbl_Help_2_Row_Titel.Visible = True
@@ -85,7 +85,7 @@ Partial Public Class FrmAuthor
         Dim nX As Integer
         Dim nY As Integer
         XpBox2_Help_2.SuspendLayout()
-        Call AllControllsVisible()
+        Call HideAllControls()
         nX = 10 : nY = 81 + 1
         Lbl_Help_2_Row_Titel.Location = New System.Drawing.Point(nX, nY)
         Lbl_Help_2_Row_Titel.Visible = True
@@ -159,7 +159,7 @@ Partial Public Class FrmAuthor
         Dim nX As Integer
         Dim nY As Integer
         XpBox2_Help_2.SuspendLayout()
-        Call AllControllsVisible()
+        Call HideAllControls()
         nX = 10 : nY = 81 + 1
         Lbl_Help_2_Row_Titel.Location = New System.Drawing.Point(nX, nY)
         Lbl_Help_2_Row_Titel.Visible = True
@@ -200,11 +200,11 @@ Partial Public Class FrmAuthor
 
 
     ''' <summary>
-    ''' Despite its name, this hides every field in the box, including the tree. The layout methods
+    ''' This hides every field in the box, including the tree. The layout methods
     ''' call it first so that only the fields they place afterwards stay visible. Any field added to
     ''' the box must also be hidden here, or it will leak into entry types that don't use it.
     ''' </summary>
-    Private Sub AllControllsVisible()
+    Private Sub HideAllControls()
         Lbl_Help_2_ScreenShot.Visible = False
         Pic_Help_2_ScreenShot.Visible = False
         Lbl_Help_2_Pic_Ausrichtung.Visible = False
