@@ -15,7 +15,7 @@ Partial Public Class FrmAuthor
 	''' </summary>
 	Private Function Help_2_Add_HGroup() As Boolean
 		On Error GoTo Help_2_Add_HGroup_Error
-		Dim Dodel, AddChar, PNumber As String
+		Dim NodePrefix, AddChar, PNumber As String
 		Dim TreeCount As Integer
 		Dim TreeCount_2 As String
 		Dim DL As String
@@ -44,7 +44,7 @@ Partial Public Class FrmAuthor
 					Tx_Help_2_Table_Titel_2.Focus()
 					Exit Function
 				End If
-				Dodel = "T." '<- Add HGroup 
+				NodePrefix = "T." '<- Add HGroup 
 				RowText = Tx_Help_2_Table_Titel_1.Text & " " & DL & " " & Tx_Help_2_Table_Titel_2.Text
 				PNumber = Tx_Help_2_Table_Titel_1.Text & AddChar & Tx_Help_2_Table_Titel_2.Text
 			Case 4 ' hr <tablerow>
@@ -74,7 +74,7 @@ Partial Public Class FrmAuthor
 					' "0" stands for no link, just as "0" stands for no icon.
 					Pic2 = "0"
 				End If
-				Dodel = "A." '<- Add Hyperlink 
+				NodePrefix = "A." '<- Add Hyperlink 
 				RowText = IconNo & " " & DL & " " & Tx_Help_2_Link_Text.Text & " " & DL & " " & Pic2 & " " & DL & " " & Tx_Help_2_Text.Text
 				PNumber = IconNo & AddChar & Tx_Help_2_Link_Text.Text & AddChar & Pic2 & AddChar & Tx_Help_2_Text.Text
 			Case 3 ' HChapter
@@ -88,7 +88,7 @@ Partial Public Class FrmAuthor
 					Tx_Help_2_Text.Focus()
 					Exit Function
 				End If
-				Dodel = "B."
+				NodePrefix = "B."
 				RowText = Tx_Help_2_Text_Titel.Text & " " & DL & " " & Tx_Help_2_Text.Text
 				PNumber = Tx_Help_2_Text_Titel.Text & AddChar & Tx_Help_2_Text.Text
 				'---------------------------------------------
@@ -108,7 +108,7 @@ Partial Public Class FrmAuthor
 					Tx_Help_2_Text.Focus()
 					Exit Function
 				End If
-				Dodel = "P."
+				NodePrefix = "P."
 				RowText = Tx_Help_2_Row_Titel.Text & " " & DL & " " & Tx_Help_2_Row_KurzBeschr.Text & " " & DL & " " & Tx_Help_2_Text.Text
 				PNumber = Tx_Help_2_Row_Titel.Text & AddChar & Tx_Help_2_Row_KurzBeschr.Text & AddChar & Tx_Help_2_Text.Text
 				'---------------------------------------------
@@ -123,7 +123,7 @@ Partial Public Class FrmAuthor
 					Tx_Help_2_Text.Focus()
 					Exit Function
 				End If
-				Dodel = "M."
+				NodePrefix = "M."
 				RowText = Tx_Help_2_Row_Titel.Text & " " & DL & " " & Tx_Help_2_Text.Text
 				PNumber = Tx_Help_2_Row_Titel.Text & AddChar & Tx_Help_2_Text.Text
 				'---------------------------------------------
@@ -143,7 +143,7 @@ Partial Public Class FrmAuthor
 				Else
 					BorderJa = "No"
 				End If
-				Dodel = "X." '<- Add Text
+				NodePrefix = "X." '<- Add Text
 				RowText = BorderJa & " " & DL & " " & Tx_Help_2_Row_Titel.Text & " " & DL & " " & Tx_Help_2_Text.Text
 				PNumber = BorderJa & AddChar & Tx_Help_2_Row_Titel.Text & AddChar & Tx_Help_2_Text.Text
 				'---------------------------------------------
@@ -179,7 +179,7 @@ Partial Public Class FrmAuthor
 					Pic_Help_2_ScreenShot.Focus()
 					Exit Function
 				End If
-				Dodel = "C." '<- AddHelpImage
+				NodePrefix = "C." '<- AddHelpImage
 				RowText = Tx_Help_2_Row_Titel.Text & " " & DL & " " & Tx_Help_2_Text.Text & " " & DL & " " & Pic2 & " " & DL & " " & BorderJa
 				PNumber = Tx_Help_2_Row_Titel.Text & AddChar & Tx_Help_2_Text.Text & AddChar & Pic2 & AddChar & BorderJa
 				'---------------------------------------------
@@ -208,7 +208,7 @@ Partial Public Class FrmAuthor
 					Tx_Help_2_Text.Focus()
 					Exit Function
 				End If
-				Dodel = "L." '<- Add Table <tabletext>
+				NodePrefix = "L." '<- Add Table <tabletext>
 				RowText = Tx_Help_2_Row_Titel.Text & " " & DL & " " & Tx_Help_2_Text.Text
 				PNumber = Tx_Help_2_Row_Titel.Text & AddChar & Tx_Help_2_Text.Text
 		End Select
@@ -220,12 +220,12 @@ Partial Public Class FrmAuthor
 			.Indent = 19
 			.HideSelection = False
 			.Scrollable = True
-			Dim index2 As Integer
+			Dim NodeIndex As Integer
 			' Nodes.Add returns the zero-based index, so the node number is index plus 1, padded
 			' to two digits. Index 0 gives "01.00" and index 11 gives "12.00". The node text then
 			' reads like "T.01.00 Title | Sub".
-			index2 = .Nodes.Add(New TreeNode(RowText))
-			TreeCount = index2
+			NodeIndex = .Nodes.Add(New TreeNode(RowText))
+			TreeCount = NodeIndex
 			TreeCount = TreeCount + 1
 			DL_Len = Len(CStr(TreeCount))
 			If DL_Len = 1 Then
@@ -233,18 +233,18 @@ Partial Public Class FrmAuthor
 			Else
 				TreeCount_2 = CStr(TreeCount) & ".00"
 			End If
-			.Nodes(index2).Text = Dodel & TreeCount_2 & " " & RowText
+			.Nodes(NodeIndex).Text = NodePrefix & TreeCount_2 & " " & RowText
 			' The Tag joins the number and the fields with Chr(149). This differs from the " | "
 			' used in the shown text. No field is escaped, so a typed Chr(149) looks the same as a
 			' separator.
-			.Nodes(index2).Tag = Dodel & TreeCount_2 & AddChar & PNumber
+			.Nodes(NodeIndex).Tag = NodePrefix & TreeCount_2 & AddChar & PNumber
 		End With
 		Trv_Help_2.Refresh()
 		' Only groups and hyperlink tables become choosable targets in the table combo. Their
 		' "T.nn.00" or "A.nn.00" entry is parsed back to a node number in Help_2_Add_TableRow.
 		If cHelpModus = 1 Or cHelpModus = 4 Then
 			Cb_Help_2_Table_Select.Enabled = True
-			Cb_Help_2_Table_Select.Items.Add(Dodel & TreeCount_2)
+			Cb_Help_2_Table_Select.Items.Add(NodePrefix & TreeCount_2)
 			Cb_Help_2_Table_Select.Enabled = False
 		End If
 		Help_2_Add_HGroup = True
