@@ -7,7 +7,7 @@ Partial Public Class FrmAuthor
     Private Sub Trv_Help_2_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles Trv_Help_2.AfterSelect
         ' Any runtime error jumps to the end and leaves the remaining fields as they were. One
         ' example is Mid getting a negative length when the bar sits before position 10.
-        On Error GoTo Err_Help_WF35_AfterSelect
+        On Error GoTo Err_Trv_Help_2_AfterSelect
         ' Fields are filled from the node only while cHelpEditModus is 0. A selection made during
         ' editing leaves them untouched.
         If cHelpEditModus = 0 Then
@@ -30,7 +30,7 @@ Partial Public Class FrmAuthor
                 Dim vBuf_Int_7 As String
                 Dim vBuf_Int_8 As String
                 Dim vBuf_Int_9 As String
-                Dim xString As String
+                Dim vPicFile As String
 
                 Dim vBuf_Int_Loop As Integer
                 vZeichen = "|" ' Vertikaler Strich
@@ -321,9 +321,9 @@ Partial Public Class FrmAuthor
                                 ' The picture is loaded from main.ProjectPfadSidePic plus the file
                                 ' name, while the Tag keeps only the trimmed name. A blank name
                                 ' leaves the previous picture and Tag in place.
-                                xString = main.ProjectPfadSidePic & Trim(vBuf_Int_4)
+                                vPicFile = main.ProjectPfadSidePic & Trim(vBuf_Int_4)
                                 Pic_Help_2_ScreenShot.Tag = Trim(vBuf_Int_4)
-                                ViewPicture(Pic_Help_2_ScreenShot, xString, 100)
+                                ViewPicture(Pic_Help_2_ScreenShot, vPicFile, 100)
                             End If
                             vCount = vBuf_Int_Loop
                             vBuf_Int_Loop = InStr(vCount, Switch_Value, vZeichen, CompareMethod.Text)
@@ -372,7 +372,7 @@ Partial Public Class FrmAuthor
         End If
         Exit Sub
 
-Err_Help_WF35_AfterSelect:
+Err_Trv_Help_2_AfterSelect:
 
     End Sub
 
@@ -391,7 +391,7 @@ Err_Help_WF35_AfterSelect:
 
     Private Sub Help_2_Del_Item()
         Dim vCountNodes As Integer
-        On Error GoTo Err_Help_WF23
+        On Error GoTo Err_Help_2_Del_Item
 
         ' GetNodeCount(True) counts nodes on all levels. With an empty tree no question is asked.
         vCountNodes = Trv_Help_2.GetNodeCount(True)
@@ -416,7 +416,7 @@ Err_Help_WF35_AfterSelect:
 
         Trv_Help_2.Focus()
         Exit Sub
-Err_Help_WF23:
+Err_Help_2_Del_Item:
 
     End Sub
 
