@@ -318,7 +318,7 @@ Partial Public Class FrmAuthor
         Dim files() As String
         Dim positionLen As Integer
         Dim positionStr As Integer
-        Dim stripSlash As String = Path.DirectorySeparatorChar
+        Dim pathSeparator As String = Path.DirectorySeparatorChar
         Dim laenge As Integer
         Dim wertIndex As Integer
         Dim stringName As String
@@ -342,7 +342,7 @@ Partial Public Class FrmAuthor
                 For Each fileName In files
                     stringName = fileName
                     laenge = Len(stringName)
-                    positionStr = InStrRev(stringName, stripSlash)
+                    positionStr = InStrRev(stringName, pathSeparator)
                     If positionStr > 0 Then
                         ' This is the number of characters after the last path separator. For
                         ' "C:\g\a.gif" the length is 10 and the backslash is at 5, giving 5
