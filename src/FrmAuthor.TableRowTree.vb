@@ -21,15 +21,15 @@ Partial Public Class FrmAuthor
                 Dim vZeichen As String
                 Dim wZeichenAnz As Integer
                 Dim vLaenge As Integer
-                Dim vBuf_Int_1 As String ' Tabellen-Titel
-                Dim vBuf_Int_2 As String
-                Dim vBuf_Int_3 As String
-                Dim vBuf_Int_4 As String
+                Dim vBuf_1 As String ' Tabellen-Titel
+                Dim vBuf_2 As String
+                Dim vBuf_3 As String
+                Dim vBuf_4 As String
 
                 Dim vCount As Integer
-                Dim vBuf_Int_7 As String
-                Dim vBuf_Int_8 As String
-                Dim vBuf_Int_9 As String
+                Dim vBuf_7 As String
+                Dim vBuf_8 As String
+                Dim vBuf_9 As String
                 Dim vPicFile As String
 
                 Dim vBuf_Int_Loop As Integer
@@ -60,7 +60,7 @@ Partial Public Class FrmAuthor
                             ' joined by " | ". The length vCount - 10 drops the space before the
                             ' bar. For example, "T.01.00 Title | Text" has its bar at 15 and
                             ' yields "Title" (positions 9 to 13).
-                            vBuf_Int_1 = Mid(Switch_Value, 9, vCount - 10) ' Tabellen-Titel
+                            vBuf_1 = Mid(Switch_Value, 9, vCount - 10) ' Tabellen-Titel
                             Help_2_TableSelect = Mid(Switch_Value, 1, 7)
                             vLaenge = Len(Switch_Value)
                             wZeichenAnz = vLaenge
@@ -68,32 +68,32 @@ Partial Public Class FrmAuthor
                             ' Starts two past the bar, skipping the bar and the space after it.
                             ' The length reaches past the end, so this takes the rest of the text
                             ' ("Text" in the example above).
-                            vBuf_Int_8 = Mid(Switch_Value, vCount + 2, wZeichenAnz)
+                            vBuf_8 = Mid(Switch_Value, vCount + 2, wZeichenAnz)
                             Call Help_2_Modus_1()
                             Tx_Help_2_Table_Titel_1.Enabled = True
-                            Tx_Help_2_Table_Titel_1.Text = vBuf_Int_1
+                            Tx_Help_2_Table_Titel_1.Text = vBuf_1
                             Tx_Help_2_Table_Titel_1.Enabled = False
                             Tx_Help_2_Table_Titel_2.Enabled = True
-                            Tx_Help_2_Table_Titel_2.Text = vBuf_Int_8
+                            Tx_Help_2_Table_Titel_2.Text = vBuf_8
                             Tx_Help_2_Table_Titel_2.Enabled = False
                         End If
                     Case "R"
                         cHelpModus = 2 ' Tabellen-Zeile
                         vCount = InStr(Switch_Value, vZeichen, CompareMethod.Text)
                         If vCount > 0 Then
-                            vBuf_Int_7 = Mid(Switch_Value, 9, vCount - 10)
+                            vBuf_7 = Mid(Switch_Value, 9, vCount - 10)
                             vLaenge = Len(Switch_Value)
                             wZeichenAnz = vLaenge
                             wZeichenAnz = wZeichenAnz - vCount
-                            vBuf_Int_8 = Mid(Switch_Value, vCount + 2, wZeichenAnz)
+                            vBuf_8 = Mid(Switch_Value, vCount + 2, wZeichenAnz)
                             Call Help_2_Modus_2()
                             ' The field is enabled only while its text is set and ends disabled,
                             ' so the value is shown but cannot be typed into here.
                             Tx_Help_2_Table_Row.Enabled = True
-                            Tx_Help_2_Table_Row.Text = vBuf_Int_7
+                            Tx_Help_2_Table_Row.Text = vBuf_7
                             Tx_Help_2_Table_Row.Enabled = False
                             Tx_Help_2_Text.Enabled = True
-                            Tx_Help_2_Text.Text = vBuf_Int_8
+                            Tx_Help_2_Text.Text = vBuf_8
                             Tx_Help_2_Text.Enabled = False
                             Cb_Help_2_Table_Select.Enabled = True
                             ' The ID of the table node the row sits under.
@@ -105,17 +105,17 @@ Partial Public Class FrmAuthor
                         cHelpModus = 3 ' Text
                         vCount = InStr(Switch_Value, vZeichen, CompareMethod.Text)
                         If vCount > 0 Then
-                            vBuf_Int_9 = Mid(Switch_Value, 9, vCount - 10)
+                            vBuf_9 = Mid(Switch_Value, 9, vCount - 10)
                             vLaenge = Len(Switch_Value)
                             wZeichenAnz = vLaenge
                             wZeichenAnz = wZeichenAnz - vCount
-                            vBuf_Int_8 = Mid(Switch_Value, vCount + 2, wZeichenAnz)
+                            vBuf_8 = Mid(Switch_Value, vCount + 2, wZeichenAnz)
                             Call Help_2_Modus_3()
                             Tx_Help_2_Text_Titel.Enabled = True
-                            Tx_Help_2_Text_Titel.Text = vBuf_Int_9
+                            Tx_Help_2_Text_Titel.Text = vBuf_9
                             Tx_Help_2_Text_Titel.Enabled = False
                             Tx_Help_2_Text.Enabled = True
-                            Tx_Help_2_Text.Text = vBuf_Int_8
+                            Tx_Help_2_Text.Text = vBuf_8
                             Tx_Help_2_Text.Enabled = False
                         End If
                     Case "A"
@@ -221,22 +221,22 @@ Partial Public Class FrmAuthor
                             vBuf_Int_Loop = 9
                             wZeichenAnz = InStr(Switch_Value, vZeichen, CompareMethod.Text)
                             wZeichenAnz = wZeichenAnz - 9
-                            vBuf_Int_1 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
-                            Tx_Help_2_Row_Titel.Text = vBuf_Int_1
+                            vBuf_1 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
+                            Tx_Help_2_Row_Titel.Text = vBuf_1
                             vCount = vBuf_Int_Loop
                             vBuf_Int_Loop = InStr(vCount, Switch_Value, vZeichen, CompareMethod.Text)
                             vBuf_Int_Loop = vBuf_Int_Loop + 2
                             wZeichenAnz = InStr(vBuf_Int_Loop, Switch_Value, vZeichen, CompareMethod.Text)
                             wZeichenAnz = wZeichenAnz - vBuf_Int_Loop
-                            vBuf_Int_2 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
-                            Tx_Help_2_Row_KurzBeschr.Text = vBuf_Int_2
+                            vBuf_2 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
+                            Tx_Help_2_Row_KurzBeschr.Text = vBuf_2
                             vCount = vBuf_Int_Loop
                             vBuf_Int_Loop = InStr(vCount, Switch_Value, vZeichen, CompareMethod.Text)
                             vBuf_Int_Loop = vBuf_Int_Loop + 2
                             wZeichenAnz = InStr(vBuf_Int_Loop, Switch_Value, vZeichen, CompareMethod.Text)
                             wZeichenAnz = wZeichenAnz - vBuf_Int_Loop
-                            vBuf_Int_3 = Mid(Switch_Value, vBuf_Int_Loop)
-                            Tx_Help_2_Text.Text = vBuf_Int_3
+                            vBuf_3 = Mid(Switch_Value, vBuf_Int_Loop)
+                            Tx_Help_2_Text.Text = vBuf_3
                         End If
 
                     Case "M" ' Menü
@@ -247,15 +247,15 @@ Partial Public Class FrmAuthor
                             vBuf_Int_Loop = 9
                             wZeichenAnz = InStr(Switch_Value, vZeichen, CompareMethod.Text)
                             wZeichenAnz = wZeichenAnz - 9
-                            vBuf_Int_1 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
-                            Tx_Help_2_Row_Titel.Text = vBuf_Int_1
+                            vBuf_1 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
+                            Tx_Help_2_Row_Titel.Text = vBuf_1
                             vCount = vBuf_Int_Loop
                             vBuf_Int_Loop = InStr(vCount, Switch_Value, vZeichen, CompareMethod.Text)
                             vBuf_Int_Loop = vBuf_Int_Loop + 2
                             wZeichenAnz = InStr(vBuf_Int_Loop, Switch_Value, vZeichen, CompareMethod.Text)
                             wZeichenAnz = wZeichenAnz - vBuf_Int_Loop
-                            vBuf_Int_2 = Mid(Switch_Value, vBuf_Int_Loop)
-                            Tx_Help_2_Text.Text = vBuf_Int_2
+                            vBuf_2 = Mid(Switch_Value, vBuf_Int_Loop)
+                            Tx_Help_2_Text.Text = vBuf_2
                         End If
 
                     Case "X"
@@ -266,10 +266,10 @@ Partial Public Class FrmAuthor
                             vBuf_Int_Loop = 9
                             wZeichenAnz = InStr(Switch_Value, vZeichen, CompareMethod.Text)
                             wZeichenAnz = wZeichenAnz - 9
-                            vBuf_Int_1 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
+                            vBuf_1 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
                             ' Only a trimmed "Yes" checks the border. Anything else, blank
                             ' included, selects no border.
-                            If Trim(vBuf_Int_1) = "Yes" Then
+                            If Trim(vBuf_1) = "Yes" Then
                                 Rb_Help_2_Border_Ja.Checked = True
                                 Rb_Help_2_Border_Nein.Checked = False
                             Else
@@ -281,15 +281,15 @@ Partial Public Class FrmAuthor
                             vBuf_Int_Loop = vBuf_Int_Loop + 2
                             wZeichenAnz = InStr(vBuf_Int_Loop, Switch_Value, vZeichen, CompareMethod.Text)
                             wZeichenAnz = wZeichenAnz - vBuf_Int_Loop
-                            vBuf_Int_2 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
-                            Tx_Help_2_Row_Titel.Text = vBuf_Int_2
+                            vBuf_2 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
+                            Tx_Help_2_Row_Titel.Text = vBuf_2
                             vCount = vBuf_Int_Loop
                             vBuf_Int_Loop = InStr(vCount, Switch_Value, vZeichen, CompareMethod.Text)
                             vBuf_Int_Loop = vBuf_Int_Loop + 2
                             wZeichenAnz = InStr(vBuf_Int_Loop, Switch_Value, vZeichen, CompareMethod.Text)
                             wZeichenAnz = wZeichenAnz - vBuf_Int_Loop
-                            vBuf_Int_3 = Mid(Switch_Value, vBuf_Int_Loop)
-                            Tx_Help_2_Text.Text = vBuf_Int_3
+                            vBuf_3 = Mid(Switch_Value, vBuf_Int_Loop)
+                            Tx_Help_2_Text.Text = vBuf_3
                         End If
 
                     Case "C" ' Tabellen-Zelle
@@ -302,27 +302,27 @@ Partial Public Class FrmAuthor
                             vBuf_Int_Loop = 9
                             wZeichenAnz = InStr(Switch_Value, vZeichen, CompareMethod.Text)
                             wZeichenAnz = wZeichenAnz - 9
-                            vBuf_Int_2 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
-                            Tx_Help_2_Row_Titel.Text = vBuf_Int_2
+                            vBuf_2 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
+                            Tx_Help_2_Row_Titel.Text = vBuf_2
                             vCount = vBuf_Int_Loop
                             vBuf_Int_Loop = InStr(vCount, Switch_Value, vZeichen, CompareMethod.Text)
                             vBuf_Int_Loop = vBuf_Int_Loop + 2
                             wZeichenAnz = InStr(vBuf_Int_Loop, Switch_Value, vZeichen, CompareMethod.Text)
                             wZeichenAnz = wZeichenAnz - vBuf_Int_Loop
-                            vBuf_Int_3 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
-                            Tx_Help_2_Text.Text = vBuf_Int_3
+                            vBuf_3 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
+                            Tx_Help_2_Text.Text = vBuf_3
                             vCount = vBuf_Int_Loop
                             vBuf_Int_Loop = InStr(vCount, Switch_Value, vZeichen, CompareMethod.Text)
                             vBuf_Int_Loop = vBuf_Int_Loop + 2
                             wZeichenAnz = InStr(vBuf_Int_Loop, Switch_Value, vZeichen, CompareMethod.Text)
                             wZeichenAnz = wZeichenAnz - vBuf_Int_Loop
-                            vBuf_Int_4 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
-                            If Trim(vBuf_Int_4) <> "" Then
+                            vBuf_4 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
+                            If Trim(vBuf_4) <> "" Then
                                 ' The picture is loaded from main.ProjectPfadSidePic plus the file
                                 ' name, while the Tag keeps only the trimmed name. A blank name
                                 ' leaves the previous picture and Tag in place.
-                                vPicFile = main.ProjectPfadSidePic & Trim(vBuf_Int_4)
-                                Pic_Help_2_ScreenShot.Tag = Trim(vBuf_Int_4)
+                                vPicFile = main.ProjectPfadSidePic & Trim(vBuf_4)
+                                Pic_Help_2_ScreenShot.Tag = Trim(vBuf_4)
                                 ViewPicture(Pic_Help_2_ScreenShot, vPicFile, 100)
                             End If
                             vCount = vBuf_Int_Loop
@@ -330,12 +330,12 @@ Partial Public Class FrmAuthor
                             vBuf_Int_Loop = vBuf_Int_Loop + 2
                             wZeichenAnz = InStr(vBuf_Int_Loop, Switch_Value, vZeichen, CompareMethod.Text)
                             wZeichenAnz = wZeichenAnz - vBuf_Int_Loop
-                            vBuf_Int_7 = Mid(Switch_Value, vBuf_Int_Loop)
+                            vBuf_7 = Mid(Switch_Value, vBuf_Int_Loop)
                             Rb_Help_2_Pic_Left.Enabled = True
                             Rb_Help_2_Pic_Center.Enabled = True
                             ' A last field of "Yes" means left, anything else centre. Both buttons
                             ' are enabled only while they are set.
-                            If Trim(vBuf_Int_7) = "Yes" Then
+                            If Trim(vBuf_7) = "Yes" Then
                                 Rb_Help_2_Pic_Left.Checked = True
                                 Rb_Help_2_Pic_Center.Checked = False
                             Else
@@ -355,15 +355,15 @@ Partial Public Class FrmAuthor
                             vBuf_Int_Loop = 9
                             wZeichenAnz = InStr(Switch_Value, vZeichen, CompareMethod.Text)
                             wZeichenAnz = wZeichenAnz - 9
-                            vBuf_Int_1 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
-                            Tx_Help_2_Row_Titel.Text = vBuf_Int_1
+                            vBuf_1 = Mid(Switch_Value, vBuf_Int_Loop, wZeichenAnz)
+                            Tx_Help_2_Row_Titel.Text = vBuf_1
                             vCount = vBuf_Int_Loop
                             vBuf_Int_Loop = InStr(vCount, Switch_Value, vZeichen, CompareMethod.Text)
                             vBuf_Int_Loop = vBuf_Int_Loop + 2
                             wZeichenAnz = InStr(vBuf_Int_Loop, Switch_Value, vZeichen, CompareMethod.Text)
                             wZeichenAnz = wZeichenAnz - vBuf_Int_Loop
-                            vBuf_Int_3 = Mid(Switch_Value, vBuf_Int_Loop)
-                            Tx_Help_2_Text.Text = vBuf_Int_3
+                            vBuf_3 = Mid(Switch_Value, vBuf_Int_Loop)
+                            Tx_Help_2_Text.Text = vBuf_3
                         End If
 
                 End Select
@@ -431,7 +431,7 @@ Err_Help_2_Del_Item:
         Dim s_kennung_1, s_kennung_2, s_punkt_1, s_punkt_2, s_kennung_save_2, kennung As String
         Dim vZeichen As String
         Dim vCountAll As Integer
-        Dim vBuf_Int_8 As String
+        Dim vBuf_8 As String
         Dim vBuf_Int_9 As Integer
         On Error GoTo Err_Help_2_NewNo
 
@@ -451,7 +451,7 @@ Err_Help_2_Del_Item:
             vBuf_Int_9 = Len(Trv_Help_2.Nodes.Item(w_1).Text)
             ' Everything after the ID and its space, e.g. "Title | Text" from "T.05.00 Title |
             ' Text".
-            vBuf_Int_8 = Mid(Trv_Help_2.Nodes.Item(w_1).Text, 9, vBuf_Int_9 - 8)
+            vBuf_8 = Mid(Trv_Help_2.Nodes.Item(w_1).Text, 9, vBuf_Int_9 - 8)
             s_kennung_2 = w_1 + 1
 
             ' The length of the new number picks the padding: 1 to 9 take Case 1, 10 to 99 take
@@ -460,12 +460,12 @@ Err_Help_2_Del_Item:
             Select Case Len(s_kennung_2)
                 Case 1
                     s_kennung_1 = "0" & Trim(Str(w_1 + 1))
-                    s_kennung_2 = s_punkt_1 & s_kennung_1 & ".00" & " " & vBuf_Int_8
-                    s_kennung_save_2 = s_punkt_1 & s_kennung_1 & ".00" & vZeichen & vBuf_Int_8
+                    s_kennung_2 = s_punkt_1 & s_kennung_1 & ".00" & " " & vBuf_8
+                    s_kennung_save_2 = s_punkt_1 & s_kennung_1 & ".00" & vZeichen & vBuf_8
                 Case 2
                     s_kennung_1 = Trim(Str(w_1 + 1))
-                    s_kennung_2 = s_punkt_1 & s_kennung_1 & ".00" & " " & vBuf_Int_8
-                    s_kennung_save_2 = s_punkt_1 & s_kennung_1 & ".00" & vZeichen & vBuf_Int_8
+                    s_kennung_2 = s_punkt_1 & s_kennung_1 & ".00" & " " & vBuf_8
+                    s_kennung_save_2 = s_punkt_1 & s_kennung_1 & ".00" & vZeichen & vBuf_8
 
             End Select
 
@@ -487,7 +487,7 @@ Err_Help_2_Del_Item:
                     s_punkt_2 = Mid(Trv_Help_2.Nodes.Item(w_1).Nodes.Item(w_2).Text, 1, 1) & "."
                     vBuf_Int_9 = Len(Trv_Help_2.Nodes.Item(w_1).Nodes.Item(w_2).Text)
 
-                    vBuf_Int_8 = Mid(Trv_Help_2.Nodes.Item(w_1).Nodes.Item(w_2).Text, 9, vBuf_Int_9 - 8)
+                    vBuf_8 = Mid(Trv_Help_2.Nodes.Item(w_1).Nodes.Item(w_2).Text, 9, vBuf_Int_9 - 8)
 
                     s_kennung_2 = w_2 + 1
 
@@ -497,12 +497,12 @@ Err_Help_2_Del_Item:
                             ' Children take the parent's new number from s_kennung_1 and their own
                             ' position as the last part. For example, the second child of the
                             ' third node becomes "R.03.02 ...".
-                            s_kennung_2 = s_punkt_2 & s_kennung_1 & "." & kennung & " " & vBuf_Int_8
-                            s_kennung_save_2 = s_punkt_2 & s_kennung_1 & "." & kennung & vZeichen & vBuf_Int_8
+                            s_kennung_2 = s_punkt_2 & s_kennung_1 & "." & kennung & " " & vBuf_8
+                            s_kennung_save_2 = s_punkt_2 & s_kennung_1 & "." & kennung & vZeichen & vBuf_8
                         Case 2
                             kennung = Trim(Str(w_2 + 1))
-                            s_kennung_2 = s_punkt_2 & s_kennung_1 & "." & kennung & " " & vBuf_Int_8
-                            s_kennung_save_2 = s_punkt_2 & s_kennung_1 & "." & kennung & vZeichen & vBuf_Int_8
+                            s_kennung_2 = s_punkt_2 & s_kennung_1 & "." & kennung & " " & vBuf_8
+                            s_kennung_save_2 = s_punkt_2 & s_kennung_1 & "." & kennung & vZeichen & vBuf_8
 
                     End Select
 
