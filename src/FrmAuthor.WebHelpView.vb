@@ -32,7 +32,6 @@ Partial Public Class FrmAuthor
         On Error GoTo ERROR_Renamed
 
         Dim mFileName As String
-        Dim lTmp As Integer
 
         mFileName = InstallPfadWebHelp & "\index.html"
 
@@ -75,7 +74,6 @@ ERROR_Renamed:
 
         Dim RefStrRead As FileStream
         Dim RefTextRead As StreamReader
-        Dim RefText As String
         Dim SideText As String
 
         '-------------------------------------------------------
@@ -155,13 +153,10 @@ ERROR_Renamed:
         Dim SideText As String
         Dim Tem As String
 
-        Dim FileDlg As Windows.Forms.OpenFileDialog
-
         '   ------------------------------------------------
 
         Dim RefStrRead As FileStream
         Dim RefTextRead As StreamReader
-        Dim RefText As String
 
         '-------------------------------------------------------
 
