@@ -79,7 +79,7 @@ ERROR_Renamed:
         '-------------------------------------------------------
 
         'Öffne die Ref-Datei
-        RefStrRead = New FileStream(ProjectInhaltStructur, CType(3, System.IO.FileMode), CType(1, System.IO.FileAccess))
+        RefStrRead = New FileStream(ProjectInhaltStructur, FileMode.Open, FileAccess.Read)
         RefTextRead = New StreamReader(RefStrRead, System.Text.Encoding.Default)
         RefTextRead.BaseStream.Seek(0, SeekOrigin.Begin)
 
@@ -161,7 +161,7 @@ ERROR_Renamed:
         '-------------------------------------------------------
 
         'Öffne die Ref-Datei
-        RefStrRead = New FileStream(ProjectInhaltStructur, CType(3, System.IO.FileMode), CType(1, System.IO.FileAccess))
+        RefStrRead = New FileStream(ProjectInhaltStructur, FileMode.Open, FileAccess.Read)
         RefTextRead = New StreamReader(RefStrRead, System.Text.Encoding.Default)
         RefTextRead.BaseStream.Seek(0, SeekOrigin.Begin)
 
