@@ -86,7 +86,7 @@ ERROR_Renamed:
         'Solange nicht das Ende der Datei erreicht ist
         While RefTextRead.Peek > -1
             'nächste Zeile aus Datei lesen
-            iSep = RefTextRead.ReadLine().ToString
+            iSep = RefTextRead.ReadLine()
             'Länge der Zeile merken
             lTmp = Len(iSep)
             If lTmp > 0 Then
@@ -110,7 +110,7 @@ ERROR_Renamed:
 
                 ' Page number 0 produces no entry.
                 If Val(mNumb) > 0 Then
-                    mFileName = CStr(mNumb) & ".html"
+                    mFileName = mNumb & ".html"
                     Cb_CrWeb_Start_Page.Items.Add(mFileName & "|" & SideText)
                 End If
 
@@ -168,7 +168,7 @@ ERROR_Renamed:
         'Solange nicht das Ende der Datei erreicht ist
         While RefTextRead.Peek > -1
             'nächste Zeile aus Datei lesen
-            MySepin = RefTextRead.ReadLine().ToString
+            MySepin = RefTextRead.ReadLine()
             'Länge der Zeile merken
             LRTmp = Len(MySepin)
             If LRTmp > 0 Then
@@ -187,7 +187,7 @@ ERROR_Renamed:
                 mNumb = CStr(idx)
 
                 If Val(mNumb) > 0 Then
-                    SideFileName = CStr(mNumb) & ".html"
+                    SideFileName = mNumb & ".html"
                     ' The file name is appended directly, so ProjectPfadSide must already end with
                     ' a path separator.
                     Tem = ProjectPfadSide & SideFileName
