@@ -67,9 +67,9 @@ ERROR_Renamed:
 
         CopySideToCombo = False
         Cb_CrWeb_Start_Page.Items.Clear()
-        Dim lTmp As Integer
+        Dim LineLen As Integer
 
-        Dim iSep As String
+        Dim RefLine As String
         Dim mFileName As String
 
         Dim RefStrRead As FileStream
@@ -86,16 +86,16 @@ ERROR_Renamed:
         'Solange nicht das Ende der Datei erreicht ist
         While RefTextRead.Peek > -1
             'nächste Zeile aus Datei lesen
-            iSep = RefTextRead.ReadLine()
+            RefLine = RefTextRead.ReadLine()
             'Länge der Zeile merken
-            lTmp = Len(iSep)
-            If lTmp > 0 Then
+            LineLen = Len(RefLine)
+            If LineLen > 0 Then
 
                 Dim mNumb As String
                 ' Fixed columns: 7 to 9 hold the page number, 10 is skipped, and 11 to the end
                 ' hold the text. For example, "xxxxxx012 Intro" gives "012" and "Intro".
-                mNumb = Mid(iSep, 7, 3) ' Seite Nummer
-                SideText = Mid(iSep, 11) ' Seite Text
+                mNumb = Mid(RefLine, 7, 3) ' Seite Nummer
+                SideText = Mid(RefLine, 11) ' Seite Text
 
                 '----------------------- ist Eingabe eine Zahl ----------------------------------------
 
@@ -146,12 +146,12 @@ ERROR_Renamed:
         On Error GoTo ERROR_Renamed
 
         SideCheck = False
-        Dim LRTmp As Integer
+        Dim LineLen As Integer
 
-        Dim MySepin As String
+        Dim RefLine As String
         Dim SideFileName As String
         Dim SideText As String
-        Dim Tem As String
+        Dim SidePath As String
 
         '   ------------------------------------------------
 
@@ -168,14 +168,14 @@ ERROR_Renamed:
         'Solange nicht das Ende der Datei erreicht ist
         While RefTextRead.Peek > -1
             'nächste Zeile aus Datei lesen
-            MySepin = RefTextRead.ReadLine()
+            RefLine = RefTextRead.ReadLine()
             'Länge der Zeile merken
-            LRTmp = Len(MySepin)
-            If LRTmp > 0 Then
+            LineLen = Len(RefLine)
+            If LineLen > 0 Then
 
                 Dim mNumb As String
-                mNumb = Mid(MySepin, 7, 3) ' Seite Nummer
-                SideText = Mid(MySepin, 11) ' Seite Text
+                mNumb = Mid(RefLine, 7, 3) ' Seite Nummer
+                SideText = Mid(RefLine, 11) ' Seite Text
 
                 '----------------------- ist Eingabe eine Zahl ----------------------------------------
 
@@ -190,8 +190,8 @@ ERROR_Renamed:
                     SideFileName = mNumb & ".html"
                     ' The file name is appended directly, so ProjectPfadSide must already end with
                     ' a path separator.
-                    Tem = ProjectPfadSide & SideFileName
-                    If Not System.IO.File.Exists(Tem) Then
+                    SidePath = ProjectPfadSide & SideFileName
+                    If Not System.IO.File.Exists(SidePath) Then
                         XpMsgInfo(ResString("9810", Select_Language) & " " & SideFileName & " " & ResString("9811", Select_Language), ResString("9812", Select_Language))
                         SideCheck = False
                         ' Closed here because the early exit bypasses the Close after the loop.
