@@ -42,21 +42,19 @@ Partial Public Class FrmAuthor
             Call Btn_CrWeb_Abort.Focus()
             Return
         End If
-        Dim ObjName, Myperiod, Mynext, Relative_Pfad As String
+        Dim ObjName, Relative_Pfad As String
         ' The Case match uses the text as it stands, while the check above trims it. Surrounding
         ' spaces therefore pass the check but select no skin.
         Dim MySkin As String = Cb_CrWeb_Skins.Text
-        Dim AbsolutPfad, Datei As String
         Dim NewSkinFolder As String
         Dim myTitle, MyLogo_URL As String
         Dim MyDefaultLogo As String
         Dim MyLogo, MyLogoPath, MyHandIcon, MyHandIconPath As String
-        Dim MyFavikon, MyFavikonPath, MyStartPageIcon, MyStartPageIconPath As String
-        Dim MyPageIcon, MyPageIconPath, MySkinFolder, MyBackground As String
+        Dim MySkinFolder, MyBackground As String
         Dim MyBorder, MyMarginColor, MyHighlight As String
-        Dim MyClosedIcon, MyClosedIconPath, MyCLosedIconTitel As String
-        Dim MyOpenIcon, MyOpenIconPath, MyOpenIconTitel As String
-        Dim MyStartPage, MyStartPageTarget As String, MyLogoFont, MyTocClass As String, MyToc_Font_Folder_Size As String
+        Dim MyClosedIconPath, MyClosedIconTitel As String
+        Dim MyOpenIconPath, MyOpenIconTitel As String
+        Dim MyStartPage As String, MyTocClass As String, MyToc_Font_Folder_Size As String
         Dim MyToc_Font_Page_Size, MyToc_Font_Folder_Common, MyToc_Font_Page_Common, MyUseBorder As String
         Dim MyToc_Font_Folder_Size2, MyToc_Font_Page_Size2 As String
         ' The skin text must equal one of the thirteen names below. Any other text fills in no
