@@ -191,9 +191,9 @@ Partial Public Class FrmAuthor
                 ' The background colour is passed as a comma-separated "R, G, B" string. Border,
                 ' highlight and margin colours are passed as "#" hex strings.
                 MyBackground = "55, 136, 221"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     ' The start page is the part of the combo entry before the first "|". With "|"
                     ' at position 1 the start page is empty.
@@ -322,11 +322,11 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "leftmenu.js"
                 MyBackground = "243, 243, 243"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
                 ' The start page is again the part before the first "|", and it is empty when
                 ' there is none.
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -451,10 +451,10 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "leftmenu.js"
                 MyBackground = "243, 243, 243"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
                 ' The start page is the part of the entry before the first "|".
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -579,9 +579,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "leftmenu.js"
                 MyBackground = "243, 243, 243"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -709,9 +709,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "leftmenu.js"
                 MyBackground = "52, 52, 52"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -840,9 +840,9 @@ Partial Public Class FrmAuthor
                 ' This light blue background is the only colour value the tree skins set. The
                 ' other three colours are passed empty below.
                 MyBackground = "153, 204, 255"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -969,10 +969,10 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "dtree.js"
                 MyBackground = "243, 243, 243"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
                 ' The start page is the part of the entry before the first "|".
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -1097,9 +1097,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "dtree.js"
                 MyBackground = "243, 243, 243"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -1224,9 +1224,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "dtree.js"
                 MyBackground = "219, 189, 228"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -1351,9 +1351,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "dtree.js"
                 MyBackground = "243, 243, 243"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -1478,9 +1478,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "dtree.js"
                 MyBackground = "243, 243, 243"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -1605,9 +1605,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "dtree.js"
                 MyBackground = "150, 166, 191"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -1734,9 +1734,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "dtree.js"
                 MyBackground = "228, 228, 228"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
