@@ -261,7 +261,7 @@ Partial Public Class FrmAuthor
 			' the order of the combo list ("XP Blue" is skin_1, "Tree Titan" is skin_13). Each
 			' case loads the same four files: Help.gif, bookclosed.gif, bookopen.gif and
 			' quickhelp.gif.
-			Case Is = "XP Blue"
+			Case "XP Blue"
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_1\Help.gif"
 				' If a skin folder lacks one of the files, only that picture is skipped and it
@@ -291,7 +291,7 @@ Partial Public Class FrmAuthor
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
-			Case Is = "Green"
+			Case "Green"
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_2\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
@@ -317,7 +317,7 @@ Partial Public Class FrmAuthor
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
-			Case Is = "Gray Blue"
+			Case "Gray Blue"
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_3\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
@@ -343,7 +343,7 @@ Partial Public Class FrmAuthor
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
-			Case Is = "Silver"
+			Case "Silver"
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_4\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
@@ -369,7 +369,7 @@ Partial Public Class FrmAuthor
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
-			Case Is = "Black Gray"
+			Case "Black Gray"
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_5\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
@@ -395,7 +395,7 @@ Partial Public Class FrmAuthor
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
-			Case Is = "Tree White Blue"
+			Case "Tree White Blue"
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_6\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
@@ -421,7 +421,7 @@ Partial Public Class FrmAuthor
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
-			Case Is = "Tree Yellow Blue"
+			Case "Tree Yellow Blue"
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_7\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
@@ -447,7 +447,7 @@ Partial Public Class FrmAuthor
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
-			Case Is = "Tree Green"
+			Case "Tree Green"
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_8\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
@@ -473,7 +473,7 @@ Partial Public Class FrmAuthor
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
-			Case Is = "Tree Black Gray"
+			Case "Tree Black Gray"
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_9\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
@@ -499,7 +499,7 @@ Partial Public Class FrmAuthor
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
-			Case Is = "Tree Gray Blue"
+			Case "Tree Gray Blue"
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_10\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
@@ -525,7 +525,7 @@ Partial Public Class FrmAuthor
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
-			Case Is = "Tree Silver"
+			Case "Tree Silver"
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_11\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
@@ -551,7 +551,7 @@ Partial Public Class FrmAuthor
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
-			Case Is = "Tree Steel Blue"
+			Case "Tree Steel Blue"
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_12\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
@@ -577,7 +577,7 @@ Partial Public Class FrmAuthor
 					Pic_CrWeb_Logo.SizeMode = PictureBoxSizeMode.StretchImage
 				End If
 
-			Case Is = "Tree Titan"
+			Case "Tree Titan"
 
 				skin_Path = ProjectWebDesignVorlagenPfad & "skin_13\Help.gif"
 				If System.IO.File.Exists(skin_Path) Then
