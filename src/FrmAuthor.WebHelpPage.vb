@@ -247,9 +247,9 @@ Partial Public Class FrmAuthor
 
 	Private Sub CreateWebHelp_DataShow()
 		' Any error in this method, such as a gif that exists but cannot be read, jumps straight
-		' to L0 and is swallowed. The pictures not reached yet keep the images they already had,
-		' so the preview can show a mix of two skins.
-		On Error GoTo L0
+		' to DataShowEnd and is swallowed. The pictures not reached yet keep the images they
+		' already had, so the preview can show a mix of two skins.
+		On Error GoTo DataShowEnd
 
 		Dim skin_Path As String
 
@@ -607,7 +607,7 @@ Partial Public Class FrmAuthor
 
 
 ' Target of On Error GoTo; both a normal run and an error end here with nothing more done.
-L0:
+DataShowEnd:
 	End Sub
 
 	''' <summary>
