@@ -13,9 +13,6 @@ Partial Public Class FrmAuthor
         Dim sTagInhalt As String
         Dim sTVkennung As String
         Dim Trv_Help_Node As System.Windows.Forms.TreeNode
-        Dim hTextFile As Timer
-        Dim TextLine As String
-        Dim Help_2_sKurzBeschr As String
         Dim Help_2_sCrLf As Char
         Dim Help_2_sIcon As String
         Dim Help_2_sHref As String
@@ -23,7 +20,6 @@ Partial Public Class FrmAuthor
         Dim Help_2_sPic As String
         Dim Help_2_sBorder As String
         Dim Help_2_nColon As Integer
-        Dim sLineCount As Integer
         Dim sCheck As Boolean
         Dim sCaptionText As String
         sCheck = False
@@ -35,13 +31,10 @@ Partial Public Class FrmAuthor
         ' The tree is re-enabled before validation, so it stays usable even when this save is
         ' rejected.
         Trv_Help_2.Enabled = True
-        sLineCount = Trv_Help_2.GetNodeCount(True)
 
         ' Chr(149) separates fields in the Tag, while the displayed text uses " | ". Both strings
         ' must list the fields in the same order.
         Help_2_sCrLf = Chr(149)
-        Help_2_sKurzBeschr = Chr(124)                   '|
-        TextLine = Chr(149)                             'CR/LF binary code for Tag member of the TreeNode
 
         Select Case cHelpModus
             Case 1      'Mode Table
@@ -71,7 +64,7 @@ Partial Public Class FrmAuthor
                     Tx_Help_2_Text.Focus()
                     Exit Function
                 End If
-                Help_2_sIcon = Cb_Help_2_Icon_Select.Text.ToString()
+                Help_2_sIcon = Cb_Help_2_Icon_Select.Text
                 ' "None Icon" and an empty link are stored as "0". This keeps the link entry at
                 ' four fields either way.
                 If Help_2_sIcon = "None Icon" Then Help_2_sIcon = "0"
@@ -110,7 +103,7 @@ Partial Public Class FrmAuthor
                     Tx_Help_2_Text.Focus()
                     Exit Function
                 End If
-                Help_2_sIcon = Cb_Help_2_Icon_Select.Text.ToString()
+                Help_2_sIcon = Cb_Help_2_Icon_Select.Text
                 If Help_2_sIcon = "None Icon" Then Help_2_sIcon = "0"
                 If Trim$(Tx_Help_2_Link.Text) <> "" Then
                     Help_2_sHref = Trim$(Tx_Help_2_Link.Text)
@@ -298,7 +291,7 @@ Partial Public Class FrmAuthor
         Trv_Help_Node = Trv_Help_2.SelectedNode
 
         'Read Treenode-Kennung and save Tagged text
-        sTVkennung = Mid(Trv_Help_Node.Text.ToString, 1, 7)
+        sTVkennung = Mid(Trv_Help_Node.Text, 1, 7)
         ' The first seven characters of the current node text are kept as the entry identifier and
         ' prefixed to both the new text and the Tag. A shorter text is kept whole. For example,
         ' "1234567 old" saved in table mode with titles "A" and "B" becomes the text "1234567 A |
@@ -333,7 +326,6 @@ Help_2_EditSave_Err:
         Dim sNodeCount As Integer
         Dim nSubNodeCount As Integer
         Dim sExportLine As String
-        Dim sChrCrLf As Char = Chr(149)
 
         On Error GoTo CreateTblFile_err
 

@@ -28,7 +28,7 @@ Partial Public Class FrmAuthor
         XpBox2_Help_2.SuspendLayout()
         ' This runs before any placement, so the Location and Visible settings after it are what
         ' the mode ends with.
-        AllControllsVisible()
+        HideAllControls()
 
         ' Labels sit at x 10 and their fields at x 230, two pixels higher so the text lines up.
         ' Rows are about 25 pixels apart.
@@ -62,7 +62,7 @@ Partial Public Class FrmAuthor
     Private Sub Help_2_Modus_2()
 
         XpBox2_Help_2.SuspendLayout()
-        AllControllsVisible()
+        HideAllControls()
 
         Lbl_Help_2_Table_Select.Location = New System.Drawing.Point(10, 82)
         Cb_Help_2_Table_Select.Location = New System.Drawing.Point(230, 80)
@@ -105,7 +105,7 @@ Partial Public Class FrmAuthor
     Private Sub Help_2_Modus_3()
 
         XpBox2_Help_2.SuspendLayout()
-        AllControllsVisible()
+        HideAllControls()
 
         Lbl_Help_2_Text_Titel.Location = New System.Drawing.Point(10, 82)
         Tx_Help_2_Text_Titel.Location = New System.Drawing.Point(230, 80)
@@ -140,7 +140,7 @@ Partial Public Class FrmAuthor
     Private Sub Help_2_Modus_4()
 
         XpBox2_Help_2.SuspendLayout()
-        AllControllsVisible()
+        HideAllControls()
 
         Lbl_Help_2_Icon_Select.Location = New System.Drawing.Point(10, 82)
         Lbl_Help_2_Icon_Select.Visible = True
@@ -227,7 +227,7 @@ Partial Public Class FrmAuthor
 #Region "Help_2_Modus_6"
     Private Sub Help_2_Modus_6()
         XpBox2_Help_2.SuspendLayout()
-        AllControllsVisible()
+        HideAllControls()
 
         Lbl_Help_2_Table_Select.Location = New System.Drawing.Point(10, 82)
         Lbl_Help_2_Table_Select.Visible = True
@@ -318,9 +318,8 @@ Partial Public Class FrmAuthor
         Dim files() As String
         Dim positionLen As Integer
         Dim positionStr As Integer
-        Dim stripSlash As String = Path.DirectorySeparatorChar
+        Dim pathSeparator As String = Path.DirectorySeparatorChar
         Dim laenge As Integer
-        Dim laengeGenommen As Integer
         Dim wertIndex As Integer
         Dim stringName As String
         Dim gifpic As Image
@@ -328,7 +327,6 @@ Partial Public Class FrmAuthor
         ' whatever an earlier load put there; a combo never filled gets "None Icon" alone.
         If System.IO.Directory.Exists(ProjectHtmlGif) Then
             laenge = 0
-            laengeGenommen = 0
             wertIndex = 0
             stringName = ""
             positionLen = 0      'Position of the gif in the name
@@ -342,9 +340,9 @@ Partial Public Class FrmAuthor
             'For Each in all gif
             Try
                 For Each fileName In files
-                    stringName = fileName.ToString
+                    stringName = fileName
                     laenge = Len(stringName)
-                    positionStr = InStrRev(stringName, stripSlash)
+                    positionStr = InStrRev(stringName, pathSeparator)
                     If positionStr > 0 Then
                         ' This is the number of characters after the last path separator. For
                         ' "C:\g\a.gif" the length is 10 and the backslash is at 5, giving 5
@@ -478,7 +476,7 @@ Partial Public Class FrmAuthor
     Private Sub Help_2_Modus_10()
 
         XpBox2_Help_2.SuspendLayout()
-        AllControllsVisible()
+        HideAllControls()
 
         Lbl_Help_2_Border.Location = New System.Drawing.Point(10, 80)
         Lbl_Help_2_Border.Visible = True
@@ -551,7 +549,7 @@ Partial Public Class FrmAuthor
     Private Sub Help_2_Modus_11()
 
         XpBox2_Help_2.SuspendLayout()
-        AllControllsVisible()
+        HideAllControls()
 
         Lbl_Help_2_Row_Titel.Location = New System.Drawing.Point(10, 82)
         Lbl_Help_2_Row_Titel.Visible = True

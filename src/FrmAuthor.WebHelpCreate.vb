@@ -42,21 +42,19 @@ Partial Public Class FrmAuthor
             Call Btn_CrWeb_Abort.Focus()
             Return
         End If
-        Dim ObjName, Myperiod, Mynext, Relative_Pfad As String
+        Dim ObjName, Relative_Pfad As String
         ' The Case match uses the text as it stands, while the check above trims it. Surrounding
         ' spaces therefore pass the check but select no skin.
         Dim MySkin As String = Cb_CrWeb_Skins.Text
-        Dim AbsolutPfad, Datei As String
         Dim NewSkinFolder As String
         Dim myTitle, MyLogo_URL As String
         Dim MyDefaultLogo As String
         Dim MyLogo, MyLogoPath, MyHandIcon, MyHandIconPath As String
-        Dim MyFavikon, MyFavikonPath, MyStartPageIcon, MyStartPageIconPath As String
-        Dim MyPageIcon, MyPageIconPath, MySkinFolder, MyBackground As String
+        Dim MySkinFolder, MyBackground As String
         Dim MyBorder, MyMarginColor, MyHighlight As String
-        Dim MyClosedIcon, MyClosedIconPath, MyCLosedIconTitel As String
-        Dim MyOpenIcon, MyOpenIconPath, MyOpenIconTitel As String
-        Dim MyStartPage, MyStartPageTarget As String, MyLogoFont, MyTocClass As String, MyToc_Font_Folder_Size As String
+        Dim MyClosedIconPath, MyClosedIconTitel As String
+        Dim MyOpenIconPath, MyOpenIconTitel As String
+        Dim MyStartPage As String, MyTocClass As String, MyToc_Font_Folder_Size As String
         Dim MyToc_Font_Page_Size, MyToc_Font_Folder_Common, MyToc_Font_Page_Common, MyUseBorder As String
         Dim MyToc_Font_Folder_Size2, MyToc_Font_Page_Size2 As String
         ' The skin text must equal one of the thirteen names below. Any other text fills in no
@@ -193,9 +191,9 @@ Partial Public Class FrmAuthor
                 ' The background colour is passed as a comma-separated "R, G, B" string. Border,
                 ' highlight and margin colours are passed as "#" hex strings.
                 MyBackground = "55, 136, 221"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     ' The start page is the part of the combo entry before the first "|". With "|"
                     ' at position 1 the start page is empty.
@@ -324,11 +322,11 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "leftmenu.js"
                 MyBackground = "243, 243, 243"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
                 ' The start page is again the part before the first "|", and it is empty when
                 ' there is none.
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -453,10 +451,10 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "leftmenu.js"
                 MyBackground = "243, 243, 243"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
                 ' The start page is the part of the entry before the first "|".
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -581,9 +579,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "leftmenu.js"
                 MyBackground = "243, 243, 243"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -711,9 +709,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "leftmenu.js"
                 MyBackground = "52, 52, 52"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -842,9 +840,9 @@ Partial Public Class FrmAuthor
                 ' This light blue background is the only colour value the tree skins set. The
                 ' other three colours are passed empty below.
                 MyBackground = "153, 204, 255"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -971,10 +969,10 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "dtree.js"
                 MyBackground = "243, 243, 243"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
                 ' The start page is the part of the entry before the first "|".
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -1099,9 +1097,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "dtree.js"
                 MyBackground = "243, 243, 243"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -1226,9 +1224,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "dtree.js"
                 MyBackground = "219, 189, 228"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -1353,9 +1351,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "dtree.js"
                 MyBackground = "243, 243, 243"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -1480,9 +1478,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "dtree.js"
                 MyBackground = "243, 243, 243"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -1607,9 +1605,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "dtree.js"
                 MyBackground = "150, 166, 191"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else
@@ -1736,9 +1734,9 @@ Partial Public Class FrmAuthor
                 ' Leftmenu anlegn
                 MyTocClass = "dtree.js"
                 MyBackground = "228, 228, 228"
-                Myfile = Cb_CrWeb_Start_Page.Text
+                myFile = Cb_CrWeb_Start_Page.Text
                 ConIndex = 1
-                myPos = InStr(Myfile, "|", CompareMethod.Text)
+                myPos = InStr(myFile, "|", CompareMethod.Text)
                 If myPos > 0 Then
                     MyStartPage = Mid$(myFile, 1, myPos - 1)
                 Else

@@ -32,7 +32,6 @@ Partial Public Class FrmAuthor
         On Error GoTo ERROR_Renamed
 
         Dim mFileName As String
-        Dim lTmp As Integer
 
         mFileName = InstallPfadWebHelp & "\index.html"
 
@@ -68,36 +67,35 @@ ERROR_Renamed:
 
         CopySideToCombo = False
         Cb_CrWeb_Start_Page.Items.Clear()
-        Dim lTmp As Integer
+        Dim LineLen As Integer
 
-        Dim iSep As String
+        Dim RefLine As String
         Dim mFileName As String
 
         Dim RefStrRead As FileStream
         Dim RefTextRead As StreamReader
-        Dim RefText As String
         Dim SideText As String
 
         '-------------------------------------------------------
 
         'Öffne die Ref-Datei
-        RefStrRead = New FileStream(ProjectInhaltStructur, CType(3, System.IO.FileMode), CType(1, System.IO.FileAccess))
+        RefStrRead = New FileStream(ProjectInhaltStructur, FileMode.Open, FileAccess.Read)
         RefTextRead = New StreamReader(RefStrRead, System.Text.Encoding.Default)
         RefTextRead.BaseStream.Seek(0, SeekOrigin.Begin)
 
         'Solange nicht das Ende der Datei erreicht ist
         While RefTextRead.Peek > -1
             'nächste Zeile aus Datei lesen
-            iSep = RefTextRead.ReadLine().ToString
+            RefLine = RefTextRead.ReadLine()
             'Länge der Zeile merken
-            lTmp = Len(iSep)
-            If lTmp > 0 Then
+            LineLen = Len(RefLine)
+            If LineLen > 0 Then
 
                 Dim mNumb As String
                 ' Fixed columns: 7 to 9 hold the page number, 10 is skipped, and 11 to the end
                 ' hold the text. For example, "xxxxxx012 Intro" gives "012" and "Intro".
-                mNumb = Mid(iSep, 7, 3) ' Seite Nummer
-                SideText = Mid(iSep, 11) ' Seite Text
+                mNumb = Mid(RefLine, 7, 3) ' Seite Nummer
+                SideText = Mid(RefLine, 11) ' Seite Text
 
                 '----------------------- ist Eingabe eine Zahl ----------------------------------------
 
@@ -112,7 +110,7 @@ ERROR_Renamed:
 
                 ' Page number 0 produces no entry.
                 If Val(mNumb) > 0 Then
-                    mFileName = CStr(mNumb) & ".html"
+                    mFileName = mNumb & ".html"
                     Cb_CrWeb_Start_Page.Items.Add(mFileName & "|" & SideText)
                 End If
 
@@ -148,39 +146,36 @@ ERROR_Renamed:
         On Error GoTo ERROR_Renamed
 
         SideCheck = False
-        Dim LRTmp As Integer
+        Dim LineLen As Integer
 
-        Dim MySepin As String
+        Dim RefLine As String
         Dim SideFileName As String
         Dim SideText As String
-        Dim Tem As String
-
-        Dim FileDlg As Windows.Forms.OpenFileDialog
+        Dim SidePath As String
 
         '   ------------------------------------------------
 
         Dim RefStrRead As FileStream
         Dim RefTextRead As StreamReader
-        Dim RefText As String
 
         '-------------------------------------------------------
 
         'Öffne die Ref-Datei
-        RefStrRead = New FileStream(ProjectInhaltStructur, CType(3, System.IO.FileMode), CType(1, System.IO.FileAccess))
+        RefStrRead = New FileStream(ProjectInhaltStructur, FileMode.Open, FileAccess.Read)
         RefTextRead = New StreamReader(RefStrRead, System.Text.Encoding.Default)
         RefTextRead.BaseStream.Seek(0, SeekOrigin.Begin)
 
         'Solange nicht das Ende der Datei erreicht ist
         While RefTextRead.Peek > -1
             'nächste Zeile aus Datei lesen
-            MySepin = RefTextRead.ReadLine().ToString
+            RefLine = RefTextRead.ReadLine()
             'Länge der Zeile merken
-            LRTmp = Len(MySepin)
-            If LRTmp > 0 Then
+            LineLen = Len(RefLine)
+            If LineLen > 0 Then
 
                 Dim mNumb As String
-                mNumb = Mid(MySepin, 7, 3) ' Seite Nummer
-                SideText = Mid(MySepin, 11) ' Seite Text
+                mNumb = Mid(RefLine, 7, 3) ' Seite Nummer
+                SideText = Mid(RefLine, 11) ' Seite Text
 
                 '----------------------- ist Eingabe eine Zahl ----------------------------------------
 
@@ -192,11 +187,11 @@ ERROR_Renamed:
                 mNumb = CStr(idx)
 
                 If Val(mNumb) > 0 Then
-                    SideFileName = CStr(mNumb) & ".html"
+                    SideFileName = mNumb & ".html"
                     ' The file name is appended directly, so ProjectPfadSide must already end with
                     ' a path separator.
-                    Tem = ProjectPfadSide & SideFileName
-                    If Not System.IO.File.Exists(Tem) Then
+                    SidePath = ProjectPfadSide & SideFileName
+                    If Not System.IO.File.Exists(SidePath) Then
                         XpMsgInfo(ResString("9810", Select_Language) & " " & SideFileName & " " & ResString("9811", Select_Language), ResString("9812", Select_Language))
                         SideCheck = False
                         ' Closed here because the early exit bypasses the Close after the loop.
