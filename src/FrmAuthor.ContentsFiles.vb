@@ -12,9 +12,6 @@ Partial Public Class FrmAuthor
         Dim vZp2 As String
         Dim i1 As Integer
         Dim i2 As Integer
-        Dim c1 As Text.StringBuilder
-        Dim addkat As String
-        Dim vrec As String
         Dim vzLen As Integer
         Dim vzText1 As String
         Dim vzText2 As String
@@ -35,10 +32,7 @@ Partial Public Class FrmAuthor
         '--- Anzahl der Hauptebenen
 
         Dim VzAntHgMax As Integer
-        Dim VzAntUgMax As Integer
         Dim VzAntUg As Integer
-        Dim j1 As Integer
-        Dim j2 As Integer
 
         VzAntHgMax = TrvVzStructur.GetNodeCount(False)
 
@@ -100,9 +94,6 @@ Err_CreateVzFile:
         Dim vZp2 As String
         Dim i1 As Integer
         Dim i2 As Integer
-        Dim c1 As Text.StringBuilder
-        Dim addkat As String
-        Dim vrec As String
         Dim vzLen As Integer
         Dim vzText1 As String
         Dim vzText2 As String
@@ -120,10 +111,7 @@ Err_CreateVzFile:
         '--- Anzahl der Hauptebenen
 
         Dim VzAntHgMax As Integer
-        Dim VzAntUgMax As Integer
         Dim VzAntUg As Integer
-        Dim j1 As Integer
-        Dim j2 As Integer
 
         ' Same format as CreateVzFile, but taken from TrvInhalt; vZEdit is left unchanged.
         VzAntHgMax = TrvInhalt.GetNodeCount(False)
@@ -182,7 +170,7 @@ Err_SaveVzFile:
         Dim vZNummer As String
         Dim vZNummer1 As String
         Dim vZTitelStart As Integer
-        Dim vZTitelLaenge As String
+        Dim vZTitel As String
         Dim VztitelNo As String
         Dim Vzlength As Integer
         Dim vZIndexStufe1 As Integer
@@ -247,8 +235,8 @@ Err_SaveVzFile:
                     vZTitelStart = vZTitelStart + 1
                     vzLength = InStrRev(vZfCells1, ch149, -1, CompareMethod.Text)
                     vzLength = vzLength - vZTitelStart
-                    vZTitelLaenge = Mid$(vZfCells1, vZTitelStart)
-                    vZEintrag = vZNummer1 & "." & Vztext1 & "." & VztitelNo & " " & vZTitelLaenge
+                    vZTitel = Mid$(vZfCells1, vZTitelStart)
+                    vZEintrag = vZNummer1 & "." & Vztext1 & "." & VztitelNo & " " & vZTitel
                     ' Lines with chapter number 00 are skipped. A sub-chapter line goes under the
                     ' chapter added last, so the file must list each chapter before its
                     ' sub-chapters. Example: "01.02.007" & Chr(149) & "Setup" becomes the child
@@ -323,7 +311,7 @@ Err_VzStructurLoad:
         AntNodesObenV1 = TrvVzStructur.GetNodeCount(True)
         If AntNodesObenV1 > 0 Then
             Dim snode1 As Windows.Forms.TreeNode = TrvVzStructur.SelectedNode
-            Titelstring = snode1.Text.ToString
+            Titelstring = snode1.Text
             vZSelectGroup = Mid$(Titelstring, 1, 9)
             StrLength = Len(Titelstring)
             vZSelectGroupText = Mid$(Titelstring, 11, StrLength - 10)
@@ -603,12 +591,9 @@ Err_NewVzNo:
                 vLeStreamWriter.WriteLine("Pr02" & ch149 & Trim(Tx_Help_1_Seitennummer.Text))
                 vLeStreamWriter.WriteLine("Pr03" & ch149 & Cb_Help_1_Kapitel_Select.Text)
 
-                Dim vLoPr4 As String
-
                 ' The placeholder text "Select" means no category was chosen and is stored as "0".
                 If Trim(Cb_Help_1_Rubrik_Select.Text) = "Select" Then
-                    vLoPr4 = "0"
-                    vLeStreamWriter.WriteLine("Pr04" & ch149 & vLoPr4)
+                    vLeStreamWriter.WriteLine("Pr04" & ch149 & "0")
                 Else
                     vLeStreamWriter.WriteLine("Pr04" & ch149 & Cb_Help_1_Rubrik_Select.Text)
                 End If
@@ -629,11 +614,8 @@ Err_NewVzNo:
                 vLeStreamWriter.WriteLine("Pr02" & ch149 & Trim(Tx_Help_2_Seitennummer.Text))
                 vLeStreamWriter.WriteLine("Pr03" & ch149 & Cb_Help_2_Kapitel_Select.Text)
 
-                Dim vLoPr4 As String
-
                 If Trim(Cb_Help_2_Rubrik_Select.Text) = "Select" Then
-                    vLoPr4 = "0"
-                    vLeStreamWriter.WriteLine("Pr04" & ch149 & vLoPr4)
+                    vLeStreamWriter.WriteLine("Pr04" & ch149 & "0")
                 Else
                     vLeStreamWriter.WriteLine("Pr04" & ch149 & Cb_Help_2_Rubrik_Select.Text)
                 End If
@@ -661,7 +643,6 @@ ErrSave:
         On Error GoTo Err_LyoutNummerFromFile
 
         Dim vInputLine As String
-        Dim fRec As String
         Dim vrec1 As String
         Dim vrecLen As Integer
 
@@ -724,7 +705,7 @@ Err_LyoutNummerFromFile:
 
         Dim snode1 As Windows.Forms.TreeNode = TrvInhalt.SelectedNode
 
-        Titelstring1 = snode1.Text.ToString()
+        Titelstring1 = snode1.Text
 
         sTag = CStr(snode1.Tag)
 
