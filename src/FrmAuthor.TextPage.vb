@@ -174,7 +174,6 @@ Layout_Fehler:
         On Error GoTo Layout_Fehler
 
         Dim cDatei As String
-        Dim resources As ResourceManager = New ResourceManager(GetType(FrmAuthor))
 
         Select Case sLayout
 
@@ -332,7 +331,7 @@ SIDECONTEXTERR:
 
         On Error GoTo DELETEDSITE
 
-        Dim Gevent As TreeNode
+        Dim objTreeNode As TreeNode
         Dim cName As String
         Dim cTagName As String
         Dim cRestString As String
@@ -350,9 +349,9 @@ SIDECONTEXTERR:
 
 
             ' With no node selected the next line raises an error and the handler exits silently.
-            Gevent = TrvInhalt.SelectedNode
-            cName = CType(Gevent.Text, String)
-            cTagName = CType(Gevent.Tag, String)
+            objTreeNode = TrvInhalt.SelectedNode
+            cName = objTreeNode.Text
+            cTagName = CType(objTreeNode.Tag, String)
 
             'Tag wird abgefragt ob ein Screen Link hinterlegt ist
             If cTagName <> "" Then
@@ -377,9 +376,9 @@ SIDECONTEXTERR:
 
                     ' Text and tag are changed before SaveVzFile, so the saved tree already holds
                     ' the unlinked node.
-                    Gevent.Text = cRestString
+                    objTreeNode.Text = cRestString
 
-                    Gevent.Tag = ""
+                    objTreeNode.Tag = ""
 
                     SaveVzFile()
 
@@ -410,7 +409,7 @@ DELETEDSITE:
 
         On Error GoTo DELETEDSITE
 
-        Dim gEvent As TreeNode
+        Dim objTreeNode As TreeNode
         Dim cName As String
         Dim cTagName As String
         Dim cRestString As String
@@ -421,9 +420,9 @@ DELETEDSITE:
 
 
         cIndex = "000"
-        gEvent = TrvInhalt.SelectedNode
-        cName = CType(gEvent.Text, String)
-        cTagName = CType(gEvent.Tag, String)
+        objTreeNode = TrvInhalt.SelectedNode
+        cName = objTreeNode.Text
+        cTagName = CType(objTreeNode.Tag, String)
 
         'Tag wird abgefragt ob ein Screen Link hinterlegt ist
         If cTagName <> "" Then
@@ -438,9 +437,9 @@ DELETEDSITE:
 
             cRestString = cIndex & "000" & " " & LTrim(cCutName)
 
-            gEvent.Text = cRestString
+            objTreeNode.Text = cRestString
 
-            gEvent.Tag = ""
+            objTreeNode.Tag = ""
 
             SaveVzFile()
 
@@ -989,11 +988,7 @@ Kein_Project:
 
     Private Sub Pic_Help_1_ScreenShot_Pic_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_Help_1_ScreenShot_Pic.MouseDown
 
-        Dim StrButton As String
-
-        StrButton = e.Button.ToString
-
-        Select Case StrButton
+        Select Case e.Button.ToString
 
             Case "Right"
                 ' A right-click records this picture box as Pic_Focus. The context menu handlers
