@@ -43,7 +43,7 @@ Partial Public Class FrmAuthor
         objTreeNode = TrvProject.SelectedNode
         ' With no node selected this raises an error, and the handler leaves the method
         ' without a message.
-        strNodeText = objTreeNode.Text.ToString
+        strNodeText = objTreeNode.Text
 
         ' Root-Node soll uebergangen werden
         If Not Trim(strNodeText) = "Project" Then
@@ -244,7 +244,7 @@ Exit_SaveProjectMappe:
         If (File.Exists(ProjectInhaltStructur)) Then
             Dim objStreamReader As StreamReader
             Dim Vz1, Vz2, Vz3, Vz1Vz2Vz3 As String
-            Dim Vz345x, Vz6789, VzSiteNo As String
+            Dim Vz012Text, Vz345Text, VzSiteNo As String
             Dim Vz012, Vz345, VzRect, VzLenRect, VzLen As Integer
             Dim VzKennung As Integer
             Dim ProjKennung As Integer
@@ -274,9 +274,9 @@ Exit_SaveProjectMappe:
                     ' 1-2 or 4-5 are not numeric, CInt raises an error, the load ends at that
                     ' line and nodes added so far stay in the tree without being expanded.
                     Vz012 = CInt(Mid(Vz1Vz2Vz3, 1, 2))
-                    Vz345x = Mid(Vz1Vz2Vz3, 1, 2)
+                    Vz012Text = Mid(Vz1Vz2Vz3, 1, 2)
                     Vz345 = CInt(Mid(Vz1Vz2Vz3, 4, 2))
-                    Vz6789 = Mid(Vz1Vz2Vz3, 4, 2)
+                    Vz345Text = Mid(Vz1Vz2Vz3, 4, 2)
                     VzSiteNo = Mid(Vz1Vz2Vz3, 7, 3)
                     VzLenRect = Len(Trim(VzSiteNo))
 
@@ -315,14 +315,14 @@ Exit_SaveProjectMappe:
 
                     ' For main 03, subchapter 01, page "12 " and title "Setup" the node text
                     ' is "03.01.012 Setup", and its Tag is "012".
-                    Vz1 = Vz345x & "." & Vz6789 & "." & Vz3 & " " & LTrim(Vz2)
+                    Vz1 = Vz012Text & "." & Vz345Text & "." & Vz3 & " " & LTrim(Vz2)
 
                     ' Hauptgroup Vz.----
                     If Vz012 > 0 Then
                         Select Case VzKennung
                             Case 1
                                 ProjKennung = .Nodes.Add(New TreeNode(Vz1))
-                                .Nodes(ProjKennung).Tag = CStr(Vz3)
+                                .Nodes(ProjKennung).Tag = Vz3
                                 Continue While
                             Case 2 : Exit Select
                             Case Else : Continue While
@@ -333,7 +333,7 @@ Exit_SaveProjectMappe:
                         ' subchapter before any main chapter raises an error and ends the
                         ' load.
                         ProjVz1 = .Nodes(ProjKennung).Nodes.Add(New TreeNode(Vz1))
-                        .Nodes(ProjKennung).Nodes(ProjVz1).Tag = CStr(Vz3)
+                        .Nodes(ProjKennung).Nodes(ProjVz1).Tag = Vz3
                     End If
 
                 End While
@@ -927,7 +927,7 @@ Exit_SeekUGroup:
             Exit Sub
         End If
 
-        Dim StringItem As String = TxtGroupText.Text.ToString
+        Dim StringItem As String = TxtGroupText.Text
         Dim StringVz As String
 
         ' Ausgaben in Treeview darstellen,
@@ -1020,7 +1020,7 @@ Exit_AddVzHgroup:
             StringVz1 = CStr(NewIndex)
         End If
 
-        StringVz2 = TxtGroupText.Text.ToString
+        StringVz2 = TxtGroupText.Text
 
         ' Ausgaben in Treeview darstellen,
         ' dazu must Properties gesetzt werden ************************* START ********************************
@@ -1032,12 +1032,12 @@ Exit_AddVzHgroup:
             .Scrollable = True
 
             ' Hauptgroup ermitteln
-            Dim MainIndex, NewSubIndex As Integer
+            Dim SubIndex, NewSubIndex As Integer
             NewIndex = NewIndex - 1
-            MainIndex = .Nodes(NewIndex).Nodes.Add(New TreeNode(StringVz2))
+            SubIndex = .Nodes(NewIndex).Nodes.Add(New TreeNode(StringVz2))
             ' Subchapter numbers are also position plus one. With two children already under
             ' "03", the new node gets index 2 and the text "03.03.000 …".
-            NewSubIndex = MainIndex + 1
+            NewSubIndex = SubIndex + 1
             GroupLen = Len(CStr(NewSubIndex))
             If GroupLen = 1 Then
                 StringVz3 = StringVz1 & ".0" & CStr(NewSubIndex) & ".000"
@@ -1045,7 +1045,7 @@ Exit_AddVzHgroup:
                 StringVz3 = StringVz1 & "." & CStr(NewSubIndex) & ".000"
             End If
 
-            .Nodes(NewIndex).Nodes(MainIndex).Text = StringVz3 & " " & StringVz2
+            .Nodes(NewIndex).Nodes(SubIndex).Text = StringVz3 & " " & StringVz2
 
         End With
 
