@@ -118,60 +118,60 @@ Partial Public Class FrmAuthor
         ' xxxx  Das Kapitel und Thema aufschlüsseln und Seitennummer aufbauen.
         ' xxxx
         Dim Max_Len As Integer
-        Dim Dim_Text As String
-        Dim Dim_Text_1 As String
-        Dim w_Nr_1 As Integer
-        Dim SeitenNr As String
+        Dim TitelText As String
+        Dim SeitenNrText As String
+        Dim iSeitenNr As Integer
+        Dim NeuerEintrag As String
         If Not Trim(Cb_Help_1_Rubrik_Select.Text) = "Select" Then
             Max_Len = Len(Cb_Help_1_Rubrik_Select.Text)
             ' Mid keeps the text from character 11 to the end. An entry of exactly 10 characters
             ' gives an empty text. A shorter entry makes the length negative, so Mid raises an
             ' error and IsError ends the sub before anything is saved.
-            Dim_Text = Mid(Cb_Help_1_Rubrik_Select.Text, 11, Max_Len - 10)
+            TitelText = Mid(Cb_Help_1_Rubrik_Select.Text, 11, Max_Len - 10)
             ' xxxx  
             ' xxxx  Wenn die SeitenNr nur  1 stelle besitzt dann mit Vorwert 00 übergeben
             ' xxxx  Wenn die SeitenNr nur  2 stelle besitzt dann mit Vorwert 0 übergeben
             ' xxxx  Wenn die SeitenNr nur  3 stelle besitzt dann ohne Vorwert übergeben
-            w_Nr_1 = SeNummer
+            iSeitenNr = SeNummer
             ' The page number passes through an Integer. A non-numeric entry raises a conversion
             ' error and goes to IsError. Leading zeros are dropped here and added back below, so
             ' "07" becomes 7 and then "007".
-            Dim_Text_1 = w_Nr_1
+            SeitenNrText = iSeitenNr
             ' Only one to three digit numbers, 0 to 999, are handled. Example: the entry
             ' "AAAAAA1234Title" with page number 7 becomes "AAAAAA007 Title". Characters 7 to 10
             ' are replaced by the three-digit number and a space.
-            Select Case Len(Dim_Text_1)
+            Select Case Len(SeitenNrText)
                 Case 1
-                    SeitenNr = Mid(Cb_Help_1_Rubrik_Select.Text, 1, 6) & _
-                                                     "00" & Dim_Text_1 & " " & Dim_Text
+                    NeuerEintrag = Mid(Cb_Help_1_Rubrik_Select.Text, 1, 6) & _
+                                                     "00" & SeitenNrText & " " & TitelText
                 Case 2
-                    SeitenNr = Mid(Cb_Help_1_Rubrik_Select.Text, 1, 6) & "0" & _
-                                                     Dim_Text_1 & " " & Dim_Text
+                    NeuerEintrag = Mid(Cb_Help_1_Rubrik_Select.Text, 1, 6) & "0" & _
+                                                     SeitenNrText & " " & TitelText
                 Case 3
-                    SeitenNr = Mid(Cb_Help_1_Rubrik_Select.Text, 1, 6) & _
-                                                     Dim_Text_1 & " " & Dim_Text
+                    NeuerEintrag = Mid(Cb_Help_1_Rubrik_Select.Text, 1, 6) & _
+                                                     SeitenNrText & " " & TitelText
             End Select
             ' The composed value is written back into the combo box, and SeekUGroup later reads it
             ' from there. It stays in the box even if the save below fails.
-            Cb_Help_1_Rubrik_Select.Text = SeitenNr
+            Cb_Help_1_Rubrik_Select.Text = NeuerEintrag
         Else
             Max_Len = Len(Cb_Help_1_Kapitel_Select.Text)
-            Dim_Text = Mid(Cb_Help_1_Kapitel_Select.Text, 11, Max_Len - 10)
+            TitelText = Mid(Cb_Help_1_Kapitel_Select.Text, 11, Max_Len - 10)
 
-            w_Nr_1 = SeNummer
-            Dim_Text_1 = w_Nr_1
-            Select Case Len(Dim_Text_1)
+            iSeitenNr = SeNummer
+            SeitenNrText = iSeitenNr
+            Select Case Len(SeitenNrText)
                 Case 1
-                    SeitenNr = Mid(Cb_Help_1_Kapitel_Select.Text, 1, 6) & _
-                                                     "00" & Dim_Text_1 & " " & Dim_Text
+                    NeuerEintrag = Mid(Cb_Help_1_Kapitel_Select.Text, 1, 6) & _
+                                                     "00" & SeitenNrText & " " & TitelText
                 Case 2
-                    SeitenNr = Mid(Cb_Help_1_Kapitel_Select.Text, 1, 6) & "0" & _
-                                                     Dim_Text_1 & " " & Dim_Text
+                    NeuerEintrag = Mid(Cb_Help_1_Kapitel_Select.Text, 1, 6) & "0" & _
+                                                     SeitenNrText & " " & TitelText
                 Case 3
-                    SeitenNr = Mid(Cb_Help_1_Kapitel_Select.Text, 1, 6) & _
-                                                    Dim_Text_1 & " " & Dim_Text
+                    NeuerEintrag = Mid(Cb_Help_1_Kapitel_Select.Text, 1, 6) & _
+                                                    SeitenNrText & " " & TitelText
             End Select
-            Cb_Help_1_Kapitel_Select.Text = SeitenNr
+            Cb_Help_1_Kapitel_Select.Text = NeuerEintrag
         End If
 
         ' xxxx
@@ -179,10 +179,10 @@ Partial Public Class FrmAuthor
         ' xxxx
         ' xxxx  Datensatz Speichern 
         ' xxxx 
-        Dim St As String = main.ProjectLayoutIni & SeNummer & ".dat"
+        Dim LayoutDatei As String = main.ProjectLayoutIni & SeNummer & ".dat"
         ' The file name uses the page number as typed and trimmed, not the padded form, so "7"
         ' gives "7.dat". The 18 passed here is this layout's number.
-        If LayoutSaveToFile(18, St) Then
+        If LayoutSaveToFile(18, LayoutDatei) Then
             ' xxxx  Zu nächst ist dieses File aktiviert. Um ohne Neustart aufrufen zu können
             ' xxxx 
             If Not Trim(Cb_Help_1_Rubrik_Select.Text) = "Select" Then

@@ -116,12 +116,12 @@ Partial Public Class FrmAuthor
 		'*******************************************************************
 		'** Save Layout 19
 		'*******************************************************************
-		Dim vZHgNumBUG As String
-		Dim vZUgNum As Integer
-		Dim vZHgNumString As String
+		Dim vZNeuerEintrag As String
+		Dim vZSeitenNr As Integer
+		Dim vZSeitenNrText As String
 		Dim vZMidStringLenght2 As Integer
-		Dim vZMidString2 As String
-		Dim vZProjectLayouIni As String
+		Dim vZTitel As String
+		Dim vZLayoutDatei As String
 		Dim vZSeitenNummer As String
 		On Error GoTo vErr
 		
@@ -156,45 +156,45 @@ Partial Public Class FrmAuthor
 			' Keeps characters 1 to 6, skips 7 to 10 and keeps the rest from character 11. An
 			' entry text shorter than 10 characters makes the length negative and raises an error,
 			' which jumps to vErr.
-			vZMidString2 = Mid(Cb_Help_2_Rubrik_Select.Text, 11, vZMidStringLenght2 - 10)
+			vZTitel = Mid(Cb_Help_2_Rubrik_Select.Text, 11, vZMidStringLenght2 - 10)
 			' CInt followed by CStr drops leading zeros, so "007" becomes "7" before it is padded
 			' again. An empty or non-numeric page number raises an error here and the save stops.
-			vZUgNum = CInt(vZSeitenNummer)
-			vZHgNumString = CStr(vZUgNum)
+			vZSeitenNr = CInt(vZSeitenNummer)
+			vZSeitenNrText = CStr(vZSeitenNr)
 			
 			' Pads the page number to three digits, for example 7 gives "007" and 42 gives "042".
 			' A prefix "ABCDEF" then yields "ABCDEF007 " plus the title.
-			Select Case Len(vZHgNumString)
+			Select Case Len(vZSeitenNrText)
 				Case 1
-					vZHgNumBUG = Mid(Cb_Help_2_Rubrik_Select.Text, 1, 6) & "00" & vZHgNumString & " " & vZMidString2
+					vZNeuerEintrag = Mid(Cb_Help_2_Rubrik_Select.Text, 1, 6) & "00" & vZSeitenNrText & " " & vZTitel
 				Case 2
-					vZHgNumBUG = Mid(Cb_Help_2_Rubrik_Select.Text, 1, 6) & "0" & vZHgNumString & " " & vZMidString2
+					vZNeuerEintrag = Mid(Cb_Help_2_Rubrik_Select.Text, 1, 6) & "0" & vZSeitenNrText & " " & vZTitel
 				Case 3
-					vZHgNumBUG = Mid(Cb_Help_2_Rubrik_Select.Text, 1, 6) & vZHgNumString & " " & vZMidString2
+					vZNeuerEintrag = Mid(Cb_Help_2_Rubrik_Select.Text, 1, 6) & vZSeitenNrText & " " & vZTitel
 			End Select
-			Cb_Help_2_Rubrik_Select.Text = vZHgNumBUG
+			Cb_Help_2_Rubrik_Select.Text = vZNeuerEintrag
 		Else 
 			vZMidStringLenght2 = Len(Cb_Help_2_Kapitel_Select.Text)
-			vZMidString2 = Mid(Cb_Help_2_Kapitel_Select.Text, 11, vZMidStringLenght2 - 10)
-			vZUgNum = CInt(vZSeitenNummer)
-			vZHgNumString = CStr(vZUgNum)
+			vZTitel = Mid(Cb_Help_2_Kapitel_Select.Text, 11, vZMidStringLenght2 - 10)
+			vZSeitenNr = CInt(vZSeitenNummer)
+			vZSeitenNrText = CStr(vZSeitenNr)
 			
-			Select Case Len(vZHgNumString)
+			Select Case Len(vZSeitenNrText)
 				Case 1
-					vZHgNumBUG = Mid(Cb_Help_2_Kapitel_Select.Text, 1, 6) & "00" & vZHgNumString & " " & vZMidString2
+					vZNeuerEintrag = Mid(Cb_Help_2_Kapitel_Select.Text, 1, 6) & "00" & vZSeitenNrText & " " & vZTitel
 				Case 2
-					vZHgNumBUG = Mid(Cb_Help_2_Kapitel_Select.Text, 1, 6) & "0" & vZHgNumString & " " & vZMidString2
+					vZNeuerEintrag = Mid(Cb_Help_2_Kapitel_Select.Text, 1, 6) & "0" & vZSeitenNrText & " " & vZTitel
 				Case 3
-					vZHgNumBUG = Mid(Cb_Help_2_Kapitel_Select.Text, 1, 6) & vZHgNumString & " " & vZMidString2
+					vZNeuerEintrag = Mid(Cb_Help_2_Kapitel_Select.Text, 1, 6) & vZSeitenNrText & " " & vZTitel
 			End Select
-			Cb_Help_2_Kapitel_Select.Text = vZHgNumBUG
+			Cb_Help_2_Kapitel_Select.Text = vZNeuerEintrag
 		End If
 		' Uses the page number as typed, not the padded form, so "7" and "007" name different .dat
 		' files.
-		vZProjectLayouIni = ProjectLayoutIni & vZSeitenNummer & ".dat"
+		vZLayoutDatei = ProjectLayoutIni & vZSeitenNummer & ".dat"
 		' The layout file must be written before the table file, and both must succeed before the
 		' table of contents is touched. A failure leaves the renumbered combo text in place.
-		If LayoutSaveToFile(19, vZProjectLayouIni) = True Then
+		If LayoutSaveToFile(19, vZLayoutDatei) = True Then
 			If CreateTblFile(vZSeitenNummer) Then
 				If Trim(Cb_Help_2_Rubrik_Select.Text) <> "Select" Then 
 					Call SeekUGroup(Cb_Help_2_Rubrik_Select.Text, vZSeitenNummer)
