@@ -177,7 +177,7 @@ Err_SaveVzFile:
         Dim vZIndexStufe2 As Integer
         Dim VZFA As Integer
         Dim ch149 As String = Chr(149)
-        Dim Vztext1 As String
+        Dim vZNummer2 As String
         Dim vZEintrag As String
 
         If File.Exists(ProjectInhaltStructur) = True Then
@@ -206,7 +206,7 @@ Err_SaveVzFile:
                     vZStufe1 = CInt(Mid$(vZfCells1, 1, 2))
                     vZNummer1 = Mid$(vZfCells1, 1, 2)
                     vZStufe2 = CInt(Mid$(vZfCells1, 4, 2))
-                    Vztext1 = Mid$(vZfCells1, 4, 2)
+                    vZNummer2 = Mid$(vZfCells1, 4, 2)
                     vZNummer = Mid$(vZfCells1, 7, 3)
                     Vzlength = Len(Trim(vZNummer))
                     ' Pads the number to three digits for the Tag; a full three-character field is
@@ -236,7 +236,7 @@ Err_SaveVzFile:
                     vzLength = InStrRev(vZfCells1, ch149, -1, CompareMethod.Text)
                     vzLength = vzLength - vZTitelStart
                     vZTitel = Mid$(vZfCells1, vZTitelStart)
-                    vZEintrag = vZNummer1 & "." & Vztext1 & "." & VztitelNo & " " & vZTitel
+                    vZEintrag = vZNummer1 & "." & vZNummer2 & "." & VztitelNo & " " & vZTitel
                     ' Lines with chapter number 00 are skipped. A sub-chapter line goes under the
                     ' chapter added last, so the file must list each chapter before its
                     ' sub-chapters. Example: "01.02.007" & Chr(149) & "Setup" becomes the child
