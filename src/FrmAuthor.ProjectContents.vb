@@ -366,7 +366,7 @@ Exit_ProjectInhaltLoad:
         On Error GoTo Exit_DeletedProject
 
         Dim objTreeNode As TreeNode
-        Dim TagObject, NodeText, PathProject, PathBak As String
+        Dim strTag, NodeText, PathProject, PathBak As String
 
         objTreeNode = TrvProject.SelectedNode
 
@@ -376,10 +376,10 @@ Exit_ProjectInhaltLoad:
 
         PathBak = ProjectPfad & "backup-" & NodeText
 
-        TagObject = CStr(objTreeNode.Tag)
+        strTag = CStr(objTreeNode.Tag)
 
         ' Nodes with a blank Tag, such as the "Project" root, are skipped without a message.
-        If Not Trim(TagObject) = "" Then
+        If Not Trim(strTag) = "" Then
             SelectAktivPanel()
             XpMsgYesNo(ResString("9570", Select_Language), ResString("9571", Select_Language) & " " & NodeText)
 
