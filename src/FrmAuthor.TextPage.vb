@@ -335,13 +335,13 @@ SIDECONTEXTERR:
         Dim cName As String
         Dim cTagName As String
         Dim cRestString As String
-        Dim iIndex As Integer
-        Dim cIndex As String
+        Dim iNameLen As Integer
+        Dim cNummer As String
         Dim cCutName As String
-        iIndex = 0
+        iNameLen = 0
 
 
-        cIndex = "000"
+        cNummer = "000"
 
         ' Only runs while no layout page is open. Help_1_Open sets Project_Activ_Page and
         ' Help_1_Close clears it.
@@ -362,17 +362,17 @@ SIDECONTEXTERR:
                 If AntYesNo = 1 Then
 
 
-                    iIndex = Len(cName)
-                    cIndex = Mid(cName, 1, 6)
+                    iNameLen = Len(cName)
+                    cNummer = Mid(cName, 1, 6)
 
                     ' Keeps the first six characters, replaces characters 7 to 10 with "000 " and
                     ' keeps the rest with leading spaces trimmed. "01.02 005 Intro" becomes "01.02
                     ' 000 Intro", so the node's page number reads as zero. A name shorter than ten
                     ' characters gives a negative length, which raises an error and leaves without
                     ' changes.
-                    cCutName = Mid(cName, 11, iIndex - 10)
+                    cCutName = Mid(cName, 11, iNameLen - 10)
 
-                    cRestString = cIndex & "000" & " " & LTrim(cCutName)
+                    cRestString = cNummer & "000" & " " & LTrim(cCutName)
 
                     ' Text and tag are changed before SaveVzFile, so the saved tree already holds
                     ' the unlinked node.
@@ -413,13 +413,13 @@ DELETEDSITE:
         Dim cName As String
         Dim cTagName As String
         Dim cRestString As String
-        Dim iIndex As Integer
-        Dim cIndex As String
+        Dim iNameLen As Integer
+        Dim cNummer As String
         Dim cCutName As String
-        iIndex = 0
+        iNameLen = 0
 
 
-        cIndex = "000"
+        cNummer = "000"
         objTreeNode = TrvInhalt.SelectedNode
         cName = objTreeNode.Text
         cTagName = CType(objTreeNode.Tag, String)
@@ -428,14 +428,14 @@ DELETEDSITE:
         If cTagName <> "" Then
 
 
-            iIndex = Len(cName)
-            cIndex = Mid(cName, 1, 6)
+            iNameLen = Len(cName)
+            cNummer = Mid(cName, 1, 6)
 
             ' Same rewrite as the confirmed delete: "01.02 005 Intro" becomes "01.02 000 Intro".
             ' This routine asks no question and does not check for an open page.
-            cCutName = Mid(cName, 11, iIndex - 10)
+            cCutName = Mid(cName, 11, iNameLen - 10)
 
-            cRestString = cIndex & "000" & " " & LTrim(cCutName)
+            cRestString = cNummer & "000" & " " & LTrim(cCutName)
 
             objTreeNode.Text = cRestString
 
