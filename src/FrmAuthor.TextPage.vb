@@ -174,7 +174,6 @@ Layout_Fehler:
         On Error GoTo Layout_Fehler
 
         Dim cDatei As String
-        Dim resources As ResourceManager = New ResourceManager(GetType(FrmAuthor))
 
         Select Case sLayout
 
@@ -332,17 +331,17 @@ SIDECONTEXTERR:
 
         On Error GoTo DELETEDSITE
 
-        Dim Gevent As TreeNode
+        Dim objTreeNode As TreeNode
         Dim cName As String
         Dim cTagName As String
         Dim cRestString As String
-        Dim iIndex As Integer
-        Dim cIndex As String
+        Dim iNameLen As Integer
+        Dim cNummer As String
         Dim cCutName As String
-        iIndex = 0
+        iNameLen = 0
 
 
-        cIndex = "000"
+        cNummer = "000"
 
         ' Only runs while no layout page is open. Help_1_Open sets Project_Activ_Page and
         ' Help_1_Close clears it.
@@ -350,9 +349,9 @@ SIDECONTEXTERR:
 
 
             ' With no node selected the next line raises an error and the handler exits silently.
-            Gevent = TrvInhalt.SelectedNode
-            cName = CType(Gevent.Text, String)
-            cTagName = CType(Gevent.Tag, String)
+            objTreeNode = TrvInhalt.SelectedNode
+            cName = objTreeNode.Text
+            cTagName = CType(objTreeNode.Tag, String)
 
             'Tag wird abgefragt ob ein Screen Link hinterlegt ist
             If cTagName <> "" Then
@@ -363,23 +362,23 @@ SIDECONTEXTERR:
                 If AntYesNo = 1 Then
 
 
-                    iIndex = Len(cName)
-                    cIndex = Mid(cName, 1, 6)
+                    iNameLen = Len(cName)
+                    cNummer = Mid(cName, 1, 6)
 
                     ' Keeps the first six characters, replaces characters 7 to 10 with "000 " and
                     ' keeps the rest with leading spaces trimmed. "01.02 005 Intro" becomes "01.02
                     ' 000 Intro", so the node's page number reads as zero. A name shorter than ten
                     ' characters gives a negative length, which raises an error and leaves without
                     ' changes.
-                    cCutName = Mid(cName, 11, iIndex - 10)
+                    cCutName = Mid(cName, 11, iNameLen - 10)
 
-                    cRestString = cIndex & "000" & " " & LTrim(cCutName)
+                    cRestString = cNummer & "000" & " " & LTrim(cCutName)
 
                     ' Text and tag are changed before SaveVzFile, so the saved tree already holds
                     ' the unlinked node.
-                    Gevent.Text = cRestString
+                    objTreeNode.Text = cRestString
 
-                    Gevent.Tag = ""
+                    objTreeNode.Tag = ""
 
                     SaveVzFile()
 
@@ -410,37 +409,37 @@ DELETEDSITE:
 
         On Error GoTo DELETEDSITE
 
-        Dim gEvent As TreeNode
+        Dim objTreeNode As TreeNode
         Dim cName As String
         Dim cTagName As String
         Dim cRestString As String
-        Dim iIndex As Integer
-        Dim cIndex As String
+        Dim iNameLen As Integer
+        Dim cNummer As String
         Dim cCutName As String
-        iIndex = 0
+        iNameLen = 0
 
 
-        cIndex = "000"
-        gEvent = TrvInhalt.SelectedNode
-        cName = CType(gEvent.Text, String)
-        cTagName = CType(gEvent.Tag, String)
+        cNummer = "000"
+        objTreeNode = TrvInhalt.SelectedNode
+        cName = objTreeNode.Text
+        cTagName = CType(objTreeNode.Tag, String)
 
         'Tag wird abgefragt ob ein Screen Link hinterlegt ist
         If cTagName <> "" Then
 
 
-            iIndex = Len(cName)
-            cIndex = Mid(cName, 1, 6)
+            iNameLen = Len(cName)
+            cNummer = Mid(cName, 1, 6)
 
             ' Same rewrite as the confirmed delete: "01.02 005 Intro" becomes "01.02 000 Intro".
             ' This routine asks no question and does not check for an open page.
-            cCutName = Mid(cName, 11, iIndex - 10)
+            cCutName = Mid(cName, 11, iNameLen - 10)
 
-            cRestString = cIndex & "000" & " " & LTrim(cCutName)
+            cRestString = cNummer & "000" & " " & LTrim(cCutName)
 
-            gEvent.Text = cRestString
+            objTreeNode.Text = cRestString
 
-            gEvent.Tag = ""
+            objTreeNode.Tag = ""
 
             SaveVzFile()
 
@@ -989,11 +988,7 @@ Kein_Project:
 
     Private Sub Pic_Help_1_ScreenShot_Pic_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic_Help_1_ScreenShot_Pic.MouseDown
 
-        Dim StrButton As String
-
-        StrButton = e.Button.ToString
-
-        Select Case StrButton
+        Select Case e.Button.ToString
 
             Case "Right"
                 ' A right-click records this picture box as Pic_Focus. The context menu handlers
