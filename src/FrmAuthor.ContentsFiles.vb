@@ -15,7 +15,7 @@ Partial Public Class FrmAuthor
         Dim vzLen As Integer
         Dim vzText1 As String
         Dim vzText2 As String
-        Dim ch149 As Char = Chr(149)
+        Dim cTrenner As Char = Chr(149)
 
         If File.Exists(ProjectInhaltStructur) = True Then
             File.Delete(ProjectInhaltStructur)
@@ -46,7 +46,7 @@ Partial Public Class FrmAuthor
             ' Chr(149) & "Intro".
             vzText1 = Mid(vzp1, 1, 9)
             vzText2 = Mid(vzp1, 11, vzLen - 9)
-            vzp2 = vzText1 & ch149 & LTrim(vzText2)
+            vzp2 = vzText1 & cTrenner & LTrim(vzText2)
             VzStreamWriter.WriteLine(vzp2)
 
             '-----------------------------------
@@ -63,7 +63,7 @@ Partial Public Class FrmAuthor
                     vzp1 = TrvVzStructur.Nodes.Item(i1).Nodes(i2).Text
                     vzText1 = Mid(vzp1, 1, 9)
                     vzText2 = Mid(vzp1, 11, vzLen - 9)
-                    vzp2 = vzText1 & ch149 & LTrim(vzText2)
+                    vzp2 = vzText1 & cTrenner & LTrim(vzText2)
                     VzStreamWriter.WriteLine(vzp2)
 
                 Next
@@ -97,7 +97,7 @@ Err_CreateVzFile:
         Dim vzLen As Integer
         Dim vzText1 As String
         Dim vzText2 As String
-        Dim ch149 As Char = Chr(149)
+        Dim cTrenner As Char = Chr(149)
 
         If File.Exists(ProjectInhaltStructur) = True Then
             File.Delete(ProjectInhaltStructur)
@@ -122,7 +122,7 @@ Err_CreateVzFile:
             vzp1 = TrvInhalt.Nodes.Item(i1).Text
             vzText1 = Mid(vzp1, 1, 9)
             vzText2 = Mid(vzp1, 11, vzLen - 9)
-            vzp2 = vzText1 & ch149 & LTrim(vzText2)
+            vzp2 = vzText1 & cTrenner & LTrim(vzText2)
             VzStreamWriter.WriteLine(vzp2)
 
             '-----------------------------------
@@ -139,7 +139,7 @@ Err_CreateVzFile:
                     vzp1 = TrvInhalt.Nodes.Item(i1).Nodes(i2).Text
                     vzText1 = Mid(vzp1, 1, 9)
                     vzText2 = Mid(vzp1, 11, vzLen - 9)
-                    vzp2 = vzText1 & ch149 & LTrim(vzText2)
+                    vzp2 = vzText1 & cTrenner & LTrim(vzText2)
                     VzStreamWriter.WriteLine(vzp2)
 
                 Next
@@ -176,7 +176,7 @@ Err_SaveVzFile:
         Dim vZIndexStufe1 As Integer
         Dim vZIndexStufe2 As Integer
         Dim VZFA As Integer
-        Dim ch149 As String = Chr(149)
+        Dim cTrenner As String = Chr(149)
         Dim vZNummer2 As String
         Dim vZEintrag As String
 
@@ -231,9 +231,9 @@ Err_SaveVzFile:
                     End If
                     ' The title is everything after the first Chr(149) to the end of the line, so
                     ' a title may itself contain that character.
-                    vZTitelStart = InStr(vZfCells1, ch149, CompareMethod.Text)
+                    vZTitelStart = InStr(vZfCells1, cTrenner, CompareMethod.Text)
                     vZTitelStart = vZTitelStart + 1
-                    vzLength = InStrRev(vZfCells1, ch149, -1, CompareMethod.Text)
+                    vzLength = InStrRev(vZfCells1, cTrenner, -1, CompareMethod.Text)
                     vzLength = vzLength - vZTitelStart
                     vZTitel = Mid$(vZfCells1, vZTitelStart)
                     vZEintrag = vZNummer1 & "." & vZNummer2 & "." & VztitelNo & " " & vZTitel
@@ -571,7 +571,7 @@ Err_NewVzNo:
 
         On Error GoTo ErrSave
 
-        Dim ch149 As Char = Chr(149)
+        Dim cTrenner As Char = Chr(149)
         LayoutSaveToFile = False
 
         If File.Exists(cFile) = True Then
@@ -587,37 +587,37 @@ Err_NewVzNo:
         Select Case cLayout
             Case 18
                 'Page Layout Number 18  -- Textseite mit Bild
-                vLeStreamWriter.WriteLine("Pr01" & ch149 & cLayout)
-                vLeStreamWriter.WriteLine("Pr02" & ch149 & Trim(Tx_Help_1_Seitennummer.Text))
-                vLeStreamWriter.WriteLine("Pr03" & ch149 & Cb_Help_1_Kapitel_Select.Text)
+                vLeStreamWriter.WriteLine("Pr01" & cTrenner & cLayout)
+                vLeStreamWriter.WriteLine("Pr02" & cTrenner & Trim(Tx_Help_1_Seitennummer.Text))
+                vLeStreamWriter.WriteLine("Pr03" & cTrenner & Cb_Help_1_Kapitel_Select.Text)
 
                 ' The placeholder text "Select" means no category was chosen and is stored as "0".
                 If Trim(Cb_Help_1_Rubrik_Select.Text) = "Select" Then
-                    vLeStreamWriter.WriteLine("Pr04" & ch149 & "0")
+                    vLeStreamWriter.WriteLine("Pr04" & cTrenner & "0")
                 Else
-                    vLeStreamWriter.WriteLine("Pr04" & ch149 & Cb_Help_1_Rubrik_Select.Text)
+                    vLeStreamWriter.WriteLine("Pr04" & cTrenner & Cb_Help_1_Rubrik_Select.Text)
                 End If
 
-                vLeStreamWriter.WriteLine("Pr05" & ch149 & Pic_Help_1_ScreenShot_Pic.Tag)
-                vLeStreamWriter.WriteLine("Pr06" & ch149 & Tx_Help_1_ScreeShot_Title.Text)
-                vLeStreamWriter.WriteLine("Pr07" & ch149 & vzausricht)
+                vLeStreamWriter.WriteLine("Pr05" & cTrenner & Pic_Help_1_ScreenShot_Pic.Tag)
+                vLeStreamWriter.WriteLine("Pr06" & cTrenner & Tx_Help_1_ScreeShot_Title.Text)
+                vLeStreamWriter.WriteLine("Pr07" & cTrenner & vzausricht)
 
 
                 ' Line breaks (CR LF, or LF alone as under Mono) become ";" so the text stays on the
                 ' single Pr08 line; a ";" typed in the text cannot be told apart from a line break
                 ' afterwards.
-                vLeStreamWriter.WriteLine("Pr08" & ch149 & Replace(Replace(Tx_Help_1_Text.Text, vbCrLf, vbLf), vbLf, ";"))
+                vLeStreamWriter.WriteLine("Pr08" & cTrenner & Replace(Replace(Tx_Help_1_Text.Text, vbCrLf, vbLf), vbLf, ";"))
 
             Case 19
                 'Page Layout Number 19  -- Hilfeseite mit 2 frei konfigurierbare Bilder
-                vLeStreamWriter.WriteLine("Pr01" & ch149 & cLayout)
-                vLeStreamWriter.WriteLine("Pr02" & ch149 & Trim(Tx_Help_2_Seitennummer.Text))
-                vLeStreamWriter.WriteLine("Pr03" & ch149 & Cb_Help_2_Kapitel_Select.Text)
+                vLeStreamWriter.WriteLine("Pr01" & cTrenner & cLayout)
+                vLeStreamWriter.WriteLine("Pr02" & cTrenner & Trim(Tx_Help_2_Seitennummer.Text))
+                vLeStreamWriter.WriteLine("Pr03" & cTrenner & Cb_Help_2_Kapitel_Select.Text)
 
                 If Trim(Cb_Help_2_Rubrik_Select.Text) = "Select" Then
-                    vLeStreamWriter.WriteLine("Pr04" & ch149 & "0")
+                    vLeStreamWriter.WriteLine("Pr04" & cTrenner & "0")
                 Else
-                    vLeStreamWriter.WriteLine("Pr04" & ch149 & Cb_Help_2_Rubrik_Select.Text)
+                    vLeStreamWriter.WriteLine("Pr04" & cTrenner & Cb_Help_2_Rubrik_Select.Text)
                 End If
 
         End Select

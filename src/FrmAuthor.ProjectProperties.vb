@@ -576,7 +576,7 @@ Partial Public Class FrmAuthor
         ' A Tag pointing outside the project has the form name & Chr(149) & source folder. A Tag
         ' without this separator is taken to be a bare name already, and is neither changed nor
         ' copied.
-        Dim cTrenn As Char = Chr(149)
+        Dim cTrenner As Char = Chr(149)
         Dim SourcePfad, FirstPfad As String
         Dim PicName As String = PicPrg.Tag
         ' Trim turns a Tag of Nothing into an empty string, so pictures with no icon are skipped.
@@ -585,7 +585,7 @@ Partial Public Class FrmAuthor
             ' Worked example: Tag "a.ico" & sep & "C:\icons" is 14 characters long, with the
             ' separator at 6. The name is Mid(1, 5) = "a.ico". The folder starts at 7 with length
             ' 14 - 7 + 1 = 8, giving "C:\icons". The source is then "C:\icons\a.ico".
-            InX = InStr(PicName, cTrenn, CompareMethod.Text)
+            InX = InStr(PicName, cTrenner, CompareMethod.Text)
             If InX > 0 Then
                 NewFileSTR = Mid(PicName, 1, InX - 1)
                 InXVar1 = InX
@@ -609,7 +609,7 @@ Partial Public Class FrmAuthor
         ' Any change to the Tag format must be made in all six blocks.
         PicName = PicGruppe_1.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, cTrenn, CompareMethod.Text)
+            InXVar1 = InStr(PicName, cTrenner, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 InXVar1 = InXVar1 + 1
@@ -623,7 +623,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_Link_1.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, cTrenn, CompareMethod.Text)
+            InXVar1 = InStr(PicName, cTrenner, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 InXVar1 = InXVar1 + 1
@@ -637,7 +637,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_Link_2.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, cTrenn, CompareMethod.Text)
+            InXVar1 = InStr(PicName, cTrenner, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 InXVar1 = InXVar1 + 1
@@ -651,7 +651,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_Link_3.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, cTrenn, CompareMethod.Text)
+            InXVar1 = InStr(PicName, cTrenner, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 InXVar1 = InXVar1 + 1
@@ -665,7 +665,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_gruppe_2.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, cTrenn, CompareMethod.Text)
+            InXVar1 = InStr(PicName, cTrenner, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 InXVar1 = InXVar1 + 1
@@ -679,7 +679,7 @@ Partial Public Class FrmAuthor
         End If
         PicName = Pic_HeadLine.Tag
         If Not Trim(PicName) = String.Empty Then
-            InXVar1 = InStr(PicName, cTrenn, CompareMethod.Text)
+            InXVar1 = InStr(PicName, cTrenner, CompareMethod.Text)
             If InXVar1 > 0 Then
                 NewFileSTR = Mid(PicName, 1, InXVar1 - 1)
                 InXVar1 = InXVar1 + 1

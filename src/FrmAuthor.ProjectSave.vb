@@ -214,7 +214,7 @@ Fehler1:
         Dim fs As FileStream
         Dim sDatei, sDatei_NoDelete As String
         Dim Ok As Boolean
-        Dim cTrenn As Char
+        Dim cTrenner As Char
         Dim w As StreamWriter
 
         ' The folder part uses the name as typed and the file part uses the trimmed name. For
@@ -227,7 +227,7 @@ Fehler1:
 
         ' Chr(149) separates each key from its value. Anything reading the file must split on the
         ' same character and read it with the same Default encoding.
-        cTrenn = Chr(149)
+        cTrenner = Chr(149)
 
         ' FileMode.Create replaces an existing settings file completely.
         fs = New FileStream(sDatei, FileMode.Create, FileAccess.Write)  ' Zugriff zum Schreiben auf die Datei
@@ -235,111 +235,111 @@ Fehler1:
 
         w.BaseStream.Seek(0, SeekOrigin.Begin) ' Zeiger auf den Anfang der Datei
 
-        w.WriteLine("pro01" & cTrenn & Trim(TxProjectName.Text))
-        w.WriteLine("pro02" & cTrenn & TxProjectDesc.Text)
-        w.WriteLine("pro03" & cTrenn & TxPrgName.Text)
+        w.WriteLine("pro01" & cTrenner & Trim(TxProjectName.Text))
+        w.WriteLine("pro02" & cTrenner & TxProjectDesc.Text)
+        w.WriteLine("pro03" & cTrenner & TxPrgName.Text)
 
         ' An empty or unset Tag is written as "0", which marks a picture slot with no picture.
         If Trim(PicPrg.Tag) <> "" Then
-            w.WriteLine("pro04" & cTrenn & PicPrg.Tag)
+            w.WriteLine("pro04" & cTrenner & PicPrg.Tag)
         Else
-            w.WriteLine("pro04" & cTrenn & "0")
+            w.WriteLine("pro04" & cTrenner & "0")
         End If
 
-        w.WriteLine("pro05" & cTrenn & TxDesc_Group_1.Text)
+        w.WriteLine("pro05" & cTrenner & TxDesc_Group_1.Text)
 
         If Trim(PicGruppe_1.Tag) <> "" Then
-            w.WriteLine("pro06" & cTrenn & PicGruppe_1.Tag)
+            w.WriteLine("pro06" & cTrenner & PicGruppe_1.Tag)
         Else
-            w.WriteLine("pro06" & cTrenn & "0")
+            w.WriteLine("pro06" & cTrenner & "0")
         End If
 
 
-        w.WriteLine("pro07" & cTrenn & TxLink_1.Text)
+        w.WriteLine("pro07" & cTrenner & TxLink_1.Text)
         If Trim(Pic_Link_1.Tag) <> "" Then
-            w.WriteLine("pro08" & cTrenn & Pic_Link_1.Tag)
+            w.WriteLine("pro08" & cTrenner & Pic_Link_1.Tag)
         Else
-            w.WriteLine("pro08" & cTrenn & "0")
+            w.WriteLine("pro08" & cTrenner & "0")
         End If
 
-        w.WriteLine("pro09" & cTrenn & TxLink_2.Text)
+        w.WriteLine("pro09" & cTrenner & TxLink_2.Text)
         If Trim(Pic_Link_2.Tag) <> "" Then
-            w.WriteLine("pro10" & cTrenn & Pic_Link_2.Tag)
+            w.WriteLine("pro10" & cTrenner & Pic_Link_2.Tag)
         Else
-            w.WriteLine("pro10" & cTrenn & "0")
+            w.WriteLine("pro10" & cTrenner & "0")
         End If
 
-        w.WriteLine("pro11" & cTrenn & TxLink_3.Text)
+        w.WriteLine("pro11" & cTrenner & TxLink_3.Text)
         If Trim(Pic_Link_3.Tag) <> "" Then
-            w.WriteLine("pro12" & cTrenn & Pic_Link_3.Tag)
+            w.WriteLine("pro12" & cTrenner & Pic_Link_3.Tag)
         Else
-            w.WriteLine("pro12" & cTrenn & "0")
+            w.WriteLine("pro12" & cTrenner & "0")
         End If
 
-        w.WriteLine("pro13" & cTrenn & TxDesc_Group_2.Text)
+        w.WriteLine("pro13" & cTrenner & TxDesc_Group_2.Text)
         If Trim(Pic_gruppe_2.Tag) <> "" Then
-            w.WriteLine("pro14" & cTrenn & Pic_gruppe_2.Tag)
+            w.WriteLine("pro14" & cTrenner & Pic_gruppe_2.Tag)
         Else
-            w.WriteLine("pro14" & cTrenn & "0")
+            w.WriteLine("pro14" & cTrenner & "0")
         End If
 
-        w.WriteLine("pro15" & cTrenn & TxDesc_Headline.Text)
+        w.WriteLine("pro15" & cTrenner & TxDesc_Headline.Text)
         If Trim(Pic_HeadLine.Tag) <> "" Then
-            w.WriteLine("pro16" & cTrenn & Pic_HeadLine.Tag)
+            w.WriteLine("pro16" & cTrenner & Pic_HeadLine.Tag)
         Else
-            w.WriteLine("pro16" & cTrenn & "0")
+            w.WriteLine("pro16" & cTrenner & "0")
         End If
 
-        w.WriteLine("pro17" & cTrenn & TxFirst_Side.Text)
+        w.WriteLine("pro17" & cTrenner & TxFirst_Side.Text)
 
-        w.WriteLine("pro18" & cTrenn & TxSide_Link_1.Text)
-        w.WriteLine("pro19" & cTrenn & TxSide_Link_2.Text)
-        w.WriteLine("pro20" & cTrenn & TxSide_Link_3.Text)
+        w.WriteLine("pro18" & cTrenner & TxSide_Link_1.Text)
+        w.WriteLine("pro19" & cTrenner & TxSide_Link_2.Text)
+        w.WriteLine("pro20" & cTrenner & TxSide_Link_3.Text)
 
-        w.WriteLine("pro21" & cTrenn & TxProjec_CompanyName.Text)
+        w.WriteLine("pro21" & cTrenner & TxProjec_CompanyName.Text)
         ' These values are updated as each line is written. If a later write fails, they already
         ' hold the new text while the file is incomplete.
         cCompName = TxProjec_CompanyName.Text
-        w.WriteLine("pro22" & cTrenn & TxProjec_CompanyStreet.Text)
+        w.WriteLine("pro22" & cTrenner & TxProjec_CompanyStreet.Text)
         cCompStreet = TxProjec_CompanyStreet.Text
-        w.WriteLine("pro23" & cTrenn & TxProjec_CompanyState.Text)
+        w.WriteLine("pro23" & cTrenner & TxProjec_CompanyState.Text)
         cCompState = TxProjec_CompanyState.Text
-        w.WriteLine("pro24" & cTrenn & TxProjec_CompanyCity.Text)
+        w.WriteLine("pro24" & cTrenner & TxProjec_CompanyCity.Text)
         cCompCity = TxProjec_CompanyCity.Text
-        w.WriteLine("pro25" & cTrenn & TxProjec_CompanySupportPhone.Text)
+        w.WriteLine("pro25" & cTrenner & TxProjec_CompanySupportPhone.Text)
         cCompSupportTel = TxProjec_CompanySupportPhone.Text
-        w.WriteLine("pro26" & cTrenn & TxProjec_CompanySupportEmail.Text)
+        w.WriteLine("pro26" & cTrenner & TxProjec_CompanySupportEmail.Text)
         cCompSupportMail = TxProjec_CompanySupportEmail.Text
 
         ' Languages are stored as 1 for checked and 2 for unchecked, not 0 and 1.
         If Cb_German_Select.Checked Then
-            w.WriteLine("pro27" & cTrenn & "1")
+            w.WriteLine("pro27" & cTrenner & "1")
         Else
-            w.WriteLine("pro27" & cTrenn & "2")
+            w.WriteLine("pro27" & cTrenner & "2")
         End If
 
         If Cb_Eng_Select.Checked Then
 
 
-            w.WriteLine("pro28" & cTrenn & "1")
+            w.WriteLine("pro28" & cTrenner & "1")
         Else
-            w.WriteLine("pro28" & cTrenn & "2")
+            w.WriteLine("pro28" & cTrenner & "2")
         End If
 
         If Cb_Span_Select.Checked Then
-            w.WriteLine("pro29" & cTrenn & "1")
+            w.WriteLine("pro29" & cTrenner & "1")
         Else
-            w.WriteLine("pro29" & cTrenn & "2")
+            w.WriteLine("pro29" & cTrenner & "2")
         End If
 
         If Cb_France_Select.Checked Then
-            w.WriteLine("pro30" & cTrenn & "1")
+            w.WriteLine("pro30" & cTrenner & "1")
         Else
-            w.WriteLine("pro30" & cTrenn & "2")
+            w.WriteLine("pro30" & cTrenner & "2")
         End If
 
         ' The style is stored as the visible text of the combo box, not as an index.
-        w.WriteLine("pro31" & cTrenn & Cb_Style_Select.Text)
+        w.WriteLine("pro31" & cTrenner & Cb_Style_Select.Text)
 
         ' Closing flushes the writer, so the copy below gets the complete file.
         w.Close()

@@ -568,7 +568,7 @@ DbError:
         Dim nodeNew As Integer
         Dim Seite As String
         Dim iTreefind As Integer
-        Dim cTrenn As Char = Chr(149)
+        Dim cTrenner As Char = Chr(149)
         Dim hFs As FileStream
         If File.Exists(Projectverzeichnis) Then
 
@@ -593,7 +593,7 @@ DbError:
                     ' 2. cIsLanguage therefore sees only the first two file lines.
                     hZeile = hZeile + 1
                     hStr = hFile.ReadLine
-                    iPos = InStr(hStr, cTrenn, CompareMethod.Text)
+                    iPos = InStr(hStr, cTrenner, CompareMethod.Text)
                     ' Each line of the project file is "page<Chr(149)>content". For
                     ' "Intro<sep>abc" (length 9), iPos is 6 and Seite is "Intro". iPos then
                     ' becomes 7, hLen is 9 - 7 = 2, and Mid(hStr, 7, 3) gives "abc". A line
@@ -649,14 +649,14 @@ ErrorHandler:
         Dim iTrvIndexAdd As Integer = 0
         ' This returns False unless every step below succeeds.
         AddItemProject = False
-        Dim cTrenn As Char = Chr(149)
+        Dim cTrenner As Char = Chr(149)
 
         fs = New FileStream(Projectverzeichnis, FileMode.Append, FileAccess.Write)
         Dim sw1 As New StreamWriter(fs, System.Text.Encoding.Default)
         ' This writes the same format LoadProjectFromFile reads. The reader splits at the first
         ' separator, so sNewItem must not contain Chr(149) while sSubItem may. Neither may contain
         ' a line break, or the reader would see two entries.
-        Dim Newitem As String = sNewItem & cTrenn & sSubItem
+        Dim Newitem As String = sNewItem & cTrenner & sSubItem
         sw1.BaseStream.Seek(0, SeekOrigin.End)
         ' The line is written to the file before the tree is touched. If the tree update fails,
         ' the file keeps the new entry but the function still returns False.

@@ -68,7 +68,7 @@ Label1:
     ''' </summary>
     Function PictureLoad(ByVal sPic As PictureBox, Optional ByVal sPicKenn As Integer = 0, Optional ByVal sPicBreite As Integer = 0, Optional ByVal sPicHoehe As Integer = 0)
         On Error GoTo Label1
-        Dim pZahl As Char = Chr(149)
+        Dim cTrenner As Char = Chr(149)
         Dim ofd As New OpenFileDialog
         Select Case sPicKenn
             Case 1
@@ -139,7 +139,7 @@ Label1:
             ' The Tag format is file name, the separator character, then source directory.
             ' PicCopyToVz splits it at that separator. Tag and the remembered path are set
             ' whenever a file was chosen, even when no branch above assigned an image.
-            sPic.Tag = AktNeu & pZahl & Dateiname.DirectoryName
+            sPic.Tag = AktNeu & cTrenner & Dateiname.DirectoryName
             vAktPfadPic = PicSaveOut
         End If
         ofd.Dispose()
@@ -159,7 +159,7 @@ Label1:
         Dim cCopyYes As Boolean
         cCopyYes = False
         Dim cVari As String = sPic.Tag
-        Dim pZahl As Char = Chr(149)
+        Dim cTrenner As Char = Chr(149)
         Dim CopySource As String
         Dim CopyTarget As String
         Dim CopySourceMini As String
@@ -169,7 +169,7 @@ Label1:
         Dim cFound As Integer
         If (Trim(cVari) = "") = False Then
             cFound = 1
-            ePos = InStr(cVari, pZahl, CompareMethod.Text)
+            ePos = InStr(cVari, cTrenner, CompareMethod.Text)
             If ePos > 0 Then
                 ' Example: for Tag "x.gif" + separator + "dir", ePos = 6, the name is characters 1
                 ' to 5, and the directory is everything from position 7 to the end.
