@@ -26,20 +26,20 @@ Partial Module Funktionen
         Dim ctr_ As String 'TR_
         Dim cDiv1_ As String   'Div_
         Dim fs As FileStream
-        Dim cQuote As Char, cArrow As Char
-        ' cArrow holds Chr(62), the ">" that closes each opening tag, and cQuote holds Chr(34),
+        Dim cQuote As Char, cGreater As Char
+        ' cGreater holds Chr(62), the ">" that closes each opening tag, and cQuote holds Chr(34),
         ' the double quote around attribute values. For example, "<div id=" & cQuote &
-        ' "nsbanner" & cQuote & cArrow gives <div id="nsbanner">.
-        cArrow = Chr(62)
+        ' "nsbanner" & cQuote & cGreater gives <div id="nsbanner">.
+        cGreater = Chr(62)
         cQuote = Chr(34)
 
         SideHeader_1 = False
-        cDiv1 = "<div id=" & cQuote & "nsbanner" & cQuote & cArrow
-        cDiv2 = "<div id=" & cQuote & "bannerrow1" & cQuote & cArrow
-        cTable = "<table class=" & cQuote & "bannerparthead" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " id=" & cQuote & "Table1" & cQuote & cArrow
-        ctr1 = "<tr id=" & cQuote & "hdr" & cQuote & cArrow
-        ctd1 = "<td class=" & cQuote & "runninghead" & cQuote & cArrow & cTitle & "</td>"
-        cTD2 = "<td class=" & cQuote & "product" & cQuote & cArrow & "</td>"
+        cDiv1 = "<div id=" & cQuote & "nsbanner" & cQuote & cGreater
+        cDiv2 = "<div id=" & cQuote & "bannerrow1" & cQuote & cGreater
+        cTable = "<table class=" & cQuote & "bannerparthead" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " id=" & cQuote & "Table1" & cQuote & cGreater
+        ctr1 = "<tr id=" & cQuote & "hdr" & cQuote & cGreater
+        ctd1 = "<td class=" & cQuote & "runninghead" & cQuote & cGreater & cTitle & "</td>"
+        cTD2 = "<td class=" & cQuote & "product" & cQuote & cGreater & "</td>"
         ctr_ = "</tr></table>"
         cDiv1_ = "</div>"
 
@@ -84,16 +84,16 @@ Endp:
         Dim brief As String   'Brief
 
         Dim fs As FileStream
-        Dim cQuote, cArrow As Char
-        cArrow = Chr(62)
+        Dim cQuote, cGreater As Char
+        cGreater = Chr(62)
         cQuote = Chr(34)
         SideHeader_2 = False
-        cDiv1 = "<div id=" & cQuote & "TitleRow" & cQuote & cArrow
-        ch1 = "<h1 class=" & cQuote & "dtH1" & cQuote & cArrow & cTitle & "</h1>"
+        cDiv1 = "<div id=" & cQuote & "TitleRow" & cQuote & cGreater
+        ch1 = "<h1 class=" & cQuote & "dtH1" & cQuote & cGreater & cTitle & "</h1>"
         cDiv1_ = "</div>"
         cDiv2 = "</div>"
 
-        nstext = "<div id=" & cQuote & "nstext" & cQuote & cArrow
+        nstext = "<div id=" & cQuote & "nstext" & cQuote & cGreater
         brief = "<br><br>"
 
         fs = New FileStream(cFile, FileMode.Append, FileAccess.Write)
@@ -124,11 +124,11 @@ Endp:
         Dim cDiv As String
         Dim cP As String
         Dim fs As FileStream
-        Dim cQuote, cArrow As Char
-        cArrow = Chr(62)
+        Dim cQuote, cGreater As Char
+        cGreater = Chr(62)
         cQuote = Chr(34)
         SideFirstText = False
-        cDiv = "<div id=" & cQuote & "nstext" & cQuote & cArrow
+        cDiv = "<div id=" & cQuote & "nstext" & cQuote & cGreater
 
         cP = "<p>" & cText & "</p>"
 
@@ -151,16 +151,16 @@ Endp:
 
         Dim cText1, ch4, cP1, cP2 As String
         Dim fs As FileStream
-        Dim cQuote, cArrow As Char, brief As String
+        Dim cQuote, cGreater As Char, brief As String
         brief = "<br>"
-        cArrow = Chr(62)
+        cGreater = Chr(62)
         cQuote = Chr(34)
 
         SideTextBlock = False
         ' Each semicolon in the text becomes "<br>", so "a;b" gives "a<br>b". A literal semicolon
         ' cannot appear in the output.
         cText1 = Replace(cText, ";", brief)
-        ch4 = "<h4 class=" & cQuote & "dtH4" & cQuote & cArrow & cTitel & "</h4>"
+        ch4 = "<h4 class=" & cQuote & "dtH4" & cQuote & cGreater & cTitel & "</h4>"
         cP1 = "<p>"
         cP2 = cText1
         ' cText is ByVal, so reusing it for the closing tags does not change the caller's string.
@@ -190,18 +190,18 @@ Endp:
 
         Dim cTableSet, ctheader, ctr, ctd1_, ctd2_, ctr_ As String
         Dim fs As FileStream
-        Dim cQuote, cArrow As Char
-        cArrow = Chr(62)
+        Dim cQuote, cGreater As Char
+        cGreater = Chr(62)
         cQuote = Chr(34)
 
         SideBeginTable = False
         ' cTableNo is appended to the id, so "2" gives ID="Table2". Distinct numbers keep the
         ' table ids on one page distinct.
-        cTableSet = "<table class=" & cQuote & "dtTABLE" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " style=" & cQuote & "WIDTH: 94%" & cQuote & " ID=" & cQuote & "Table" & cTableNo & cQuote & cArrow
+        cTableSet = "<table class=" & cQuote & "dtTABLE" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " style=" & cQuote & "WIDTH: 94%" & cQuote & " ID=" & cQuote & "Table" & cTableNo & cQuote & cGreater
         ctheader = "<thead>"
-        ctr = "<tr valign=" & cQuote & "top" & cQuote & cArrow
-        ctd1_ = "<th width=" & cQuote & "40%" & cQuote & cArrow & cTitel_1 & "</th>"
-        ctd2_ = "<th width=" & cQuote & "60%" & cQuote & cArrow & cTitel_2 & "</th>"
+        ctr = "<tr valign=" & cQuote & "top" & cQuote & cGreater
+        ctd1_ = "<th width=" & cQuote & "40%" & cQuote & cGreater & cTitel_1 & "</th>"
+        ctd2_ = "<th width=" & cQuote & "60%" & cQuote & cGreater & cTitel_2 & "</th>"
         ctr_ = "</tr></thead><tbody>"
 
         fs = New FileStream(cFile, FileMode.Append, FileAccess.Write)
@@ -231,36 +231,36 @@ Endp:
 
         Dim cText1, cDivTabelle, cTableSet, ctr, ctd1, cTD2, cTD3, cTD4, cTR2 As String
         Dim fs As FileStream
-        Dim cQuote, cArrow As Char, brief As String
+        Dim cQuote, cGreater As Char, brief As String
         Dim cpic As String
         brief = "<br>"
-        cArrow = Chr(62)
+        cGreater = Chr(62)
         cQuote = Chr(34)
 
         BeginTableOHeader = False
         cText1 = Replace(cText, ";", brief)
 
-        cDivTabelle = "<div class=" & cQuote & "tablediv" & cQuote & cArrow
+        cDivTabelle = "<div class=" & cQuote & "tablediv" & cQuote & cGreater
 
-        cTableSet = "<table class=" & cQuote & "dtTABLE" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " style=" & cQuote & "WIDTH: 94%" & cQuote & " ID=" & cQuote & "Table" & cTableNo & cQuote & cArrow
-        ctr = "<tr valign=" & cQuote & "top" & cQuote & cArrow
-        ctd1 = "<td width=" & cQuote & "40%" & cQuote & cArrow
+        cTableSet = "<table class=" & cQuote & "dtTABLE" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " style=" & cQuote & "WIDTH: 94%" & cQuote & " ID=" & cQuote & "Table" & cTableNo & cQuote & cGreater
+        ctr = "<tr valign=" & cQuote & "top" & cQuote & cGreater
+        ctd1 = "<td width=" & cQuote & "40%" & cQuote & cGreater
         ' An icon name of "0", after trimming spaces, means no icon. Any other value becomes an
         ' img under pic/. cpic is only set here, so the write further down must test the same
         ' condition.
         If Trim(cCIcon) <> "0" Then
-            cpic = "<img src=" & cQuote & "pic/" & cCIcon & cQuote & cArrow
+            cpic = "<img src=" & cQuote & "pic/" & cCIcon & cQuote & cGreater
         End If
 
         ' An empty or blank href writes the link text as plain text. Either branch closes the
         ' first cell.
         If Trim(cLHref) <> "" Then
-            cTD2 = "<a href=" & cQuote & cLHref & cQuote & cArrow & cLinkText & "</a></td>"
+            cTD2 = "<a href=" & cQuote & cLHref & cQuote & cGreater & cLinkText & "</a></td>"
         Else
             cTD2 = cLinkText & "</td>"
         End If
 
-        cTR2 = "<td width=" & cQuote & "60%" & cQuote & cArrow
+        cTR2 = "<td width=" & cQuote & "60%" & cQuote & cGreater
         cTD3 = cText1
         cTD4 = "</td></tr>"
 
@@ -297,28 +297,28 @@ Endp:
 
         Dim ctr, ctd_1, ctd_2, ctd_3, ctr_ As String
         Dim fs As FileStream
-        Dim cQuote, cArrow As Char, brief As String
+        Dim cQuote, cGreater As Char, brief As String
         Dim cText1, cpic As String
         brief = "<br>"
-        cArrow = Chr(62)
+        cGreater = Chr(62)
         cQuote = Chr(34)
 
         TableRowIcon = False
         cText1 = Replace(cText, ";", brief)
 
         'erste Spalte 40% 
-        ctr = "<tr valign=" & cQuote & "top" & cQuote & cArrow
-        ctd_1 = "<td width=" & cQuote & "40%" & cQuote & cArrow
+        ctr = "<tr valign=" & cQuote & "top" & cQuote & cGreater
+        ctd_1 = "<td width=" & cQuote & "40%" & cQuote & cGreater
         If Trim(cCIcon) <> "0" Then
-            cpic = "<img src=" & cQuote & "pic/" & cCIcon & cQuote & cArrow
+            cpic = "<img src=" & cQuote & "pic/" & cCIcon & cQuote & cGreater
         End If
         If Trim(cLHref) <> "" Then
-            ctd_2 = "<a href=" & cQuote & cLHref & cQuote & cArrow & cLinkText & "</a></td>"
+            ctd_2 = "<a href=" & cQuote & cLHref & cQuote & cGreater & cLinkText & "</a></td>"
         Else
             ctd_2 = cLinkText & "</td>"
         End If
         '2te Spalte 60%
-        ctd_3 = "<td width=" & cQuote & "60%" & cQuote & cArrow
+        ctd_3 = "<td width=" & cQuote & "60%" & cQuote & cGreater
         ctr_ = "</td></tr>"
 
         fs = New FileStream(cFile, FileMode.Append, FileAccess.Write)
@@ -378,17 +378,17 @@ Endp:
 
         Dim ctr, ctd_1, ctd_2, ctd_3, ctd_4, ctr_ As String
         Dim fs As FileStream
-        Dim cQuote, cArrow As Char
+        Dim cQuote, cGreater As Char
         Dim cText1, cBrief As String
         cBrief = "<br>"
         cText1 = Replace(cText, ";", cBrief)
-        cArrow = Chr(62)
+        cGreater = Chr(62)
         cQuote = Chr(34)
 
         SideTableRow = False
 
         'erste Spalte 40% 
-        ctr = "<tr valign=" & cQuote & "top" & cQuote & cArrow
+        ctr = "<tr valign=" & cQuote & "top" & cQuote & cGreater
         ctd_1 = "<td><p><b>" & cText_Titel & "</b></p></td>"
         '2te Spalte 60%
         ctd_2 = "<td><p>"
@@ -448,18 +448,18 @@ Endp:
 
         Dim ch4, ch4_, cRTitel1, cdttext, cdt, cdd, cddtext, cdd_ As String
         Dim fs As FileStream
-        Dim cQuote, cArrow As Char
+        Dim cQuote, cGreater As Char
         Dim cText1, cBrief As String
         cBrief = "<br>"
         cText1 = Replace(cText, ";", cBrief)
-        cArrow = Chr(62)
+        cGreater = Chr(62)
         cQuote = Chr(34)
 
         ParameterRow = False
 
         ' The heading's opening tag and its text are written on separate lines. HTML treats that
         ' line break as plain whitespace.
-        ch4 = "<h4 class=" & cQuote & "dtH4" & cQuote & cArrow
+        ch4 = "<h4 class=" & cQuote & "dtH4" & cQuote & cGreater
         ch4_ = cRTitel & "</h4>"
         cRTitel1 = "<dl><dt><i>"
         cdttext = cKText
@@ -498,20 +498,20 @@ Endp:
 
         Dim ch4, ch4_, cRTitel1, cRTitel2, cRTitel3, cRTitel4 As String
         Dim fs As FileStream
-        Dim cQuote, cArrow As Char
+        Dim cQuote, cGreater As Char
         Dim cText1, cBrief As String
         cBrief = "<br>"
         cText1 = Replace(cText, ";", cBrief)
-        cArrow = Chr(62)
+        cGreater = Chr(62)
         cQuote = Chr(34)
 
         RemarksRow = False
 
-        ch4 = "<h4 class=" & cQuote & "dtH4" & cQuote & cArrow
+        ch4 = "<h4 class=" & cQuote & "dtH4" & cQuote & cGreater
         ch4_ = cRTitel & "</h4>"
         cRTitel1 = "<p>"
         'Missing
-        cRTitel2 = "<span class=" & cQuote & "missing" & cQuote & cArrow
+        cRTitel2 = "<span class=" & cQuote & "missing" & cQuote & cGreater
         cRTitel3 = cText1
         cRTitel4 = "</span></p>" & cBrief
 

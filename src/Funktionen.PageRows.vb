@@ -16,7 +16,7 @@ Partial Module Funktionen
         Dim cCode As String
         Dim cFooter As String
         Dim cBr As String = "<br>"
-        Dim cArrow As Char
+        Dim cGreater As Char
         Dim cQuote As Char
         Dim cTextReplace As String
 
@@ -25,7 +25,7 @@ Partial Module Funktionen
         cTextReplace = Replace(cText, ";", cBr)
 
         ' ChrW(62) is '>' and ChrW(34) is '"', used to close tags and quote attribute values.
-        cArrow = ChrW(62)
+        cGreater = ChrW(62)
         cQuote = ChrW(34)
 
 
@@ -35,8 +35,8 @@ Partial Module Funktionen
         ' gives the plain pre block.
         If Trim(cBorder) = "Yes" Then
 
-            cHeader = "<h4 class=" & cQuote & "dtH4" & cQuote & cArrow & cRTitel & "</h4>"
-            cCodeHead = "<div class=" & cQuote & "syntax" & cQuote & cArrow
+            cHeader = "<h4 class=" & cQuote & "dtH4" & cQuote & cGreater & cRTitel & "</h4>"
+            cCodeHead = "<div class=" & cQuote & "syntax" & cQuote & cGreater
             ' This opens a second div, which is why the footer closes two.
             cCodeFoot = "<div>"
             cCode = cTextReplace
@@ -44,9 +44,9 @@ Partial Module Funktionen
         Else
 
             ' In the plain layout the title goes on the next line, still inside the h4.
-            cHeader = "<h4 class=" & cQuote & "dtH4" & cQuote & cArrow
+            cHeader = "<h4 class=" & cQuote & "dtH4" & cQuote & cGreater
             cCodeHead = cRTitel & "</h4><p>"
-            cCodeFoot = "<pre class=" & cQuote & "code" & cQuote & cArrow
+            cCodeFoot = "<pre class=" & cQuote & "code" & cQuote & cGreater
             cCode = cTextReplace
             cFooter = "</pre></p>" & cBr
         End If
@@ -86,30 +86,30 @@ OpenFileErr:
         Dim cFooter As String
         Dim cBr As String = "<br>"
         Dim cCodeline As String
-        Dim cArrow As Char
+        Dim cGreater As Char
         Dim cQuote As Char
         Dim cTextReplace As String
 
         cTextReplace = Replace(cText, ";", cBr)
 
-        cArrow = ChrW(62)
+        cGreater = ChrW(62)
         cQuote = ChrW(34)
 
         ScreenShotRow = False
 
-        cHeader = "<h4 class=" & cQuote & "dtH4" & cQuote & cArrow
+        cHeader = "<h4 class=" & cQuote & "dtH4" & cQuote & cGreater
         cCodeHead = cRTitel & "</h4><p>"
         cCodeFoot = cTextReplace & "</p>"
 
         ' "Yes" aligns the image left; anything else centres it.
         If Trim(cAusr) = "Yes" Then
-            cCode = "<div style=" & cQuote & "text-align: left;" & cQuote & cArrow
+            cCode = "<div style=" & cQuote & "text-align: left;" & cQuote & cGreater
         Else
-            cCode = "<div style=" & cQuote & "text-align: center;" & cQuote & cArrow
+            cCode = "<div style=" & cQuote & "text-align: center;" & cQuote & cGreater
         End If
 
         ' The picture path is relative to a "pic" folder beside the page.
-        cCodeline = "<img src=" & cQuote & "pic/" & cPicFile & cQuote & cArrow
+        cCodeline = "<img src=" & cQuote & "pic/" & cPicFile & cQuote & cGreater
         cFooter = "</div>" & cBr
 
         Dim StreamObj As FileStream = New FileStream(cFile, FileMode.Append, FileAccess.Write)
@@ -157,10 +157,10 @@ OpenFileErr:
         Dim nLinkNr As Integer
         Dim cLink As String
         Dim cTitel As String
-        Dim cArrow As Char
+        Dim cGreater As Char
         Dim cQuote As Char
 
-        cArrow = ChrW(62)
+        cGreater = ChrW(62)
         cQuote = ChrW(34)
 
         SeeAlsoRow = False
@@ -185,7 +185,7 @@ OpenFileErr:
             Exit Function
         End If
 
-        cHeader = "<h4 class=" & cQuote & "dtH4" & cQuote & cArrow
+        cHeader = "<h4 class=" & cQuote & "dtH4" & cQuote & cGreater
         cCodeHead = cRTitel & "</h4>"
         cCodeFoot = "<p>"
         cCode = ""
@@ -227,7 +227,7 @@ OpenFileErr:
                     cLink = Mid(cText, nPosEnd, nLenTitel)
 
 
-                    cCode = "<a href=" & cQuote & cLink & cQuote & cArrow
+                    cCode = "<a href=" & cQuote & cLink & cQuote & cGreater
                     cCodeLine = cTitel & "</a>"
 
                     WriteObj.WriteLine(cCode)

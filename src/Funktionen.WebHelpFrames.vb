@@ -36,25 +36,25 @@ Partial Module Funktionen
         Dim cLine11, cLine12, cLine13, cLine14, cLine15 As String
         Dim cLine16 As String
 
-        Dim cArrow As Char = ">" 'Char var
+        Dim cGreater As Char = ">" 'Char var
         Dim cQuote As Char = """" 'Char var
 
         bResult = False 'Set preset var
 
         'Set all lines
-        cLine1 = "<!DOCTYPE html PUBLIC " & cQuote & "-//W3C//DTD HTML 4.01 Transitional//EN" & cQuote & cArrow
+        cLine1 = "<!DOCTYPE html PUBLIC " & cQuote & "-//W3C//DTD HTML 4.01 Transitional//EN" & cQuote & cGreater
         cLine2 = "<html><head><title>" & cTitle & "</title>"
         ' This declares Windows-1252, but the writer below uses Encoding.Default, the system ANSI
         ' code page. The two match only where that code page is 1252.
-        cLine3 = "<meta http-equiv=" & cQuote & "content-type" & cQuote & " content=" & cQuote & "text/html; charset=Windows-1252" & cQuote & cArrow 'Western Europe
-        cLine4 = "<meta name=" & cQuote & "author" & cQuote & " content=" & cQuote & "QuickHelp - Webhelp eBook Evrofen.example" & cQuote & cArrow
-        cLine5 = "<meta name=" & cQuote & "publisher" & cQuote & " content=" & cQuote & "QuickHelp - Webhelp eBook - Sample Publisher Ltd." & cQuote & cArrow
-        cLine6 = "<meta name=" & cQuote & "copyright" & cQuote & " content=" & cQuote & "QuickHelp - Webhelp eBook - Sample Publisher Ltd." & cQuote & cArrow
-        cLine7 = "<meta name=" & cQuote & "siteinfo" & cQuote & " content=" & cQuote & "http://www.evrofen.example/" & cQuote & cArrow
-        cLine8 = "<script language=" & cQuote & "javascript" & cQuote & "src=" & cQuote & cJavaFile & cQuote & cArrow & "</script>"
-        cLine9 = "<link rel=" & cQuote & "stylesheet" & cQuote & " type=" & cQuote & "text/css" & cQuote & " href=" & cQuote & cStyleCss & cQuote & cArrow
-        cLine10 = "<base target=" & cQuote & cBaseTarget & cQuote & cArrow
-        cLine11 = "<style type=" & cQuote & "text/css" & cQuote & cArrow
+        cLine3 = "<meta http-equiv=" & cQuote & "content-type" & cQuote & " content=" & cQuote & "text/html; charset=Windows-1252" & cQuote & cGreater 'Western Europe
+        cLine4 = "<meta name=" & cQuote & "author" & cQuote & " content=" & cQuote & "QuickHelp - Webhelp eBook Evrofen.example" & cQuote & cGreater
+        cLine5 = "<meta name=" & cQuote & "publisher" & cQuote & " content=" & cQuote & "QuickHelp - Webhelp eBook - Sample Publisher Ltd." & cQuote & cGreater
+        cLine6 = "<meta name=" & cQuote & "copyright" & cQuote & " content=" & cQuote & "QuickHelp - Webhelp eBook - Sample Publisher Ltd." & cQuote & cGreater
+        cLine7 = "<meta name=" & cQuote & "siteinfo" & cQuote & " content=" & cQuote & "http://www.evrofen.example/" & cQuote & cGreater
+        cLine8 = "<script language=" & cQuote & "javascript" & cQuote & "src=" & cQuote & cJavaFile & cQuote & cGreater & "</script>"
+        cLine9 = "<link rel=" & cQuote & "stylesheet" & cQuote & " type=" & cQuote & "text/css" & cQuote & " href=" & cQuote & cStyleCss & cQuote & cGreater
+        cLine10 = "<base target=" & cQuote & cBaseTarget & cQuote & cGreater
+        cLine11 = "<style type=" & cQuote & "text/css" & cQuote & cGreater
         cLine12 = "<!--"
         cLine13 = "body { background-image: url( pic/" & cBackGroundGif & ");}"
         cLine14 = "-->"
@@ -137,12 +137,12 @@ nError:
         Dim bResult As Boolean 'Result var
         Dim oFile As System.IO.FileStream
         Dim cLine As String
-        Dim cArrow As Char = ">" 'Char var
+        Dim cGreater As Char = ">" 'Char var
         Dim cQuote As Char = """" 'Char var
 
         bResult = False 'Preset var
 
-        cLine = "<body marginheight=" & cQuote & cMarginHeight & cQuote & " marginwidth=" & cQuote & cMarginWidth & cQuote & " topmargin=" & cQuote & cTopMargin & cQuote & " leftmargin=" & cQuote & cLeftMargin & cQuote & " style=" & cQuote & "background-color: rgb(" & cColor & ");" & cQuote & cArrow
+        cLine = "<body marginheight=" & cQuote & cMarginHeight & cQuote & " marginwidth=" & cQuote & cMarginWidth & cQuote & " topmargin=" & cQuote & cTopMargin & cQuote & " leftmargin=" & cQuote & cLeftMargin & cQuote & " style=" & cQuote & "background-color: rgb(" & cColor & ");" & cQuote & cGreater
 
         ' FileMode.Append creates the file if it is missing, so calling this first yields a page
         ' without a head rather than an error.
@@ -182,23 +182,23 @@ nError:
         Dim bResult As Boolean 'Result var
         Dim oFile As System.IO.FileStream
         Dim cLine1, cLine2, cLine3, cLine4, cLine5, cLine6, cLine7, cLine8, cLine9, cLine10 As String
-        Dim cArrow As Char = ">"
+        Dim cGreater As Char = ">"
         Dim cQuote As Char = """"
 
         bResult = False 'Preset var
 
         ' Outer split: a 34 px row for the top bar, then the rest of the window. The inner
         ' frameset splits that rest into a 250 px left menu and the main area.
-        cLine1 = "<frameset rows=" & cQuote & "34,*" & cQuote & " cols=" & cQuote & "*" & cQuote & " frameborder=" & cQuote & "NO" & cQuote & " border=" & cQuote & "0" & cQuote & " framespacing=" & cQuote & "0" & cQuote & cArrow
+        cLine1 = "<frameset rows=" & cQuote & "34,*" & cQuote & " cols=" & cQuote & "*" & cQuote & " frameborder=" & cQuote & "NO" & cQuote & " border=" & cQuote & "0" & cQuote & " framespacing=" & cQuote & "0" & cQuote & cGreater
         ' The names topFrame, leftFrame and mainFrame are the targets that links and the base
         ' target from HeaderFrame can name. The file names top.html and leftmenu.html are fixed
         ' here, so they must exist beside the start page.
-        cLine2 = "<frame src=" & cQuote & "top.html" & cQuote & " name=" & cQuote & "topFrame" & cQuote & " scrolling=" & cQuote & "NO" & cQuote & " noresize title=" & cQuote & "topFrame" & cQuote & cArrow
-        cLine3 = "<frameset rows=" & cQuote & "*" & cQuote & " cols=" & cQuote & "250,*" & cQuote & " frameborder=" & cQuote & "NO" & cQuote & " border=" & cQuote & "0" & cQuote & " framespacing=" & cQuote & "0" & cQuote & cArrow
-        cLine4 = "<frame src=" & cQuote & "leftmenu.html" & cQuote & " name=" & cQuote & "leftFrame" & cQuote & " scrolling=" & cQuote & "NO" & cQuote & " noresize title=" & cQuote & "leftFrame" & cQuote & cArrow
+        cLine2 = "<frame src=" & cQuote & "top.html" & cQuote & " name=" & cQuote & "topFrame" & cQuote & " scrolling=" & cQuote & "NO" & cQuote & " noresize title=" & cQuote & "topFrame" & cQuote & cGreater
+        cLine3 = "<frameset rows=" & cQuote & "*" & cQuote & " cols=" & cQuote & "250,*" & cQuote & " frameborder=" & cQuote & "NO" & cQuote & " border=" & cQuote & "0" & cQuote & " framespacing=" & cQuote & "0" & cQuote & cGreater
+        cLine4 = "<frame src=" & cQuote & "leftmenu.html" & cQuote & " name=" & cQuote & "leftFrame" & cQuote & " scrolling=" & cQuote & "NO" & cQuote & " noresize title=" & cQuote & "leftFrame" & cQuote & cGreater
         ' The home page is looked up in the side folder below the start page, for example
         ' "01.html" gives side/01.html.
-        cLine5 = "<frame src=" & cQuote & "side/" & cNameHomeFile & cQuote & " name=" & cQuote & "mainFrame" & cQuote & " frameborder=" & cQuote & "YES" & cQuote & " border=" & cQuote & "1" & cQuote & " scrolling=" & cQuote & "YES" & cQuote & " title=" & cQuote & "mainFrame" & cQuote & cArrow
+        cLine5 = "<frame src=" & cQuote & "side/" & cNameHomeFile & cQuote & " name=" & cQuote & "mainFrame" & cQuote & " frameborder=" & cQuote & "YES" & cQuote & " border=" & cQuote & "1" & cQuote & " scrolling=" & cQuote & "YES" & cQuote & " title=" & cQuote & "mainFrame" & cQuote & cGreater
         cLine6 = "</frameset>"
         cLine7 = "</frameset>"
         cLine8 = "<noframes><body>"
@@ -253,26 +253,26 @@ nError:
         Dim oFile As System.IO.FileStream
         Dim cLine1, cLine2, cLine3, cLine4, cLine5, cLine6, cLine7, cLine8 As String
         Dim cLine9, cLine10, cLine11, cLine12 As String
-        Dim cArrow As Char = ">"
+        Dim cGreater As Char = ">"
         Dim cQuote As Char = """"
         Dim cAlt As String = " alt=" & cQuote & "QuickHelp - WebHelp eBook www.evrofen.example" & cQuote
 
         bResult = False
 
-        cLine1 = "<table cellpadding=" & cQuote & "0" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " border=" & cQuote & "0" & cQuote & " style=" & cQuote & "text-align: left; height: 42px; width: 100%;" & cQuote & cArrow
+        cLine1 = "<table cellpadding=" & cQuote & "0" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " border=" & cQuote & "0" & cQuote & " style=" & cQuote & "text-align: left; height: 42px; width: 100%;" & cQuote & cGreater
         cLine2 = "<tbody><tr>"
         ' The table has five cells: 1 %, 32 px for the logo, 45 % for the title, 45 % for the
         ' button image, and 5 %. Pictures are taken from the pic folder and scaled to the sizes
         ' given.
-        cLine3 = "<td style=" & cQuote & "vertical-align: top; width: 1%;" & cQuote & cArrow
+        cLine3 = "<td style=" & cQuote & "vertical-align: top; width: 1%;" & cQuote & cGreater
         cLine4 = "<br></td>"
-        cLine5 = "<td style=" & cQuote & "width: 32px; vertical-align: middle;" & cQuote & cArrow
-        cLine6 = "<img src=" & cQuote & "pic/" & cPic_1 & cQuote & cAlt & " style=" & cQuote & "width: 26px; height: 26px;" & cQuote & cArrow
-        cLine7 = "<td style=" & cQuote & "vertical-align: middle; width: 45%; text-align: left;" & cQuote & cArrow
+        cLine5 = "<td style=" & cQuote & "width: 32px; vertical-align: middle;" & cQuote & cGreater
+        cLine6 = "<img src=" & cQuote & "pic/" & cPic_1 & cQuote & cAlt & " style=" & cQuote & "width: 26px; height: 26px;" & cQuote & cGreater
+        cLine7 = "<td style=" & cQuote & "vertical-align: middle; width: 45%; text-align: left;" & cQuote & cGreater
         cLine8 = "<b>" & cProgrammTitle & "</b>"
-        cLine9 = "<td style=" & cQuote & "vertical-align: middle; width: 45%; text-align: right;" & cQuote & cArrow
-        cLine10 = "<img src=" & cQuote & "pic/" & cPic_2 & cQuote & cAlt & " style=" & cQuote & "width: 120px; height: 14px;" & cQuote & cArrow
-        cLine11 = "<td style=" & cQuote & "vertical-align: top; width: 5%;" & cQuote & cArrow
+        cLine9 = "<td style=" & cQuote & "vertical-align: middle; width: 45%; text-align: right;" & cQuote & cGreater
+        cLine10 = "<img src=" & cQuote & "pic/" & cPic_2 & cQuote & cAlt & " style=" & cQuote & "width: 120px; height: 14px;" & cQuote & cGreater
+        cLine11 = "<td style=" & cQuote & "vertical-align: top; width: 5%;" & cQuote & cGreater
         cLine12 = "<br></td></tr></tbody></table></body></html>"
 
         oFile = New System.IO.FileStream(cFile, IO.FileMode.Append, IO.FileAccess.Write)
@@ -329,20 +329,20 @@ nError:
         Dim bResult As Boolean 'Result var 
         Dim oFile As System.IO.FileStream
         Dim cLine1, cLine2, cLine3, cLine4, cLine5 As String
-        Dim cArrow As Char = ">"
+        Dim cGreater As Char = ">"
         Dim cQuote As Char = """"
         Dim cA As String = "'"
 
         bResult = False 'Preset var
 
         'Write a Zeile
-        cLine1 = "<table cellpadding=" & cQuote & "0" & cQuote & " " & "cellspacing=" & cQuote & "0" & cQuote & " " & "border=" & cQuote & "0" & cQuote & " style=" & cQuote & "text-align: left; height: " & cTableHeight & "px; width: 100%" & cQuote & cArrow
-        cLine2 = "<tr><td valign=" & cQuote & "top" & cQuote & cArrow
+        cLine1 = "<table cellpadding=" & cQuote & "0" & cQuote & " " & "cellspacing=" & cQuote & "0" & cQuote & " " & "border=" & cQuote & "0" & cQuote & " style=" & cQuote & "text-align: left; height: " & cTableHeight & "px; width: 100%" & cQuote & cGreater
+        cLine2 = "<tr><td valign=" & cQuote & "top" & cQuote & cGreater
         cLine3 = ("<table cellpadding=" & cQuote & "0" & cQuote & " cellspacing=" & cQuote & "0" & cQuote & " border=" & cQuote & "0" & cQuote & " style=" & cQuote) & _
-            "text-align: left; height: 100%; width: 100%" & cQuote & " bgcolor=" & cQuote & cBgColor & cQuote & cArrow
-        cLine4 = "<tr><td valign=" & cQuote & "top" & cQuote & cArrow
+            "text-align: left; height: 100%; width: 100%" & cQuote & " bgcolor=" & cQuote & cBgColor & cQuote & cGreater
+        cLine4 = "<tr><td valign=" & cQuote & "top" & cQuote & cGreater
         ' cA is a single quote, so the id is written as id='masterdiv'.
-        cLine5 = "<div id=" & cA & "masterdiv" & cA & cArrow
+        cLine5 = "<div id=" & cA & "masterdiv" & cA & cGreater
 
         oFile = New System.IO.FileStream(cFile, IO.FileMode.Append, IO.FileAccess.Write)
         Dim oSWriter As New System.IO.StreamWriter(oFile, System.Text.Encoding.Default)
