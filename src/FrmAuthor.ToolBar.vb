@@ -96,9 +96,9 @@ Partial Public Class FrmAuthor
                                 Layout_Edit = 0
                                 Help_1_OpenControlls()
                                 Layout_18_CleerField()
-                                ' The page number comes from NoForMy and its field is locked, so
+                                ' The page number comes from NextPageNo and its field is locked, so
                                 ' the user cannot change it.
-                                Tx_Help_1_Seitennummer.Text = NoForMy()
+                                Tx_Help_1_Seitennummer.Text = NextPageNo()
                                 Tx_Help_1_Seitennummer.Enabled = False
                             Case 19
                                 Btn_LayoutWahl.Enabled = False
@@ -115,7 +115,7 @@ Partial Public Class FrmAuthor
 
                                 Trv_Help_2.Nodes.Clear()
                                 Trv_Help_2.Refresh()
-                                Tx_Help_2_Seitennummer.Text = NoForMy()
+                                Tx_Help_2_Seitennummer.Text = NextPageNo()
                                 Tx_Help_2_Seitennummer.Enabled = False
                         End Select
                 End Select

@@ -512,7 +512,7 @@ Label1:
     ''' Returns the stored number plus one. The file keeps the old number, so two calls without
     ''' CreateFileNo in between return the same value.
     ''' </summary>
-    Function NoForMy() As String
+    Function NextPageNo() As String
 
         Dim myStream As FileStream
         Dim myStreamFromFile As StreamReader
@@ -536,10 +536,10 @@ Label1:
                 ' instead.
                 If nNo > 0 Then
                     cAktNo = CStr(nNo)
-                    NoForMy = cAktNo
+                    NextPageNo = cAktNo
                 Else
                     cAktNo = "1"
-                    NoForMy = cAktNo
+                    NextPageNo = cAktNo
                 End If
             End With
 
@@ -547,7 +547,7 @@ Label1:
             ' A missing file is created with "1", and the first number handed out is "1".
             CreateFileNo("1")
             cAktNo = "1"
-            NoForMy = cAktNo
+            NextPageNo = cAktNo
         End If
 
     End Function
