@@ -199,7 +199,7 @@ Err_SaveVzFile:
                 .HideSelection = False
                 .Scrollable = True
                 Do While VzStreamReader.Peek() > -1   'Dateiende erreicht?
-                    vZfCells1 = VzStreamReader.ReadLine.ToString  'Record lesen
+                    vZfCells1 = VzStreamReader.ReadLine  'Record lesen
                     ' Positions 1-2 hold the chapter number, 4-5 the sub-chapter number and 7-9
                     ' the three-digit number kept in Tag. A line without numbers at 1-2 and 4-5
                     ' stops the load at that line, and the entries read so far stay in the tree.
@@ -656,7 +656,7 @@ ErrSave:
             VzStreamReader.BaseStream.Seek(0, SeekOrigin.Begin)
 
             Do While VzStreamReader.Peek() > -1
-                vInputLine = VzStreamReader.ReadLine.ToString
+                vInputLine = VzStreamReader.ReadLine
                 If Trim(vInputLine) = "" Then
                     vNrlayout = ""
                     Exit Do

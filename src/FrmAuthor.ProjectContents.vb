@@ -268,7 +268,7 @@ Exit_SaveProjectMappe:
 
                 While (objStreamReader.Peek() > -1)
 
-                    Vz1Vz2Vz3 = objStreamReader.ReadLine().ToString
+                    Vz1Vz2Vz3 = objStreamReader.ReadLine()
                     ' Each line has a fixed layout: characters 1-2 are the main chapter
                     ' number, 4-5 the subchapter number and 7-9 the page number. If characters
                     ' 1-2 or 4-5 are not numeric, CInt raises an error, the load ends at that

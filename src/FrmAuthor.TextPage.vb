@@ -50,7 +50,7 @@ Partial Public Class FrmAuthor
             r.BaseStream.Seek(0, SeekOrigin.Begin)
             While r.Peek() > -1
 
-                cZeileninhalt = r.ReadLine().ToString
+                cZeileninhalt = r.ReadLine()
                 If Trim(cZeileninhalt) <> "" Then 'Es wurden Inhalte gefunden
 
 
@@ -575,7 +575,7 @@ DELETEDSITE:
         r.BaseStream.Seek(0, SeekOrigin.Begin)
         While r.Peek() > -1
 
-            cZeileninhalt = r.ReadLine().ToString
+            cZeileninhalt = r.ReadLine()
             iSeite = Len(cZeileninhalt)
 
             If iSeite > 0 Then

@@ -184,7 +184,7 @@ ErrExit:
         Dim s As New StreamReader(fs, System.Text.Encoding.Default)
         s.BaseStream.Seek(0, SeekOrigin.Begin)
         While s.Peek() > -1
-            Dim tStr As String = s.ReadLine().ToString
+            Dim tStr As String = s.ReadLine()
             If Not Trim(tStr) = "" Then
 
                 cKey = Mid(tStr, 1, 5)

@@ -27,7 +27,7 @@ Partial Module Funktionen
                 'at the start of the stream
                 VtCheck.BaseStream.Seek(0, SeekOrigin.Begin)
                 Do While VtCheck.Peek > -1
-                    vText = VtCheck.ReadLine.ToString()
+                    vText = VtCheck.ReadLine
                     vKenner = Mid(vText, 1, 5)
                     vZeile = 7 '6+1 
                     ' Skips the six-character prefix and takes the rest of the line. For example,

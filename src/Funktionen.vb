@@ -428,7 +428,7 @@ Weiter:
             sLine = ""
             inStream.BaseStream.Seek(0, SeekOrigin.Begin)
             Do While (inStream.Peek() > -1)
-                sLine = inStream.ReadLine().ToString()
+                sLine = inStream.ReadLine()
                 ckey = Mid(sLine, 1, 5)
                 ip = 7
                 ip = Len(sLine) - ip
