@@ -88,7 +88,7 @@ Exit_SelectProjectOpen:
         '-----------------------------------------------------------------------
         ' Last Change :                                          07.04.2005   *
         '-----------------------------------------------------------------------
-        On Error GoTo Exit_SelectProjectOpen
+        On Error GoTo Exit_SelectProjectClose
 
         ' Projekt ist noch nicht geöffnet bzw. wurde noch nicht angelegt
         If Not XpProject_Open Then
@@ -117,7 +117,7 @@ Exit_SelectProjectOpen:
         TrvInhalt.Refresh()
         Exit Sub
 
-Exit_SelectProjectOpen:
+Exit_SelectProjectClose:
 
     End Sub
 
@@ -986,7 +986,7 @@ Exit_AddVzHgroup:
         '*********************************************************************
         ' Last Change :                                          08.01.2006 **
         '*********************************************************************
-        On Error GoTo Exit_AddLayoutKateg
+        On Error GoTo Exit_AddVzUgroup
 
         Dim StringVz1 As String
         Dim StringVz2 As String
@@ -1065,7 +1065,7 @@ Exit_AddVzHgroup:
 
         Exit Sub
 
-Exit_AddLayoutKateg:
+Exit_AddVzUgroup:
 
     End Sub
 

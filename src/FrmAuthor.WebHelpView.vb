@@ -29,7 +29,7 @@ Partial Public Class FrmAuthor
     ''' cExplorer. Any failure, including a missing web help, ends at message 9813.
     ''' </summary>
     Private Sub Btn_CrWeb_View_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_CrWeb_View.Click
-        On Error GoTo ERROR_Renamed
+        On Error GoTo ErrorHandler
 
         Dim mFileName As String
 
@@ -43,7 +43,7 @@ Partial Public Class FrmAuthor
         cExplorer.Navigate(mFileName)
 
         Exit Sub
-ERROR_Renamed: 
+ErrorHandler: 
         XpMsgInfo(ResString("9813", Select_Language), "")
     End Sub
 
@@ -63,7 +63,7 @@ ERROR_Renamed:
         'und suche die Info-Dateien ( Side....)
         '------------------------------------------------------------
 
-        On Error GoTo ERROR_Renamed
+        On Error GoTo ErrorHandler
 
         CopySideToCombo = False
         Cb_CrWeb_Start_Page.Items.Clear()
@@ -121,7 +121,7 @@ ERROR_Renamed:
         CopySideToCombo = True
         Exit Function
 
-ERROR_Renamed: 
+ErrorHandler: 
         If Not RefTextRead Is Nothing Then RefTextRead.Close()
         MsgBox("ja Error")
         CopySideToCombo = False
@@ -143,7 +143,7 @@ ERROR_Renamed:
         'Prüfen ob die Seitendateien vorhanden sind
         '------------------------------------------------------------
 
-        On Error GoTo ERROR_Renamed
+        On Error GoTo ErrorHandler
 
         SideCheck = False
         Dim LineLen As Integer
@@ -207,7 +207,7 @@ ERROR_Renamed:
         SideCheck = True
         Exit Function
 
-ERROR_Renamed: 
+ErrorHandler: 
         If Not RefTextRead Is Nothing Then RefTextRead.Close()
         SideCheck = False
         Exit Function
