@@ -13,7 +13,7 @@ Partial Public Class FrmAuthor
         Dim sTagInhalt As String
         Dim sTVkennung As String
         Dim Trv_Help_Node As System.Windows.Forms.TreeNode
-        Dim Help_2_sCrLf As Char
+        Dim cTrenner As Char
         Dim Help_2_sIcon As String
         Dim Help_2_sHref As String
         Dim Help_2_sText As String
@@ -34,7 +34,7 @@ Partial Public Class FrmAuthor
 
         ' Chr(149) separates fields in the Tag, while the displayed text uses " | ". Both strings
         ' must list the fields in the same order.
-        Help_2_sCrLf = Chr(149)
+        cTrenner = Chr(149)
 
         Select Case cHelpModus
             Case 1      'Mode Table
@@ -175,7 +175,7 @@ Partial Public Class FrmAuthor
                 End If
                 'Replace CR/LF with binary code for Tag member of TreeView
                 sDisplayTxt = Tx_Help_2_Row_Titel.Text & " " & "|" & " " & Tx_Help_2_Row_KurzBeschr.Text & " " & "|" & " " & Tx_Help_2_Text.Text
-                sCaptionText = Tx_Help_2_Row_Titel.Text & Help_2_sCrLf & Tx_Help_2_Row_KurzBeschr.Text & Help_2_sCrLf & Tx_Help_2_Text.Text
+                sCaptionText = Tx_Help_2_Row_Titel.Text & cTrenner & Tx_Help_2_Row_KurzBeschr.Text & cTrenner & Tx_Help_2_Text.Text
                 'Mark Section for ConstSection - 
                 Help_2_sTrv_Kennung = "P"
             Case 12      'Mode MethCalc
@@ -191,7 +191,7 @@ Partial Public Class FrmAuthor
                 End If
                 'Replace CR/LF with binary code for Tag member of TreeView
                 sDisplayTxt = Tx_Help_2_Row_Titel.Text & " " & "|" & " " & Tx_Help_2_Text.Text
-                sCaptionText = Tx_Help_2_Row_Titel.Text & Help_2_sCrLf & Tx_Help_2_Text.Text
+                sCaptionText = Tx_Help_2_Row_Titel.Text & cTrenner & Tx_Help_2_Text.Text
                 'Mark Section for ConstSection - 
                 Help_2_sTrv_Kennung = "M"
             Case 10      'Mode Applet
@@ -212,7 +212,7 @@ Partial Public Class FrmAuthor
                 End If
                 'Replace CR/LF with binary code for Tag member of TreeView
                 sDisplayTxt = Help_2_sBorder & " " & "|" & " " & Tx_Help_2_Row_Titel.Text & " " & "|" & " " & Tx_Help_2_Text.Text
-                sCaptionText = Help_2_sBorder & Help_2_sCrLf & Tx_Help_2_Row_Titel.Text & Help_2_sCrLf & Tx_Help_2_Text.Text
+                sCaptionText = Help_2_sBorder & cTrenner & Tx_Help_2_Row_Titel.Text & cTrenner & Tx_Help_2_Text.Text
                 'Mark Section for ConstSection - 
                 Help_2_sTrv_Kennung = "X"
             Case 7      'Mode Picture  
